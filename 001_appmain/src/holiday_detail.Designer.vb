@@ -1,0 +1,98 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class holiday_detail
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(holiday_detail))
+        Me.bSave = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.tRemark = New System.Windows.Forms.TextBox()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.cbType = New System.Windows.Forms.CheckBox()
+        Me.dtpDate = New System.Windows.Forms.DateTimePicker()
+        Me.SuspendLayout()
+        '
+        'bSave
+        '
+        resources.ApplyResources(Me.bSave, "bSave")
+        Me.bSave.Name = "bSave"
+        Me.bSave.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.ForeColor = System.Drawing.Color.Red
+        Me.Label1.Name = "Label1"
+        '
+        'tRemark
+        '
+        resources.ApplyResources(Me.tRemark, "tRemark")
+        Me.tRemark.Name = "tRemark"
+        '
+        'Label25
+        '
+        resources.ApplyResources(Me.Label25, "Label25")
+        Me.Label25.ForeColor = System.Drawing.Color.Gray
+        Me.Label25.Name = "Label25"
+        '
+        'cbType
+        '
+        resources.ApplyResources(Me.cbType, "cbType")
+        Me.cbType.Checked = True
+        Me.cbType.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.cbType.Name = "cbType"
+        Me.cbType.UseVisualStyleBackColor = True
+        '
+        'dtpDate
+        '
+        resources.ApplyResources(Me.dtpDate, "dtpDate")
+        Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpDate.Name = "dtpDate"
+        Me.dtpDate.ShowUpDown = True
+        Me.dtpDate.Value = New Date(2022, 8, 14, 12, 0, 0, 0)
+        '
+        'holiday_detail
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.dtpDate)
+        Me.Controls.Add(Me.cbType)
+        Me.Controls.Add(Me.tRemark)
+        Me.Controls.Add(Me.bSave)
+        Me.Controls.Add(Me.Label25)
+        Me.Controls.Add(Me.Label1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "holiday_detail"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents bSave As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tRemark As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cbType As System.Windows.Forms.CheckBox
+    Friend WithEvents dtpDate As System.Windows.Forms.DateTimePicker
+End Class
