@@ -40,11 +40,11 @@ Partial Class contract_detail
         Me.cbCarpark = New System.Windows.Forms.CheckBox()
         Me.tWarrantee = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.myPic_Room = New emp.ctrlPicture()
+        Me.myPic_Room = New fn.ctrlPicture()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.tContract_Name = New System.Windows.Forms.TextBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.myPic_Contract = New emp.ctrlPicture()
+        Me.myPic_Contract = New fn.ctrlPicture()
         Me.tContract_Phone = New System.Windows.Forms.TextBox()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.Label10 = New System.Windows.Forms.Label()
@@ -52,7 +52,7 @@ Partial Class contract_detail
         Me.tContract_SSN = New System.Windows.Forms.TextBox()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.myPic_Guest = New emp.ctrlPicture()
+        Me.myPic_Guest = New fn.ctrlPicture()
         Me.cbIsSameContractGuest = New System.Windows.Forms.CheckBox()
         Me.bPartner_Edit = New System.Windows.Forms.Button()
         Me.bPartner_Add = New System.Windows.Forms.Button()
@@ -930,7 +930,7 @@ Partial Class contract_detail
     Friend WithEvents cbCarpark As CheckBox
     Friend WithEvents tWarrantee As TextBox
     Friend WithEvents Label4 As Label
-    Friend WithEvents myPic_Room As emp.ctrlPicture
+    Friend WithEvents myPic_Room As fn.ctrlPicture
     Friend WithEvents Label7 As Label
     Friend WithEvents tContract_Name As TextBox
     Friend WithEvents bMore_Room As Button
@@ -1000,8 +1000,8 @@ Partial Class contract_detail
     Friend WithEvents cbIsdoneContract As CheckBox
     Friend WithEvents Label28 As Label
     Friend WithEvents tWarranteeReturn As TextBox
-    Friend WithEvents myPic_Guest As emp.ctrlPicture
-    Friend WithEvents myPic_Contract As emp.ctrlPicture
+    Friend WithEvents myPic_Guest As fn.ctrlPicture
+    Friend WithEvents myPic_Contract As fn.ctrlPicture
     Friend WithEvents tsbReceiveMoney As ToolStripButton
     Friend WithEvents Label29 As Label
     Friend WithEvents tId As TextBox

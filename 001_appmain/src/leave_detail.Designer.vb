@@ -37,7 +37,7 @@ Partial Class leave_detail
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.Button1 = New System.Windows.Forms.Button()
-        Me.myPic1 = New emp.ctrlPicture()
+        Me.myPic1 = New fn.ctrlPicture()
         Me.cbAutoApprove = New System.Windows.Forms.CheckBox()
         Me.Label15 = New System.Windows.Forms.Label()
         Me.tDayUsed = New System.Windows.Forms.TextBox()
@@ -490,7 +490,7 @@ Partial Class leave_detail
     Friend WithEvents tDayAvai As TextBox
     Friend WithEvents cbAutoApprove As CheckBox
     Friend WithEvents Button1 As Button
-    Friend WithEvents myPic1 As emp.ctrlPicture
+    Friend WithEvents myPic1 As fn.ctrlPicture
     Friend WithEvents bInfo1 As Button
     Friend WithEvents Label16 As Label
 End Class

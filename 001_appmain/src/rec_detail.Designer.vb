@@ -27,7 +27,7 @@ Partial Class rec_detail
         Me.tRemark = New System.Windows.Forms.TextBox()
         Me.Label25 = New System.Windows.Forms.Label()
         Me.tAmtRoom = New System.Windows.Forms.TextBox()
-        Me.CtrlPic_Room = New emp.ctrlPicture()
+        Me.CtrlPic_Room = New fn.ctrlPicture()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
@@ -54,7 +54,7 @@ Partial Class rec_detail
         Me.tWaterUnitPrice = New System.Windows.Forms.TextBox()
         Me.tElectUnitPrice = New System.Windows.Forms.TextBox()
         Me.Label17 = New System.Windows.Forms.Label()
-        Me.CtrlPic_Guest = New emp.ctrlPicture()
+        Me.CtrlPic_Guest = New fn.ctrlPicture()
         Me.Label18 = New System.Windows.Forms.Label()
         Me.tAmtCentral = New System.Windows.Forms.TextBox()
         Me.Label19 = New System.Windows.Forms.Label()
@@ -529,7 +529,7 @@ Partial Class rec_detail
     Friend WithEvents tRemark As TextBox
     Friend WithEvents Label25 As Label
     Friend WithEvents tAmtRoom As TextBox
-    Friend WithEvents CtrlPic_Room As emp.ctrlPicture
+    Friend WithEvents CtrlPic_Room As fn.ctrlPicture
     Friend WithEvents Label5 As Label
     Friend WithEvents Label6 As Label
     Friend WithEvents Label7 As Label
@@ -556,7 +556,7 @@ Partial Class rec_detail
     Friend WithEvents tWaterUnitPrice As TextBox
     Friend WithEvents tElectUnitPrice As TextBox
     Friend WithEvents Label17 As Label
-    Friend WithEvents CtrlPic_Guest As emp.ctrlPicture
+    Friend WithEvents CtrlPic_Guest As fn.ctrlPicture
     Friend WithEvents Label18 As Label
     Friend WithEvents tAmtCentral As TextBox
     Friend WithEvents Label19 As Label

@@ -10,7 +10,7 @@ Public NotInheritable Class Ref_PIM_PayGrade
     Dim colMaxMoney As Integer = 3
 
     Private Sub fmHrEmpMilitaryStatus_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Dim iRight As Integer = fn.GetRight_PIM("Ref_PIM_PayGrade")
+        Dim iRight As Integer = fn.drarobex.GetRight_PIM("Ref_PIM_PayGrade")
         ' Right 0 closes the form and right 1 disables add and remove. Any other value leaves both
         ' buttons enabled.
         If iRight = 0 Then
@@ -25,7 +25,7 @@ Public NotInheritable Class Ref_PIM_PayGrade
     End Sub
 
     Sub refreshList()
-        Dim dt As DataTable = fn.dbSELECT("SELECT ID, Name, MinMoney, MaxMoney FROM PayGrade ORDER BY MinMoney")
+        Dim dt As DataTable = fn.drarobex.dbSELECT("SELECT ID, Name, MinMoney, MaxMoney FROM PayGrade ORDER BY MinMoney")
         ' An empty result clears the grid instead of binding and styling columns.
         If dt.Rows.Count <> 0 Then
             DataGridView1.DataSource = dt
@@ -66,14 +66,14 @@ Public NotInheritable Class Ref_PIM_PayGrade
         If MsgBox("Delete [" & msg & "] หรือไม่ ?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             ' Deletion is refused while any employee row holds this ID in PayGrade. Only the first
             ' such employee is named.
-            Dim dt As DataTable = fn.dbSELECT("SELECT empID, FirstName, LastName FROM HrEmp WHERE PayGrade=" & iID)
+            Dim dt As DataTable = fn.drarobex.dbSELECT("SELECT empID, FirstName, LastName FROM HrEmp WHERE PayGrade=" & iID)
             If dt.Rows.Count <> 0 Then
-                MsgBox("Can't delete ! Employee [" & fn.Decode(dt.Rows(0).Item("empID")) & " : " & fn.Decode(dt.Rows(0).Item("FirstName")) &
-                       " " & fn.Decode(dt.Rows(0).Item("LastName")) & "] refre to it.", MsgBoxStyle.Information)
+                MsgBox("Can't delete ! Employee [" & fn.drarobex.Decode(dt.Rows(0).Item("empID")) & " : " & fn.drarobex.Decode(dt.Rows(0).Item("FirstName")) &
+                       " " & fn.drarobex.Decode(dt.Rows(0).Item("LastName")) & "] refre to it.", MsgBoxStyle.Information)
             Else
-                fn.dbSAVE("DELETE FROM PayGrade WHERE ID=" & iID)
+                fn.drarobex.dbSAVE("DELETE FROM PayGrade WHERE ID=" & iID)
                 MsgBox("Delete completed", MsgBoxStyle.Information)
-                fn.addLog(Me.Name, "", "Delete [" & msg & "]")
+                fn.drarobex.addLog(Me.Name, "", "Delete [" & msg & "]")
                 refreshList()
             End If
         End If
@@ -96,12 +96,12 @@ Public NotInheritable Class Ref_PIM_PayGrade
 
         If MsgBox("Add [" & tPayGrade.Text & "] ?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             ' The new ID is the current maximum plus one.
-            Dim iID As Integer = 1 + fn.GetMaxID("PayGrade")
+            Dim iID As Integer = 1 + fn.drarobex.GetMaxID("PayGrade")
             ' Single quotes in the name are doubled so they stay inside the SQL string literal.
-            fn.dbSAVE("INSERT INTO PayGrade(ID, Name, MinMoney, MaxMoney) VALUES(" & iID & ", '" & tPayGrade.Text.Replace("'", "''") &
+            fn.drarobex.dbSAVE("INSERT INTO PayGrade(ID, Name, MinMoney, MaxMoney) VALUES(" & iID & ", '" & tPayGrade.Text.Replace("'", "''") &
                       "', " & CDbl(tMinMoney.Text) & " , " & CDbl(tMaxMoney.Text) & ")")
             MsgBox("Add complete", MsgBoxStyle.Information)
-            fn.addLog(Me.Name, "", "Add [" & tPayGrade.Text & "]")
+            fn.drarobex.addLog(Me.Name, "", "Add [" & tPayGrade.Text & "]")
 
             refreshList()
             ' Inputs are cleared only after a confirmed add; on Cancel the typed values stay.
@@ -115,7 +115,7 @@ Public NotInheritable Class Ref_PIM_PayGrade
     ''' One handler filters keys for both amount boxes.
     ''' </summary>
     Private Sub tMinMoney_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles tMaxMoney.KeyPress, tMinMoney.KeyPress
-        fn.inputNumericOnly(sender, e)
+        fn.drarobex.inputNumericOnly(sender, e)
     End Sub
 
 End Class

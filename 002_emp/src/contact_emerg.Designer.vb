@@ -26,7 +26,7 @@ Partial Class contact_emerg
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.myPic1 = New emp.ctrlPicture()
+        Me.myPic1 = New fn.ctrlPicture()
         Me.tEmpID = New System.Windows.Forms.TextBox()
         Me.tFirstNameEN = New System.Windows.Forms.TextBox()
         Me.Label21 = New System.Windows.Forms.Label()

@@ -25,7 +25,7 @@ Partial Class edu
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(edu))
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.myPic1 = New emp.ctrlPicture()
+        Me.myPic1 = New fn.ctrlPicture()
         Me.tEmpID = New System.Windows.Forms.TextBox()
         Me.tFirstNameEN = New System.Windows.Forms.TextBox()
         Me.Label21 = New System.Windows.Forms.Label()

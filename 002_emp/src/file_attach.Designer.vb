@@ -23,7 +23,7 @@ Partial Class file_attach
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(file_attach))
-        Me.myPic1 = New emp.ctrlPicture()
+        Me.myPic1 = New fn.ctrlPicture()
         Me.tEmpID = New System.Windows.Forms.TextBox()
         Me.tFirstNameEN = New System.Windows.Forms.TextBox()
         Me.Label21 = New System.Windows.Forms.Label()
@@ -40,7 +40,7 @@ Partial Class file_attach
         Me.Label1 = New System.Windows.Forms.Label()
         Me.tRemark = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.myAttachFile = New emp.ctrlAttachFile()
+        Me.myAttachFile = New fn.ctrlAttachFile()
         Me.Label39 = New System.Windows.Forms.Label()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
@@ -199,7 +199,7 @@ Partial Class file_attach
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents myPic1 As emp.ctrlPicture
+    Friend WithEvents myPic1 As fn.ctrlPicture
     Friend WithEvents tEmpID As System.Windows.Forms.TextBox
     Friend WithEvents tFirstNameEN As System.Windows.Forms.TextBox
     Friend WithEvents Label21 As System.Windows.Forms.Label
@@ -213,7 +213,7 @@ Partial Class file_attach
     Friend WithEvents tLastNameTH As System.Windows.Forms.TextBox
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents myAttachFile As emp.ctrlAttachFile
+    Friend WithEvents myAttachFile As fn.ctrlAttachFile
     Friend WithEvents Label39 As System.Windows.Forms.Label
     Friend WithEvents tRemark As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label

@@ -38,7 +38,7 @@ Partial Class guarantee_detail
         Me.Label66 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label17 = New System.Windows.Forms.Label()
-        Me.myAttachFile = New emp.ctrlAttachFile()
+        Me.myAttachFile = New fn.ctrlAttachFile()
         Me.Label62 = New System.Windows.Forms.Label()
         Me.dtpDate = New System.Windows.Forms.DateTimePicker()
         Me.dtpFrom = New System.Windows.Forms.DateTimePicker()

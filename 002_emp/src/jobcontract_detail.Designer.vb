@@ -54,7 +54,7 @@ Partial Class jobcontract_detail
         Me.bMore_Emp = New System.Windows.Forms.Button()
         Me.tsbSAVE = New System.Windows.Forms.ToolStripButton()
         Me.bMore_Employ = New System.Windows.Forms.Button()
-        Me.myAttachFile = New emp.ctrlAttachFile()
+        Me.myAttachFile = New fn.ctrlAttachFile()
         Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -332,7 +332,7 @@ Partial Class jobcontract_detail
     Friend WithEvents Label63 As System.Windows.Forms.Label
     Friend WithEvents dtpDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label62 As System.Windows.Forms.Label
-    Friend WithEvents myAttachFile As emp.ctrlAttachFile
+    Friend WithEvents myAttachFile As fn.ctrlAttachFile
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents tInLocation As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label

@@ -50,7 +50,7 @@ Partial Class license
         Me.Label101 = New System.Windows.Forms.Label()
         Me.Label100 = New System.Windows.Forms.Label()
         Me.dtpLicenseIssue = New System.Windows.Forms.DateTimePicker()
-        Me.myPic1 = New emp.ctrlPicture()
+        Me.myPic1 = New fn.ctrlPicture()
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
         CType(Me.gridLicense, System.ComponentModel.ISupportInitialize).BeginInit()

@@ -25,7 +25,7 @@ Partial Class personal
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(personal))
         Me.ToolStrip2 = New System.Windows.Forms.ToolStrip()
         Me.tsbSAVE = New System.Windows.Forms.ToolStripButton()
-        Me.myPic1 = New emp.ctrlPicture()
+        Me.myPic1 = New fn.ctrlPicture()
         Me.tEmpID = New System.Windows.Forms.TextBox()
         Me.tMailBiz = New System.Windows.Forms.TextBox()
         Me.tExtensionBiz = New System.Windows.Forms.TextBox()
@@ -45,7 +45,7 @@ Partial Class personal
         Me.Label14 = New System.Windows.Forms.Label()
         Me.Label25 = New System.Windows.Forms.Label()
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.mySign = New emp.ctrlPicture()
+        Me.mySign = New fn.ctrlPicture()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.cbIsCarOwner = New System.Windows.Forms.CheckBox()
         Me.cbIsSmoke = New System.Windows.Forms.CheckBox()
@@ -62,14 +62,14 @@ Partial Class personal
         Me.cbbReligion = New System.Windows.Forms.ComboBox()
         Me.rdFemal = New System.Windows.Forms.RadioButton()
         Me.bMoreNationality = New System.Windows.Forms.Button()
-        Me.myPic4 = New emp.ctrlPicture()
+        Me.myPic4 = New fn.ctrlPicture()
         Me.Label50 = New System.Windows.Forms.Label()
-        Me.myPic5 = New emp.ctrlPicture()
+        Me.myPic5 = New fn.ctrlPicture()
         Me.bMoreRace = New System.Windows.Forms.Button()
         Me.dtpDrivingExpire = New System.Windows.Forms.DateTimePicker()
-        Me.myPic2 = New emp.ctrlPicture()
+        Me.myPic2 = New fn.ctrlPicture()
         Me.bMoreMaritalStatus = New System.Windows.Forms.Button()
-        Me.myPic3 = New emp.ctrlPicture()
+        Me.myPic3 = New fn.ctrlPicture()
         Me.bMoreMilitaryStatus = New System.Windows.Forms.Button()
         Me.Label49 = New System.Windows.Forms.Label()
         Me.cbbMilitaryStatus = New System.Windows.Forms.ComboBox()
@@ -667,7 +667,7 @@ Partial Class personal
     End Sub
     Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
     Friend WithEvents tsbSAVE As System.Windows.Forms.ToolStripButton
-    Friend WithEvents myPic1 As emp.ctrlPicture
+    Friend WithEvents myPic1 As fn.ctrlPicture
     Friend WithEvents tEmpID As System.Windows.Forms.TextBox
     Friend WithEvents tMailBiz As System.Windows.Forms.TextBox
     Friend WithEvents tExtensionBiz As System.Windows.Forms.TextBox
@@ -732,11 +732,11 @@ Partial Class personal
     Friend WithEvents Label36 As System.Windows.Forms.Label
     Friend WithEvents rdMale As System.Windows.Forms.RadioButton
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents myPic4 As emp.ctrlPicture
-    Friend WithEvents myPic5 As emp.ctrlPicture
-    Friend WithEvents myPic2 As emp.ctrlPicture
-    Friend WithEvents myPic3 As emp.ctrlPicture
+    Friend WithEvents myPic4 As fn.ctrlPicture
+    Friend WithEvents myPic5 As fn.ctrlPicture
+    Friend WithEvents myPic2 As fn.ctrlPicture
+    Friend WithEvents myPic3 As fn.ctrlPicture
     Friend WithEvents cbIsCarOwner As System.Windows.Forms.CheckBox
-    Friend WithEvents mySign As emp.ctrlPicture
+    Friend WithEvents mySign As fn.ctrlPicture
     Friend WithEvents Label8 As System.Windows.Forms.Label
 End Class

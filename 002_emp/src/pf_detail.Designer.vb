@@ -47,7 +47,7 @@ Partial Class pf_detail
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.cbDateTo = New System.Windows.Forms.CheckBox()
-        Me.myAttachFile = New emp.ctrlAttachFile()
+        Me.myAttachFile = New fn.ctrlAttachFile()
         Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
         '

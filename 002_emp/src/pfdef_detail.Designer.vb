@@ -40,7 +40,7 @@ Partial Class pfdef_detail
         Me.Label5 = New System.Windows.Forms.Label()
         Me.tDeduct_corp = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.myAttachFile = New emp.ctrlAttachFile()
+        Me.myAttachFile = New fn.ctrlAttachFile()
         Me.ToolStrip2.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -186,7 +186,7 @@ Partial Class pfdef_detail
     Friend WithEvents Label66 As System.Windows.Forms.Label
     Friend WithEvents Label60 As System.Windows.Forms.Label
     Friend WithEvents tNameBrief As System.Windows.Forms.TextBox
-    Friend WithEvents myAttachFile As emp.ctrlAttachFile
+    Friend WithEvents myAttachFile As fn.ctrlAttachFile
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents tCode As System.Windows.Forms.TextBox

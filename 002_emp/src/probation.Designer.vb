@@ -57,7 +57,7 @@ Partial Class probation
         Me.dtpApprove = New System.Windows.Forms.DateTimePicker()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.myAttachFile = New emp.ctrlAttachFile()
+        Me.myAttachFile = New fn.ctrlAttachFile()
         Me.tsbLog = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStrip1.SuspendLayout()
@@ -365,7 +365,7 @@ Partial Class probation
     Friend WithEvents Label63 As System.Windows.Forms.Label
     Friend WithEvents dtpDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label62 As System.Windows.Forms.Label
-    Friend WithEvents myAttachFile As emp.ctrlAttachFile
+    Friend WithEvents myAttachFile As fn.ctrlAttachFile
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents tDays As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label

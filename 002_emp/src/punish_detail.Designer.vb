@@ -76,7 +76,7 @@ Partial Class punish_detail
         Me.tId = New System.Windows.Forms.TextBox()
         Me.Label20 = New System.Windows.Forms.Label()
         Me.tStatus = New System.Windows.Forms.TextBox()
-        Me.myAttachFile = New emp.ctrlAttachFile()
+        Me.myAttachFile = New fn.ctrlAttachFile()
         Me.ToolStrip1.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.pnDePosition.SuspendLayout()
@@ -522,7 +522,7 @@ Partial Class punish_detail
     Friend WithEvents dtpDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpPunish As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label63 As System.Windows.Forms.Label
-    Friend WithEvents myAttachFile As emp.ctrlAttachFile
+    Friend WithEvents myAttachFile As fn.ctrlAttachFile
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents cbPunish_Verbal As System.Windows.Forms.CheckBox
     Friend WithEvents cbPunish_Letter As System.Windows.Forms.CheckBox

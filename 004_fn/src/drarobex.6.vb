@@ -377,7 +377,7 @@ Partial Public Class drarobex
         Dim leadtime As Integer = 0
         While level > 0
 
-            leadtime = leadtime + getLeadtime(id_item, types)
+            leadtime = leadtime + getLeadtime(id_item)
 
             id_item = getParentBomItem(id, id_item, level)
 
