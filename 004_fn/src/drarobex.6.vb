@@ -369,8 +369,7 @@ Partial Public Class drarobex
     ''' <summary>
     ''' Adds the lead time of this item and of each ancestor down to level 1, then steps back that
     ''' many weeks from yr/wk. The finished good's own lead time is not included. Example: lead 1
-    ''' plus parent lead 2 moves the due week 3 weeks earlier. The same types value is passed for
-    ''' every ancestor.
+    ''' plus parent lead 2 moves the due week 3 weeks earlier.
     ''' </summary>
     Public Shared Function calLeadtimeBom(id As String, id_item As String, level As Integer, types As String, yr As Integer, wk As Integer) As String
         Dim yr_wk As String = ""
