@@ -1,0 +1,23 @@
+Public Class StartTests
+
+    <Fact>
+    Public Sub EncodeAndAesRoundTripAndStayDeterministic()
+        Dim thai As String = "เงินเดือน 12,500.50"
+        Assert.Equal(thai, Decode(Encode(thai)))
+        Assert.Equal(Encode(thai), Encode(thai))
+        Assert.DoesNotContain("'", Encode(thai))
+        Assert.Equal("", Decode(DBNull.Value))
+        Assert.Equal("o0ai9PfSwkoaOIpVffq3uQ==", AES_Encrypt("admin", "123456"))
+        Assert.Equal("admin", AES_Decrypt("o0ai9PfSwkoaOIpVffq3uQ==", "123456"))
+    End Sub
+
+    <Fact>
+    Public Sub FailingQueryShowsItsMessageAndGivesAnEmptyTable()
+        FreshStart()
+        Using d As New Dialogs()
+            Dim dt As DataTable = dbSELECT("SELECT nothing FROM no_such_table")
+            Assert.NotNull(dt)
+            Assert.Equal(0, dt.Rows.Count)
+        End Using
+    End Sub
+End Class

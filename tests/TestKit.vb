@@ -1,0 +1,84 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>What the tests share: a fresh start of the program and answers to its dialogs.</summary>
+Public Module TestKit
+
+    ''' <summary>The program's own start-up routine on a new database file beside the test assembly.</summary>
+    Public Sub FreshStart()
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        File.Delete(Path.Combine("DB", "data.db"))
+        drarobex.startUp()
+        drarobex.userName = ""
+        drarobex.userNameFULL = ""
+    End Sub
+
+    ''' <summary>The text of a message box form, or "" for another form.</summary>
+    Public Function MessageText(f As Form) As String
+        Dim fld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If fld Is Nothing Then Return ""
+        Return CStr(fld.GetValue(f))
+    End Function
+
+    ''' <summary>Types a path into an open or save file dialog and presses its Open/Save button.</summary>
+    Public Sub FillFileDialog(f As Form, fileName As String)
+        Dim all As List(Of Control) = Descendants(f)
+        Dim box As ComboBox = all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        box.Text = fileName
+        all.OfType(Of Button)().First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
+    End Sub
+
+    Public Function Descendants(c As Control) As List(Of Control)
+        Dim list As New List(Of Control)
+        For Each child As Control In c.Controls
+            list.Add(child)
+            list.AddRange(Descendants(child))
+        Next
+        Return list
+    End Function
+End Module
+
+''' <summary>
+''' Answers the modal windows that open while it lives, in the order they open: a DialogResult
+''' closes the window with that result, an Action(Of Form) works the window itself. A message box
+''' with no answer left is closed with OK; another window with no answer left is cancelled.
+''' The texts of the message boxes are kept in Messages.
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly replies As New Queue(Of Object)
+    Private ReadOnly seen As New HashSet(Of Form)
+    Private WithEvents tmr As New Timer With {.Interval = 100}
+
+    Public Sub New(ParamArray answers() As Object)
+        For Each a As Object In answers
+            replies.Enqueue(a)
+        Next
+        tmr.Start()
+    End Sub
+
+    Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Not f.Visible OrElse seen.Contains(f) Then Continue For
+            seen.Add(f)
+            Dim isMessage As Boolean = f.GetType().Name = "MessageBoxForm"
+            If isMessage Then Messages.Add(MessageText(f))
+            Dim reply As Object = If(replies.Count > 0, replies.Dequeue(), Nothing)
+            If TypeOf reply Is Action(Of Form) Then
+                CType(reply, Action(Of Form))(f)
+            ElseIf reply IsNot Nothing Then
+                f.DialogResult = CType(reply, DialogResult)
+            Else
+                f.DialogResult = If(isMessage, DialogResult.OK, DialogResult.Cancel)
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmr.Stop()
+        tmr.Dispose()
+    End Sub
+End Class
