@@ -3,7 +3,7 @@ Imports System.Globalization
 Imports System.Data.SQLite
 Imports fn
 Public NotInheritable Class dbconfig
-    Dim EncryptKey As String = "ENCRYPTION_KEY_PLACEHOLDER"
+    Dim EncryptKey As String = "123456"
 
     Private Sub fm_SettingEditUsername_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage <> "en" Then
