@@ -169,6 +169,7 @@ Public Class probation
         If myfrm.ShowDialog = Windows.Forms.DialogResult.OK Then
             tEmp.Tag = myfrm.selectEmpIdRecord
             tEmp.Text = myfrm.selectEmpName
+            targetIdCorp = myfrm.selectEmpID
 
             tPosition.Text = hrPosition(targetIdCorp)
             tDept.Text = hrDept(targetIdCorp)

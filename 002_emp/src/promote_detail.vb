@@ -120,6 +120,7 @@ Public Class promote_detail
         If dlg.ShowDialog = DialogResult.OK Then
             tName.Tag = dlg.selectEmpIdRecord
             tName.Text = dlg.selectEmpName
+            targetIdEmp = dlg.selectEmpIdRecord
             getOldStatus()
         End If
     End Sub

@@ -330,6 +330,7 @@ Public Class punish_detail
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             tName.Tag = frm.selectEmpIdRecord
             tName.Text = frm.selectEmpName
+            targetIdEmp = frm.selectEmpIdRecord
 
             tStayHomeDay_Amt.Text = Format(drarobex.hrIncome(frm.selectEmpIdRecord), drarobex.myNumericFormat_00)
 
