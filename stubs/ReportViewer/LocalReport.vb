@@ -72,9 +72,9 @@ Public Class LocalReport
         Return mDefinition
     End Function
 
-    ''' <summary>The Name attributes of the definition's elements of one kind (ReportParameter, DataSet, Field).</summary>
-    Friend Function DeclaredNames(kind As String, Optional within As XElement = Nothing) As List(Of String)
-        Return If(within, Definition()).Descendants().Where(Function(e) e.Name.LocalName = kind).Select(Function(e) CStr(e.Attribute("Name"))).ToList()
+    ''' <summary>The Name attributes of the definition's elements of one kind (ReportParameter, DataSet).</summary>
+    Friend Function DeclaredNames(kind As String) As List(Of String)
+        Return Definition().Descendants().Where(Function(e) e.Name.LocalName = kind).Select(Function(e) CStr(e.Attribute("Name"))).ToList()
     End Function
 End Class
 

@@ -41,8 +41,8 @@ Public Class ReportViewer
     End Sub
 
     ''' <summary>
-    ''' Shows the report. Refused, as the renderer refuses it: a data source the report does not
-    ''' declare, a declared data set without a data source, a declared parameter without a value.
+    ''' Shows the report. Refused: a data source the report does not declare, a declared data set
+    ''' without a data source, a declared parameter without a value.
     ''' </summary>
     Public Sub RefreshReport()
         Dim report = LocalReport.Definition()
