@@ -7,7 +7,7 @@ Imports System.IO
 Public Class LocalReport
     Private mReportPath As String = ""
     Private mDefinition As XElement
-    ''' <summary>The parameters accepted so far, in the order they were first set.</summary>
+    ''' <summary>The parameters accepted so far; a name set again moves to the end with its new value.</summary>
     Friend ReadOnly Parameters As New List(Of ReportParameter)
 
     ''' <summary>Kept only: the stand-in reads its definitions from ReportPath.</summary>
