@@ -21,19 +21,19 @@ CREATE TABLE Language (
     Width INTEGER
 );
 CREATE TABLE Login (
-    Username VARCHAR(100) PRIMARY KEY,
+    Username VARCHAR(255) PRIMARY KEY,
     Password TEXT,
     Owner TEXT,
     EmpID TEXT,
     AllowMaxLevel INTEGER
 );
 CREATE TABLE RightAPP (
-    Username VARCHAR(100) PRIMARY KEY,
+    Username VARCHAR(255) PRIMARY KEY,
     ref_branch INTEGER DEFAULT 0,
     user INTEGER DEFAULT 0
 );
 CREATE TABLE RightPIM (
-    Username VARCHAR(100) PRIMARY KEY,
+    Username VARCHAR(255) PRIMARY KEY,
     Info_Education INTEGER DEFAULT 0,
     Info_EmergencyContact INTEGER DEFAULT 0,
     Info_FileAttach INTEGER DEFAULT 0,
@@ -52,7 +52,7 @@ CREATE TABLE RightPIM (
     Ref_PIM_Relation INTEGER DEFAULT 0
 );
 CREATE TABLE RightRef (
-    Username VARCHAR(100) PRIMARY KEY,
+    Username VARCHAR(255) PRIMARY KEY,
     fmShowSystemLOG INTEGER DEFAULT 0,
     ref_dept INTEGER DEFAULT 0,
     ref_part INTEGER DEFAULT 0,
@@ -60,7 +60,7 @@ CREATE TABLE RightRef (
     sys_license INTEGER DEFAULT 0
 );
 CREATE TABLE HistLog (
-    ID VARCHAR(100),
+    ID VARCHAR(255),
     LogDate DATETIME,
     Module TEXT,
     TargetID TEXT,
@@ -69,7 +69,7 @@ CREATE TABLE HistLog (
     ActionByMachine TEXT
 );
 CREATE TABLE HistLogSetting (
-    ID VARCHAR(100),
+    ID VARCHAR(255),
     LogDate DATETIME,
     Module TEXT,
     TargetID TEXT,
@@ -88,10 +88,10 @@ CREATE TABLE Company (
     VAT DOUBLE,
     HoldingTax DOUBLE,
     mainCurrency TEXT,
-    mainBranch VARCHAR(100)
+    mainBranch VARCHAR(255)
 );
 CREATE TABLE CompanyBranch (
-    branchID VARCHAR(100) PRIMARY KEY,
+    branchID VARCHAR(255) PRIMARY KEY,
     branchName TEXT,
     Address TEXT,
     AddressENG TEXT,
@@ -111,16 +111,16 @@ CREATE TABLE Currency (
     `Desc` TEXT
 );
 CREATE TABLE EmploymentStatus (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     name TEXT
 );
 CREATE TABLE HrDept (
-    deptID VARCHAR(100) PRIMARY KEY,
+    deptID VARCHAR(255) PRIMARY KEY,
     deptName TEXT,
     deptRemark TEXT
 );
 CREATE TABLE HrSection (
-    deptID VARCHAR(100),
+    deptID VARCHAR(255),
     sectionName TEXT
 );
 CREATE TABLE Income (
@@ -171,11 +171,11 @@ CREATE TABLE ReportMethod (
     Name TEXT
 );
 CREATE TABLE ref_acc_type (
-    ID VARCHAR(100) PRIMARY KEY,
+    ID VARCHAR(255) PRIMARY KEY,
     Name TEXT
 );
 CREATE TABLE Ref_Customer (
-    custID VARCHAR(100) PRIMARY KEY,
+    custID VARCHAR(255) PRIMARY KEY,
     custName TEXT,
     taxID TEXT,
     Addr TEXT,
@@ -201,14 +201,14 @@ CREATE TABLE Ref_Customer (
     Remark TEXT
 );
 CREATE TABLE Ref_Employee (
-    ID VARCHAR(100) PRIMARY KEY,
+    ID VARCHAR(255) PRIMARY KEY,
     Name TEXT,
     position TEXT,
     Phone TEXT,
     Mail TEXT
 );
 CREATE TABLE Ref_Product (
-    PartID VARCHAR(100) PRIMARY KEY,
+    PartID VARCHAR(255) PRIMARY KEY,
     ProdID TEXT,
     PartName TEXT,
     Category INTEGER,
@@ -239,42 +239,42 @@ CREATE TABLE MntRefCategory (
     Name TEXT
 );
 CREATE TABLE MntRefUnit (
-    ID VARCHAR(100) PRIMARY KEY,
+    ID VARCHAR(255) PRIMARY KEY,
     Name TEXT
 );
 CREATE TABLE MntRefVendor (
-    ID VARCHAR(100) PRIMARY KEY,
+    ID VARCHAR(255) PRIMARY KEY,
     Name TEXT
 );
 CREATE TABLE MntAssetPartAlter (
     ID INTEGER PRIMARY KEY,
-    MainPartID VARCHAR(100),
+    MainPartID VARCHAR(255),
     mainPartName TEXT,
     Name TEXT,
-    vendorID VARCHAR(100),
+    vendorID VARCHAR(255),
     VendorName TEXT,
     Price DOUBLE,
     Remark TEXT
 );
 CREATE TABLE MntBomAsset (
-    ID VARCHAR(100)
+    ID VARCHAR(255)
 );
 CREATE TABLE MntSpareStock (
-    ID VARCHAR(100)
+    ID VARCHAR(255)
 );
 CREATE TABLE MntStock (
-    partID VARCHAR(100)
+    partID VARCHAR(255)
 );
 CREATE TABLE MntWO (
-    JobID VARCHAR(100) PRIMARY KEY,
+    JobID VARCHAR(255) PRIMARY KEY,
     WoStatus INTEGER,
-    WrkID VARCHAR(100),
-    PlantID VARCHAR(100)
+    WrkID VARCHAR(255),
+    PlantID VARCHAR(255)
 );
 
 -- ---------------------------------------------------------------- employees
 CREATE TABLE HrEmp (
-    ID VARCHAR(100) PRIMARY KEY,
+    ID VARCHAR(255) PRIMARY KEY,
     EmpID TEXT,
     isActive INTEGER,
     NamePrefix INTEGER,
@@ -311,15 +311,15 @@ CREATE TABLE HrEmp (
     ContactAdress TEXT,
     ContactProvince TEXT,
     ContactZipCode TEXT,
-    branch VARCHAR(100),
-    department VARCHAR(100),
+    branch VARCHAR(255),
+    department VARCHAR(255),
     departmentName TEXT,
-    section VARCHAR(100),
+    section VARCHAR(255),
     sectionName TEXT,
     Position INTEGER,
     positionName TEXT,
-    employmentStatus VARCHAR(100),
-    WorkShift VARCHAR(100),
+    employmentStatus VARCHAR(255),
+    WorkShift VARCHAR(255),
     PayGrade INTEGER,
     Currency INTEGER,
     PayMethod TEXT,
@@ -356,26 +356,26 @@ CREATE TABLE HrEmpCard (
     sizeBarcode INTEGER
 );
 CREATE TABLE IncomePerEmp (
-    EmpID VARCHAR(100),
+    EmpID VARCHAR(255),
     IncomeID INTEGER,
     Amount TEXT
 );
 CREATE TABLE ChairManPerEmp (
-    EmpID VARCHAR(100),
-    ChairmanID VARCHAR(100),
+    EmpID VARCHAR(255),
+    ChairmanID VARCHAR(255),
     ReportMethodID INTEGER
 );
 CREATE TABLE SubordinatePerEmp (
-    EmpID VARCHAR(100),
-    SubordinateID VARCHAR(100),
+    EmpID VARCHAR(255),
+    SubordinateID VARCHAR(255),
     ReportMethodID INTEGER
 );
 CREATE TABLE DependencyPerEmp (
-    EmpID VARCHAR(100),
+    EmpID VARCHAR(255),
     RelationID INTEGER
 );
 CREATE TABLE EmergencyContactPerEmp (
-    EmpID VARCHAR(100),
+    EmpID VARCHAR(255),
     EContactName TEXT,
     RelationID INTEGER,
     Phone TEXT,
@@ -383,7 +383,7 @@ CREATE TABLE EmergencyContactPerEmp (
     LastUpdate DATETIME
 );
 CREATE TABLE EduPerEmp (
-    EmpID VARCHAR(100),
+    EmpID VARCHAR(255),
     Level TEXT,
     Institute TEXT,
     PrimaryCourse TEXT,
@@ -392,14 +392,14 @@ CREATE TABLE EduPerEmp (
     EndDate DATETIME
 );
 CREATE TABLE LicensePerEmp (
-    EmpID VARCHAR(100),
+    EmpID VARCHAR(255),
     ID TEXT,
     Name TEXT,
     IssueDate DATETIME,
     ExpireDate DATETIME
 );
 CREATE TABLE WorkExpPerEmp (
-    EmpID VARCHAR(100),
+    EmpID VARCHAR(255),
     Company TEXT,
     Position TEXT,
     StartDate DATETIME,
@@ -407,17 +407,17 @@ CREATE TABLE WorkExpPerEmp (
     Salary TEXT
 );
 CREATE TABLE c_contract (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     ondate DATETIME,
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
-    id_dept VARCHAR(100),
+    id_dept VARCHAR(255),
     name_dept TEXT,
-    id_section VARCHAR(100),
+    id_section VARCHAR(255),
     name_section TEXT,
-    id_position VARCHAR(100),
+    id_position VARCHAR(255),
     name_position TEXT,
-    id_employ VARCHAR(100),
+    id_employ VARCHAR(255),
     name_employ TEXT,
     income DOUBLE,
     datefrom DATETIME,
@@ -426,9 +426,9 @@ CREATE TABLE c_contract (
     remark TEXT
 );
 CREATE TABLE c_guarantee (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     ondate DATETIME,
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
     person1 TEXT,
     person2 TEXT,
@@ -439,8 +439,8 @@ CREATE TABLE c_guarantee (
     remark TEXT
 );
 CREATE TABLE c_health (
-    id VARCHAR(100) PRIMARY KEY,
-    id_emp VARCHAR(100),
+    id VARCHAR(255) PRIMARY KEY,
+    id_emp VARCHAR(255),
     name TEXT,
     subject TEXT,
     location TEXT,
@@ -449,7 +449,7 @@ CREATE TABLE c_health (
     remark TEXT
 );
 CREATE TABLE c_probation (
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     ondate DATETIME,
     name_emp TEXT,
     dept TEXT,
@@ -460,35 +460,35 @@ CREATE TABLE c_probation (
     remark TEXT,
     is_approve INTEGER,
     dateapprove DATETIME,
-    id_approver VARCHAR(100),
+    id_approver VARCHAR(255),
     name_approver TEXT,
     approve_detail TEXT
 );
 CREATE TABLE c_promote (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     ondate DATETIME,
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
     date_propose DATETIME,
     date_effect DATETIME,
     dept_old TEXT,
     dept_new TEXT,
-    deptid_new VARCHAR(100),
+    deptid_new VARCHAR(255),
     section_old TEXT,
     section_new TEXT,
-    sectionid_new VARCHAR(100),
+    sectionid_new VARCHAR(255),
     position_old TEXT,
     position_new TEXT,
-    positionid_new VARCHAR(100),
+    positionid_new VARCHAR(255),
     income_old DOUBLE,
     income_new DOUBLE,
     reason TEXT,
     remark TEXT
 );
 CREATE TABLE c_punish (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     ondate DATETIME,
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
     subject TEXT,
     punish_date DATETIME,
@@ -507,23 +507,23 @@ CREATE TABLE c_punish (
     p_stayhome_ismoney INTEGER,
     p_stayhome_ismoneyamt DOUBLE,
     p_deposition INTEGER,
-    p_deposition_oldpositionid VARCHAR(100),
+    p_deposition_oldpositionid VARCHAR(255),
     p_deposition_oldpositionname TEXT,
     p_deposition_oldincome DOUBLE,
-    p_deposition_newpositionid VARCHAR(100),
+    p_deposition_newpositionid VARCHAR(255),
     p_deposition_newpositionname TEXT,
     p_deposition_newincome DOUBLE
 );
 CREATE TABLE c_reward (
-    id VARCHAR(100) PRIMARY KEY,
-    id_emp VARCHAR(100),
+    id VARCHAR(255) PRIMARY KEY,
+    id_emp VARCHAR(255),
     name_emp TEXT,
     reward_date DATETIME,
     types TEXT,
     subject TEXT
 );
 CREATE TABLE c_pfdef (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     code TEXT,
     name TEXT,
     name_brief TEXT,
@@ -533,10 +533,10 @@ CREATE TABLE c_pfdef (
     remark TEXT
 );
 CREATE TABLE c_pf (
-    id VARCHAR(100) PRIMARY KEY,
-    id_emp VARCHAR(100),
+    id VARCHAR(255) PRIMARY KEY,
+    id_emp VARCHAR(255),
     name TEXT,
-    id_pf VARCHAR(100),
+    id_pf VARCHAR(255),
     name_pf TEXT,
     datefrom DATETIME,
     dateto DATETIME,
@@ -547,7 +547,7 @@ CREATE TABLE c_pf (
     remark TEXT
 );
 CREATE TABLE c_loandef (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     name TEXT,
     datefrom DATETIME,
     dateto DATETIME,
@@ -556,10 +556,10 @@ CREATE TABLE c_loandef (
     remark TEXT
 );
 CREATE TABLE c_loan (
-    id VARCHAR(100) PRIMARY KEY,
-    id_loan VARCHAR(100),
+    id VARCHAR(255) PRIMARY KEY,
+    id_loan VARCHAR(255),
     name_loan TEXT,
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
     amt_loan DOUBLE,
     amt_deduct DOUBLE,
@@ -570,18 +570,18 @@ CREATE TABLE c_loan (
     isAutoDeduct INTEGER
 );
 CREATE TABLE c_loan_detail (
-    id VARCHAR(100),
+    id VARCHAR(255),
     ondate DATETIME,
     action TEXT,
     action_by TEXT,
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
-    id_loan VARCHAR(100),
+    id_loan VARCHAR(255),
     name_loan TEXT,
     amt DOUBLE
 );
 CREATE TABLE c_taxdiscount (
-    id_emp VARCHAR(100) PRIMARY KEY,
+    id_emp VARCHAR(255) PRIMARY KEY,
     amt DOUBLE,
     cb2 INTEGER,
     cb3 INTEGER,
@@ -608,23 +608,23 @@ CREATE TABLE c_taxdiscount (
 
 -- ---------------------------------------------------------------- leave, shifts, holidays, time attendance
 CREATE TABLE c_leavetype (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     name TEXT,
     days INTEGER,
     is_money INTEGER,
     remark TEXT
 );
 CREATE TABLE c_leave_emp (
-    id_emp VARCHAR(100),
-    id_lv VARCHAR(100),
+    id_emp VARCHAR(255),
+    id_lv VARCHAR(255),
     hrs DOUBLE
 );
 CREATE TABLE c_leave (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     yr INTEGER,
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
-    id_leavetype VARCHAR(100),
+    id_leavetype VARCHAR(255),
     timeFrom DATETIME,
     timeTo DATETIME,
     usedHrs DOUBLE,
@@ -638,15 +638,15 @@ CREATE TABLE c_leave (
     appr_remark TEXT
 );
 CREATE TABLE c_shift (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     name TEXT,
     isDaily INTEGER,
     hrs_day DOUBLE,
     remark TEXT
 );
 CREATE TABLE c_shift_detail (
-    id_item VARCHAR(100) PRIMARY KEY,
-    id VARCHAR(100),
+    id_item VARCHAR(255),
+    id VARCHAR(255),
     types TEXT,
     timeFrom DATETIME,
     timeTo DATETIME
@@ -658,26 +658,26 @@ CREATE TABLE c_holiday (
     remark TEXT
 );
 CREATE TABLE c_device (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     name TEXT,
     ip TEXT
 );
 CREATE TABLE c_device_emp (
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name TEXT,
     rg INTEGER
 );
 CREATE TABLE c_device_punch (
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     punch DATETIME
 );
 CREATE TABLE c_punch_double (
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
     punch DATETIME
 );
 CREATE TABLE c_punch_manual (
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     name_emp TEXT,
     punch DATETIME,
     ondate DATETIME,
@@ -685,8 +685,8 @@ CREATE TABLE c_punch_manual (
     remark TEXT
 );
 CREATE TABLE c_ta (
-    id_period VARCHAR(100),
-    id_emp VARCHAR(100),
+    id_period VARCHAR(255),
+    id_emp VARCHAR(255),
     name_emp TEXT,
     plant TEXT,
     dept TEXT,
@@ -713,31 +713,31 @@ CREATE TABLE c_ta (
     PRIMARY KEY (id_period, id_emp)
 );
 CREATE TABLE c_ta_absent (
-    id_period VARCHAR(100),
-    id_emp VARCHAR(100),
+    id_period VARCHAR(255),
+    id_emp VARCHAR(255),
     ondate DATETIME,
     name TEXT,
     remark TEXT
 );
 CREATE TABLE c_ta_detail (
-    id_period VARCHAR(100),
-    id_emp VARCHAR(100),
+    id_period VARCHAR(255),
+    id_emp VARCHAR(255),
     wk INTEGER
 );
 
 -- ---------------------------------------------------------------- payroll
 CREATE TABLE c_payroll_period (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     name TEXT,
     dayFrom DATETIME,
     dayTo DATETIME,
     status TEXT
 );
 CREATE TABLE c_payroll (
-    id VARCHAR(100) PRIMARY KEY,
-    id_period VARCHAR(100),
+    id VARCHAR(255) PRIMARY KEY,
+    id_period VARCHAR(255),
     yr INTEGER,
-    id_emp VARCHAR(100),
+    id_emp VARCHAR(255),
     id_empcorp TEXT,
     prefix TEXT,
     name_emp TEXT,
@@ -765,28 +765,28 @@ CREATE TABLE c_payroll (
     status TEXT
 );
 CREATE TABLE c_payroll_income (
-    id VARCHAR(100),
-    id_period VARCHAR(100),
+    id VARCHAR(255),
+    id_period VARCHAR(255),
     name TEXT,
     amt TEXT
 );
 CREATE TABLE c_payroll_deduct (
-    id VARCHAR(100),
-    id_period VARCHAR(100),
+    id VARCHAR(255),
+    id_period VARCHAR(255),
     name TEXT,
     amt TEXT
 );
 CREATE TABLE c_sch (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     ondate DATETIME,
     name TEXT,
     detail TEXT,
-    id_linkto VARCHAR(100)
+    id_linkto VARCHAR(255)
 );
 
 -- ---------------------------------------------------------------- dormitory rooms, contracts, bills
 CREATE TABLE c_room (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     name TEXT,
     amt DOUBLE,
     cnt DOUBLE,
@@ -805,7 +805,7 @@ CREATE TABLE c_room (
     remark TEXT
 );
 CREATE TABLE c_room_asset (
-    id VARCHAR(100)
+    id VARCHAR(255)
 );
 CREATE TABLE c_room_unitprice (
     elect DOUBLE,
@@ -814,15 +814,15 @@ CREATE TABLE c_room_unitprice (
     other DOUBLE
 );
 CREATE TABLE c_room_contract (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     ondate DATETIME,
-    id_room VARCHAR(100),
+    id_room VARCHAR(255),
     pay_every INTEGER,
     price DOUBLE,
     warrantee DOUBLE,
     warrantee_return DOUBLE,
     deposit DOUBLE,
-    id_receipt VARCHAR(100),
+    id_receipt VARCHAR(255),
     receivemoney_by TEXT,
     contract_name TEXT,
     contract_ssn TEXT,
@@ -846,24 +846,24 @@ CREATE TABLE c_room_contract (
     remark TEXT
 );
 CREATE TABLE c_room_partner (
-    id VARCHAR(100) PRIMARY KEY,
-    id_contract VARCHAR(100),
+    id VARCHAR(255) PRIMARY KEY,
+    id_contract VARCHAR(255),
     name TEXT,
     phone TEXT,
     relation TEXT
 );
 CREATE TABLE c_room_period (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     name TEXT,
     dayFrom DATETIME,
     dayTo DATETIME,
     status TEXT
 );
 CREATE TABLE c_room_pay (
-    id VARCHAR(100) PRIMARY KEY,
-    id_period VARCHAR(100),
-    id_contract VARCHAR(100),
-    id_room VARCHAR(100),
+    id VARCHAR(255) PRIMARY KEY,
+    id_period VARCHAR(255),
+    id_contract VARCHAR(255),
+    id_room VARCHAR(255),
     guest_name TEXT,
     pay_every TEXT,
     datefrom DATETIME,
@@ -882,32 +882,32 @@ CREATE TABLE c_room_pay (
     meterwater_to DOUBLE,
     meterwater_unitprice DOUBLE,
     vat DOUBLE,
-    invoice_id VARCHAR(100),
+    invoice_id VARCHAR(255),
     invoice_date DATETIME,
-    receipt_id VARCHAR(100),
+    receipt_id VARCHAR(255),
     receipt_date DATETIME,
     remark TEXT
 );
 
 -- ---------------------------------------------------------------- sales, accounts, production
 CREATE TABLE c_acc (
-    id VARCHAR(100) PRIMARY KEY,
-    types VARCHAR(100),
+    id VARCHAR(255) PRIMARY KEY,
+    types VARCHAR(255),
     name TEXT
 );
 CREATE TABLE c_receivable (
-    id VARCHAR(100) PRIMARY KEY,
-    id_acc VARCHAR(100)
+    id VARCHAR(255) PRIMARY KEY,
+    id_acc VARCHAR(255)
 );
 CREATE TABLE invoice (
-    orderID VARCHAR(100),
-    custID VARCHAR(100)
+    orderID VARCHAR(255),
+    custID VARCHAR(255)
 );
 CREATE TABLE c_qt (
-    id VARCHAR(100),
+    id VARCHAR(255),
     rev INTEGER,
     doc_date DATETIME,
-    id_cust VARCHAR(100),
+    id_cust VARCHAR(255),
     netamt DOUBLE,
     by_emp TEXT,
     status TEXT,
@@ -915,70 +915,70 @@ CREATE TABLE c_qt (
     PRIMARY KEY (id, rev)
 );
 CREATE TABLE c_iv (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     doc_date DATETIME,
     due_date DATETIME,
-    id_cust VARCHAR(100),
+    id_cust VARCHAR(255),
     amt DOUBLE,
     vat DOUBLE,
     wht DOUBLE,
     netamt DOUBLE,
     deposit DOUBLE,
-    id_bill VARCHAR(100),
-    id_receipt VARCHAR(100),
+    id_bill VARCHAR(255),
+    id_receipt VARCHAR(255),
     by_emp TEXT,
     status TEXT,
     remark TEXT
 );
 CREATE TABLE c_bl (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     doc_date DATETIME,
     due_date DATETIME,
-    id_cust VARCHAR(100),
+    id_cust VARCHAR(255),
     amt DOUBLE,
     vat DOUBLE,
     wht DOUBLE,
     netamt DOUBLE,
     deposit DOUBLE,
-    id_receipt VARCHAR(100),
+    id_receipt VARCHAR(255),
     status TEXT
 );
 CREATE TABLE c_cn (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     doc_date DATETIME,
     due_date DATETIME,
-    id_cust VARCHAR(100),
+    id_cust VARCHAR(255),
     amt DOUBLE,
     vat DOUBLE,
     netamt DOUBLE,
     status TEXT
 );
 CREATE TABLE c_dn (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     doc_date DATETIME,
     due_date DATETIME,
-    id_cust VARCHAR(100),
+    id_cust VARCHAR(255),
     amt DOUBLE,
     vat DOUBLE,
     netamt DOUBLE,
     status TEXT
 );
 CREATE TABLE c_prod (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     leadtime INTEGER,
     lotsize DOUBLE,
     safestock DOUBLE
 );
 CREATE TABLE c_bom (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     leadtime INTEGER,
     lotsize DOUBLE,
     safestock DOUBLE
 );
 CREATE TABLE c_bom_detail (
-    id VARCHAR(100),
-    item_id VARCHAR(100),
-    item_id_parent VARCHAR(100),
+    id VARCHAR(255),
+    item_id VARCHAR(255),
+    item_id_parent VARCHAR(255),
     item_id_user TEXT,
     item_name TEXT,
     item_type TEXT,
@@ -986,8 +986,8 @@ CREATE TABLE c_bom_detail (
     level INTEGER
 );
 CREATE TABLE c_demand (
-    id VARCHAR(100),
-    id_item VARCHAR(100),
+    id VARCHAR(255),
+    id_item VARCHAR(255),
     id_item_user TEXT,
     name_item TEXT,
     qty DOUBLE,
@@ -996,34 +996,34 @@ CREATE TABLE c_demand (
     yr INTEGER
 );
 CREATE TABLE c_inv (
-    id VARCHAR(100) PRIMARY KEY,
+    id VARCHAR(255) PRIMARY KEY,
     qty DOUBLE
 );
 
 -- ---------------------------------------------------------------- pictures (one file per ID) and attachments (several files per ID)
-CREATE TABLE imagecompany (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE imageEmp (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE imageEmpSign (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE imageMntCustomer (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE c_img_prod (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE imageContract (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE imageGuest (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE imageRoom (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE imageClock (ID VARCHAR(100) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachEmp (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachContract (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachGuarantee (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachPF (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachPfDef (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachProbation (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachPromote (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachPunish (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachCust (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachMntPart (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachTaxDiscount (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachRoom (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachLeave (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
-CREATE TABLE attachShift (ID VARCHAR(100), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE imagecompany (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE imageEmp (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE imageEmpSign (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE imageMntCustomer (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE c_img_prod (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE imageContract (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE imageGuest (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE imageRoom (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE imageClock (ID VARCHAR(255) PRIMARY KEY, Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachEmp (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachContract (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachGuarantee (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachPF (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachPfDef (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachProbation (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachPromote (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachPunish (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachCust (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachMntPart (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachTaxDiscount (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachRoom (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachLeave (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
+CREATE TABLE attachShift (ID VARCHAR(255), Name VARCHAR(255), fData LONGBLOB);
 
 -- ---------------------------------------------------------------- views
 CREATE VIEW vCompany AS
