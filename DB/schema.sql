@@ -59,6 +59,11 @@ CREATE TABLE RightRef (
     sys_company INTEGER DEFAULT 0,
     sys_license INTEGER DEFAULT 0
 );
+-- the document number series of drarobex.getRunNumber (HR, CT, RC, IV, SCH, account types ...)
+CREATE TABLE RunNumber (
+    id VARCHAR(50) PRIMARY KEY,
+    num INTEGER
+);
 CREATE TABLE HistLog (
     ID VARCHAR(255),
     LogDate DATETIME,
