@@ -26,6 +26,13 @@ Partial Class main
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.menuApp = New System.Windows.Forms.ToolStripMenuItem()
         Me.m_dorm = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_payroll = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_leave = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_leavetype = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_holiday = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_shift = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_punch = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_device = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem_Setting = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuRef = New System.Windows.Forms.ToolStripMenuItem()
         Me.M_Ref_Branch = New System.Windows.Forms.ToolStripMenuItem()
@@ -69,7 +76,7 @@ Partial Class main
         '
         'menuApp
         '
-        Me.menuApp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_dorm})
+        Me.menuApp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_dorm, Me.m_payroll, Me.m_leave, Me.m_leavetype, Me.m_holiday, Me.m_shift, Me.m_punch, Me.m_device})
         resources.ApplyResources(Me.menuApp, "menuApp")
         Me.menuApp.Name = "menuApp"
         '
@@ -77,6 +84,41 @@ Partial Class main
         '
         resources.ApplyResources(Me.m_dorm, "m_dorm")
         Me.m_dorm.Name = "m_dorm"
+        '
+        'm_payroll
+        '
+        resources.ApplyResources(Me.m_payroll, "m_payroll")
+        Me.m_payroll.Name = "m_payroll"
+        '
+        'm_leave
+        '
+        resources.ApplyResources(Me.m_leave, "m_leave")
+        Me.m_leave.Name = "m_leave"
+        '
+        'm_leavetype
+        '
+        resources.ApplyResources(Me.m_leavetype, "m_leavetype")
+        Me.m_leavetype.Name = "m_leavetype"
+        '
+        'm_holiday
+        '
+        resources.ApplyResources(Me.m_holiday, "m_holiday")
+        Me.m_holiday.Name = "m_holiday"
+        '
+        'm_shift
+        '
+        resources.ApplyResources(Me.m_shift, "m_shift")
+        Me.m_shift.Name = "m_shift"
+        '
+        'm_punch
+        '
+        resources.ApplyResources(Me.m_punch, "m_punch")
+        Me.m_punch.Name = "m_punch"
+        '
+        'm_device
+        '
+        resources.ApplyResources(Me.m_device, "m_device")
+        Me.m_device.Name = "m_device"
         '
         'ToolStripMenuItem_Setting
         '
@@ -293,4 +335,11 @@ Partial Class main
     Friend WithEvents tspAnalyze As ToolStripProgressBar
     Friend WithEvents bLanguage As Button
     Friend WithEvents m_dorm As ToolStripMenuItem
+    Friend WithEvents m_payroll As ToolStripMenuItem
+    Friend WithEvents m_leave As ToolStripMenuItem
+    Friend WithEvents m_leavetype As ToolStripMenuItem
+    Friend WithEvents m_holiday As ToolStripMenuItem
+    Friend WithEvents m_shift As ToolStripMenuItem
+    Friend WithEvents m_punch As ToolStripMenuItem
+    Friend WithEvents m_device As ToolStripMenuItem
 End Class

@@ -151,6 +151,35 @@ Public Class main
         Dim fm As New rec
         formOpen(fm)
     End Sub
+    Private Sub m_payroll_Click(sender As Object, e As EventArgs) Handles m_payroll.Click
+        Dim fm As New payroll
+        formOpen(fm)
+    End Sub
+    Private Sub m_leave_Click(sender As Object, e As EventArgs) Handles m_leave.Click
+        Dim fm As New leave
+        formOpen(fm)
+    End Sub
+    Private Sub m_leavetype_Click(sender As Object, e As EventArgs) Handles m_leavetype.Click
+        Dim fm As New leavetype
+        formOpen(fm)
+    End Sub
+    Private Sub m_holiday_Click(sender As Object, e As EventArgs) Handles m_holiday.Click
+        Dim fm As New holiday
+        formOpen(fm)
+    End Sub
+    Private Sub m_shift_Click(sender As Object, e As EventArgs) Handles m_shift.Click
+        Dim fm As New shift
+        formOpen(fm)
+    End Sub
+    Private Sub m_punch_Click(sender As Object, e As EventArgs) Handles m_punch.Click
+        Dim fm As New punch
+        fm.name_period = periodName(periodId(Now))
+        formOpen(fm)
+    End Sub
+    Private Sub m_device_Click(sender As Object, e As EventArgs) Handles m_device.Click
+        Dim fm As New device_detail_list
+        formOpen(fm)
+    End Sub
 
     Dim isLockScreen As Boolean = False
     ''' <summary>

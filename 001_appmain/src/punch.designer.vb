@@ -31,6 +31,9 @@ Partial Class punch
         Me.txtFiltName = New System.Windows.Forms.ToolStripTextBox()
         Me.tsbFilter = New System.Windows.Forms.ToolStripButton()
         Me.tsbExcel = New System.Windows.Forms.ToolStripButton()
+        Me.tsbPairAdd = New System.Windows.Forms.ToolStripButton()
+        Me.tsbManualList = New System.Windows.Forms.ToolStripButton()
+        Me.tsbArchive = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.tslPeriod = New System.Windows.Forms.ToolStripLabel()
         Me.tslMax = New System.Windows.Forms.ToolStripLabel()
@@ -76,7 +79,7 @@ Partial Class punch
         'ToolStrip1
         '
         Me.ToolStrip1.BackColor = System.Drawing.SystemColors.Window
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel2, Me.txtFiltName, Me.tsbFilter, Me.tsbExcel, Me.ToolStripSeparator1, Me.tslPeriod, Me.tslMax, Me.tstMax})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel2, Me.txtFiltName, Me.tsbFilter, Me.tsbExcel, Me.tsbPairAdd, Me.tsbManualList, Me.tsbArchive, Me.ToolStripSeparator1, Me.tslPeriod, Me.tslMax, Me.tstMax})
         resources.ApplyResources(Me.ToolStrip1, "ToolStrip1")
         Me.ToolStrip1.Name = "ToolStrip1"
         '
@@ -104,6 +107,24 @@ Partial Class punch
         Me.tsbExcel.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         resources.ApplyResources(Me.tsbExcel, "tsbExcel")
         Me.tsbExcel.Name = "tsbExcel"
+        '
+        'tsbPairAdd
+        '
+        Me.tsbPairAdd.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tsbPairAdd.Name = "tsbPairAdd"
+        Me.tsbPairAdd.Text = "Add pair"
+        '
+        'tsbManualList
+        '
+        Me.tsbManualList.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tsbManualList.Name = "tsbManualList"
+        Me.tsbManualList.Text = "Manual punches"
+        '
+        'tsbArchive
+        '
+        Me.tsbArchive.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tsbArchive.Name = "tsbArchive"
+        Me.tsbArchive.Text = "Archive"
         '
         'ToolStripSeparator1
         '
@@ -163,6 +184,9 @@ Partial Class punch
     Friend WithEvents tsbFilter As ToolStripButton
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents tsbExcel As ToolStripButton
+    Friend WithEvents tsbPairAdd As ToolStripButton
+    Friend WithEvents tsbManualList As ToolStripButton
+    Friend WithEvents tsbArchive As ToolStripButton
     Friend WithEvents cbShowAll As CheckBox
     Friend WithEvents tslPeriod As ToolStripLabel
 End Class

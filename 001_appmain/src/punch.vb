@@ -114,4 +114,37 @@ Public Class punch
             refreshList()
         End If
     End Sub
+
+    ''' <summary>
+    ''' A forgotten pair is keyed in as two manual punches, in and out, on the chosen day. The
+    ''' selected punch fills the employee and the day.
+    ''' </summary>
+    Private Sub tsbPairAdd_Click(sender As Object, e As EventArgs) Handles tsbPairAdd.Click
+        Dim f As New punch_pair_add
+        If DataGridView1.RowCount <> 0 Then
+            f.tId.Text = DataGridView1(colId, DataGridView1.CurrentCell.RowIndex).Value.ToString
+            f.tName.Text = Trim(DataGridView1(colName, DataGridView1.CurrentCell.RowIndex).Value.ToString)
+            f.dtpTime.Value = CDate(DataGridView1(colPunch, DataGridView1.CurrentCell.RowIndex).Value)
+        End If
+        If f.ShowDialog() <> DialogResult.OK Then Exit Sub
+        For Each t As Date In {f.dtpFrom.Value, f.dtpTo.Value}
+            dbSAVE("INSERT INTO c_punch_manual(id_emp, name_emp, punch, by_name, ondate, remark) VALUES(@p0, @p1, @p2, @p3, @p4, @p5)",
+                   f.tId.Text, f.tName.Text, Format(f.dtpTime.Value.Date + t.TimeOfDay, mySqlTime), userNameFULL, Format(Now, mySqlTime), f.tRemark.Text)
+        Next
+        addLog(sysName, f.tId.Text, "เพิ่มสแกนนิ้ว [ " & f.tName.Text & " ] วันที่ [ " & Format(f.dtpTime.Value, myDateFormat) & " ]")
+        MsgBox(lg("Done", "เรียบร้อย"), MsgBoxStyle.Information)
+    End Sub
+
+    Private Sub tsbManualList_Click(sender As Object, e As EventArgs) Handles tsbManualList.Click
+        Dim f As New punch_pair_manuallist
+        f.ShowDialog()
+    End Sub
+
+    ''' <summary>The time clock keeps each period's punches in its own table, c_punch_yyyy_MM.</summary>
+    Private Sub tsbArchive_Click(sender As Object, e As EventArgs) Handles tsbArchive.Click
+        If tslPeriod.Text = "" Then Exit Sub
+        Dim f As New punch_pair_archive
+        f.id = "c_punch_" & tslPeriod.Text.Replace("-", "_")
+        f.ShowDialog()
+    End Sub
 End Class
