@@ -20,4 +20,25 @@ Public Class StartTests
             Assert.Equal(0, dt.Rows.Count)
         End Using
     End Sub
+    <Fact>
+    Public Sub RunNumbersCountPerSeries()
+        FreshStart()
+        Assert.Equal("HR000001", getRunNumber("HR"))
+        Assert.Equal("HR000002", getRunNumber("HR"))
+        Assert.Equal("RC000001", getRunNumber("RC"))
+    End Sub
+
+    <Fact>
+    Public Sub RightsComeFromTheSignedInUsersRow()
+        FreshStart()
+        dbSAVE("INSERT INTO RightRef(Username, sys_company) VALUES('clerk', 1)")
+        Assert.Equal(0, GetRight("sys_company"))
+        userName = "admin"
+        Assert.Equal(2, GetRight("sys_company"))
+        Assert.Equal(2, GetRight_PIM("Ref_PIM_Race"))
+        Assert.Equal(0, GetRight("no_such_right"))
+        userName = "clerk"
+        Assert.Equal(1, GetRight("sys_company"))
+        Assert.Equal(0, GetRight_APP("user"))
+    End Sub
 End Class

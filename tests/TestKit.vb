@@ -1,4 +1,6 @@
 Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports MySql.Data.MySqlClient
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -13,6 +15,33 @@ Public Module TestKit
         drarobex.userName = ""
         drarobex.userNameFULL = ""
     End Sub
+
+    Public Const ServerDb As String = "Server=127.0.0.1; User Id=enterprise; Password=enterprise_pwd; Database=enterprise; Pooling=False;"
+
+    ''' <summary>
+    ''' The server edition on a fresh database: the scratch MariaDB (.ci/mariadb) gets the shipped
+    ''' schema again, and drarobex is set as for the server edition before sign-in (the DB row of
+    ''' the SQLite file is still to be read).
+    ''' </summary>
+    Public Sub FreshServer()
+        FreshStart()
+        Using c As New MySqlConnection(ServerDb.Replace("Database=enterprise;", ""))
+            c.Open()
+            Dim cmd As New MySqlCommand("DROP DATABASE IF EXISTS enterprise; CREATE DATABASE enterprise CHARACTER SET utf8mb4 COLLATE utf8mb4_unicode_ci; USE enterprise;", c)
+            cmd.ExecuteNonQuery()
+            For Each stmt As String In SchemaStatements()
+                cmd.CommandText = stmt
+                cmd.ExecuteNonQuery()
+            Next
+        End Using
+        drarobex.isDesktopVerison = False
+    End Sub
+
+    ''' <summary>DB\schema.sql cut at each ";" that ends a line, as the start-up routine loads it.</summary>
+    Public Function SchemaStatements() As List(Of String)
+        Return Regex.Split(File.ReadAllText(Path.Combine("DB", "schema.sql")), ";\s*$", RegexOptions.Multiline) _
+            .Where(Function(s) Regex.Replace(s, "^\s*--.*$", "", RegexOptions.Multiline).Trim() <> "").ToList()
+    End Function
 
     ''' <summary>The text of a message box form, or "" for another form.</summary>
     Public Function MessageText(f As Form) As String
