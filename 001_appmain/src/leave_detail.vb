@@ -313,7 +313,7 @@ Public Class leave_detail
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim f As New emp.main_emp
+        Dim f As New emp.c_main
         ' Opens the employee record by record id, not by the displayed code.
         f.id = tId.Tag.ToString
         f.ShowDialog()

@@ -85,7 +85,7 @@ Public Class main
         formOpen(fm)
     End Sub
     Private Sub M_Ref_Employee_Click(sender As Object, e As EventArgs) Handles M_Ref_Employee.Click
-        Dim fm As New main
+        Dim fm As New emp.c_main
         formOpenMulti(fm, "Employee " & getID())
     End Sub
 

@@ -1,0 +1,18 @@
+''' <summary>Start of emp.exe run on its own: the shared start-up, the sign-in, then the employee main form.</summary>
+Public Class _0_Init
+
+    Private Sub _0_Init_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        startUp()
+    End Sub
+
+    Private Sub bLogin_Click(sender As Object, e As EventArgs) Handles bLogin.Click
+        If Not signIn(tUsr.Text, tPwd.Text) Then
+            MsgBox("ชื่อหรือรหัสผ่านไม่ถูกต้อง !", MsgBoxStyle.Exclamation, "")
+            Exit Sub
+        End If
+        Hide()
+        Dim f As New c_main
+        f.ShowDialog()
+        Close()
+    End Sub
+End Class
