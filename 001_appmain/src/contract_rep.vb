@@ -82,7 +82,7 @@ Public Class contract_rep
 
         ' Every load overwrites this same file. The report reads the logo from disk rather than
         ' from the database.
-        Dim myImg As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim myImg As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
 
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
@@ -142,7 +142,7 @@ Public Class contract_rep
         rds.Name = "DataSet1"
         rds.Value = dt1
 
-        Dim myImg As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim myImg As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
 
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
@@ -202,7 +202,7 @@ Public Class contract_rep
         rds2.Name = "DataSet2"
         rds2.Value = dt2
 
-        Dim myImg As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim myImg As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
 
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
@@ -253,7 +253,7 @@ Public Class contract_rep
         Dim dta As DataTable = dbSELECT("SELECT * FROM vCompany")
 
 
-        Dim myImg As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim myImg As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
 
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
@@ -303,7 +303,7 @@ Public Class contract_rep
         rds.Name = "DataSet1"
         rds.Value = dt1
 
-        Dim myImg As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim myImg As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
 
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
@@ -356,7 +356,7 @@ Public Class contract_rep
         rds.Name = "DataSet1"
         rds.Value = dt1
 
-        Dim myImg As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim myImg As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
 
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
@@ -410,7 +410,7 @@ Public Class contract_rep
         rds.Name = "DataSet1"
         rds.Value = dt1
 
-        Dim myImg As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim myImg As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
 
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
@@ -460,7 +460,7 @@ Public Class contract_rep
         rds.Name = "DataSet1"
         rds.Value = dt1
 
-        Dim myImg As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim myImg As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
 
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")

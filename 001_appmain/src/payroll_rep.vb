@@ -124,7 +124,7 @@ Public Class payroll_rep
 
         '
         ' parameter logo, signature
-        Dim yourLogo As String = Environment.CurrentDirectory + "\DB\YourLogo.png"
+        Dim yourLogo As String = Environment.CurrentDirectory + "/DB/YourLogo.png"
         ' The logo is written to a fixed file under the working directory on every load,
         ' overwriting the previous one. The report reads it back through the file URI in rp1,
         ' which needs EnableExternalImages set above.
@@ -226,7 +226,7 @@ Public Class payroll_rep
         rd1.Value = dtCom
 
         ' parameter logo, signature
-        Dim yourLogo As String = Environment.CurrentDirectory + "\DB\YourLogo.png"
+        Dim yourLogo As String = Environment.CurrentDirectory + "/DB/YourLogo.png"
         Dim abc As Image = viewFileSqlite("logo", "imagecompany")
         abc.Save(yourLogo)
 
@@ -456,7 +456,7 @@ Public Class payroll_rep
 
         '
         ' parameter logo, signature
-        Dim yourLogo As String = Environment.CurrentDirectory + "\DB\YourLogo.png"
+        Dim yourLogo As String = Environment.CurrentDirectory + "/DB/YourLogo.png"
         Dim abc As Image = viewFileSqlite("logo", "imagecompany")
         abc.Save(yourLogo)
 

@@ -48,7 +48,7 @@ Public Class printdoc
         'กำหนดพวกค่า
         Dim picname As String
         Dim tbl As DataTable = drarobex.dbSELECT("SELECT * FROM vCompany")
-        picname = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        picname = Environment.CurrentDirectory & "/DB/YourLogo.png"
         Dim thefile As System.Drawing.Image = drarobex.viewFileSqlite("logo", "imagecompany")
         thefile.Save(picname)
 

@@ -72,7 +72,7 @@ Public Class repSalaryConfirm
         pageSet.PaperSize = New PaperSize("A4", 827, 1169)
         Me.ReportViewer1.SetPageSettings(pageSet)
 
-        Dim newfilePath As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim newfilePath As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
         Dim logoImage As Image
         logoImage = viewFileSqlite("logo", "imagecompany")
         logoImage.Save(newfilePath)

@@ -96,7 +96,7 @@ Public Class repWorkConfirm
         Me.ReportViewer1.SetPageSettings(ps)
 
 
-        Dim YourLogo As String = Environment.CurrentDirectory & "\DB\YourLogo.png"
+        Dim YourLogo As String = Environment.CurrentDirectory & "/DB/YourLogo.png"
         Dim bm As Image = viewFileSqlite("logo", "imagecompany")
         ' The logo is written to disk on each load, replacing the previous file.
         bm.Save(YourLogo)
