@@ -63,7 +63,7 @@ Public NotInheritable Class Ref_PIM_Income
         ' blocks the delete.
         Dim dt As DataTable = drarobex.dbSELECT("SELECT IncomeID, EmpID FROM IncomePerEmp WHERE IncomeID=" & ID)
         If 0 <> dt.Rows.Count Then
-            Dim dt2 As DataTable = drarobex.dbSELECT("SELECT EmpID, FirstName, LastName FROM HrEmp WHERE EmpID='" & dt.Rows(0).Item("empID") & "'")
+            Dim dt2 As DataTable = drarobex.dbSELECT("SELECT EmpID, FirstName, LastName FROM HrEmp WHERE ID='" & dt.Rows(0).Item("empID") & "'")
             MsgBox("Can't delete ! Employee [" & drarobex.Decode(dt2.Rows(0).Item("empID")) & " : " & drarobex.Decode(dt2.Rows(0).Item("FirstName")) & " " & drarobex.Decode(dt2.Rows(0).Item("LastName")) & "] refer to it.", MsgBoxStyle.Information, "")
             Return
         End If

@@ -65,11 +65,11 @@ Public NotInheritable Class Ref_PIM_Relation
                 Dim udt As DataTable
                 ' Only the first referencing row is reported. EmpID is quoted as text, and any
                 ' apostrophe in it is doubled so the literal stays valid.
-                udt = drarobex.dbSELECT("SELECT EmpID, FirstName, LastName FROM HrEmp WHERE EmpID='" & dt1.Rows(0).Item("empID").ToString().Replace("'", "''") & "'")
+                udt = drarobex.dbSELECT("SELECT EmpID, FirstName, LastName FROM HrEmp WHERE ID='" & dt1.Rows(0).Item("empID").ToString().Replace("'", "''") & "'")
                 MsgBox("Can't delete ! Employee [" & drarobex.Decode(udt.Rows(0).Item("empID")) & " : " & drarobex.Decode(udt.Rows(0).Item("FirstName")) & " " & drarobex.Decode(udt.Rows(0).Item("LastName")) & "- Emergency Contact] refer to it.", MsgBoxStyle.Information, "")
             ElseIf dt2.Rows.Count <> 0 Then
                 Dim udt As DataTable
-                udt = drarobex.dbSELECT("SELECT EmpID, FirstName, LastName FROM HrEmp WHERE EmpID='" & dt2.Rows(0).Item("empID").ToString().Replace("'", "''") & "'")
+                udt = drarobex.dbSELECT("SELECT EmpID, FirstName, LastName FROM HrEmp WHERE ID='" & dt2.Rows(0).Item("empID").ToString().Replace("'", "''") & "'")
                 MsgBox("Can't delete ! Employee [" & drarobex.Decode(udt.Rows(0).Item("empID")) & " : " & drarobex.Decode(udt.Rows(0).Item("FirstName")) & " " & drarobex.Decode(udt.Rows(0).Item("LastName")) & " - Dependent] refer to it.", MsgBoxStyle.Information, "")
             Else
                 drarobex.dbSAVE("DELETE FROM Relation WHERE ID=" & id)

@@ -338,6 +338,7 @@ Public Class jobcontract_detail
                 ' in tId.
                 Dim nextRunningNumber As String = drarobex.getRunNumber("HR")
                 tId.Text = nextRunningNumber
+                targetID = nextRunningNumber
                 drarobex.mSql = "INSERT INTO c_contract(id, ondate, inlocation, datefrom, dateto, id_emp, name_emp, id_employ, name_employ, id_position, name_position, id_dept, name_dept, id_section, name_section, income, remark)"
                 drarobex.mSql &= " VALUES('" & nextRunningNumber & "',"
                 drarobex.mSql &= "'" & Format(dtpDate.Value, drarobex.mySqlDate) & "',"

@@ -111,13 +111,13 @@ Public Class pf_detail
             End If
         End If
         If (actionMode = "ADD") Then
-            ' In ADD mode targetID holds the employee id. In EDIT mode it is the c_pf row id.
-            tName.Tag = targetID
+            ' In ADD mode the employee comes in targetIdEmp. In EDIT mode targetID is the c_pf row id.
+            tName.Tag = targetIdEmp
             tName.Text = targetName
         End If
         myAttachFile.AddLogApp = sysName
-        ' Attachments are keyed by targetID, so in ADD mode they hang off the employee id rather
-        ' than a new c_pf id.
+        ' Attachments are keyed by targetID, so in ADD mode they hang off the id the caller passed
+        ' rather than a new c_pf id.
         myAttachFile.attachID = targetID
         myAttachFile.attachTable = "attachPF"
         myAttachFile.listAttchFile()
@@ -217,7 +217,8 @@ Public Class pf_detail
 
             If (actionMode = "ADD") Then
                 drarobex.mSql = "INSERT INTO c_pf(id, id_emp, name, id_pf, name_pf, datefrom, dateto, deduct_corp, deduct_emp, bank_acc, benefitto, remark)"
-                drarobex.mSql &= " VALUES('" & drarobex.getID() & "',"
+                targetID = drarobex.getID()
+                drarobex.mSql &= " VALUES('" & targetID & "',"
                 drarobex.mSql &= "'" & sqlText(tName.Tag.ToString) & "',"
                 drarobex.mSql &= "'" & sqlText(tName.Text) & "',"
                 drarobex.mSql &= "'" & sqlText(tPf.Tag.ToString) & "',"

@@ -149,7 +149,8 @@ Public Class pfdef_detail
 
         If actionMode = "ADD" Then
             drarobex.mSql = "INSERT INTO c_pfdef(id, name, name_en, name_brief, code, deduct_corp, deduct_emp, remark)"
-            drarobex.mSql = drarobex.mSql & " VALUES('" & drarobex.getID() & "',"
+            targetID = drarobex.getID()
+            drarobex.mSql = drarobex.mSql & " VALUES('" & targetID & "',"
             drarobex.mSql = drarobex.mSql & "'" & Replace(tName.Text, "'", "''") & "',"
             drarobex.mSql = drarobex.mSql & "'" & Replace(tNameEN.Text, "'", "''") & "',"
             drarobex.mSql = drarobex.mSql & "'" & Replace(tNameBrief.Text, "'", "''") & "',"

@@ -188,7 +188,8 @@ Public Class promote_detail
                 drarobex.mSql &= "position_new, positionid_new, dept_new, deptid_new, section_new, sectionid_new, income_new,"
                 drarobex.mSql &= "position_old, dept_old, section_old, income_old)"
                 ' Each INSERT takes a fresh id from getID.
-                drarobex.mSql &= " VALUES('" & drarobex.getID() & "',"
+                targetID = drarobex.getID()
+                drarobex.mSql &= " VALUES('" & targetID & "',"
                 drarobex.mSql &= "'" & sqlText(tName.Tag.ToString) & "',"
                 drarobex.mSql &= "'" & sqlText(tName.Text) & "',"
                 drarobex.mSql &= "'" & sqlText(tReason.Text) & "',"
