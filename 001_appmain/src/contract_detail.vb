@@ -162,7 +162,7 @@ Public Class contract_detail
         myPic_Guest.picID = id
         myPic_Guest.viewPic()
 
-        Me.CtrlAttachFile1.AddLogApp = Me.Name
+        Me.CtrlAttachFile1.AddLogApp = sysName
         Me.CtrlAttachFile1.attachID = id
         Me.CtrlAttachFile1.attachTable = "attachRoom"
         Me.CtrlAttachFile1.listAttchFile()
@@ -709,9 +709,10 @@ Public Class contract_detail
             drarobex.mSQL = "UPDATE c_room_contract"
             drarobex.mSQL &= " SET date_out_actual = '" & Format(dtpOut_Actual.Value, drarobex.mySqlDate) & "',"
             drarobex.mSQL &= "     isdone_out=" & Convert.ToInt32(cbIsdoneOut.Checked) & ","
-            drarobex.mSQL &= "     remark_out='" & sqlText(tRemarkOut.Text) & "'"
+            drarobex.mSQL &= "     remark_out='" & sqlText(tRemarkOut.Text) & "',"
+            drarobex.mSQL &= "     warrantee_return=@p0"
             drarobex.mSQL &= " WHERE id='" & sqlText(id) & "'"
-            drarobex.dbSAVE(drarobex.mSQL)
+            drarobex.dbSAVE(drarobex.mSQL, If(tWarranteeReturn.Text = "", DBNull.Value, CObj(CDbl(tWarranteeReturn.Text))))
 
             drarobex.addLog(sysName, id, "ย้ายออกห้องพักจริง [ " & tRoom.Text & " ] ณ วันที่ [ " & Format(dtpOut_Actual.Value, drarobex.myDateFormat) & " ]")
 

@@ -374,8 +374,8 @@ Public Class rec
 
         DataGridView1.Focus()
 
-        ' The log is looked up by the value hrIdEmp returns for the row id, under module sysName.
-        Dim targetID As String = hrIdEmp(DataGridView1(colId, DataGridView1.CurrentCell.RowIndex).Value.ToString())
+        ' The log is looked up by the bill id, which rec_detail logs under, in module sysName.
+        Dim targetID As String = DataGridView1(colId, DataGridView1.CurrentCell.RowIndex).Value.ToString()
         Dim targetName As String = DataGridView1(colRoom, DataGridView1.CurrentCell.RowIndex).Value.ToString()
 
         Dim frmLog As New tool.log

@@ -231,9 +231,7 @@ Public Class rec_period
         For Each row As DataRow In dtContract.Rows
             Rate += step_progress
             invokeMe(Sub() Me.ProgressBar1.Value = Rate)
-            ' Each id appends the counter to the previous one: with a base of B the rows get B0,
-            ' B01, B012.
-            indx += count.ToString
+            ' Each id is the base and the counter: with a base of B the rows get B1, B2, B3.
             count += 1
             meterElect = getLastElect(row("id_room"))
             meterWater = getLastWater(row("id_room"))
@@ -243,7 +241,7 @@ Public Class rec_period
             drarobex.mSql += "meterwater_unitprice, meterelect_unitprice,"
             drarobex.mSql += "vat)"
 
-            drarobex.mSql += " VALUES('" & indx & "',"
+            drarobex.mSql += " VALUES('" & indx & count & "',"
             drarobex.mSql += "'" & idPeriod & "',"
             drarobex.mSql += "'" & Format(dateFrom, drarobex.mySqlDate) & "',"
             drarobex.mSql += "'" & Format(dateTo, drarobex.mySqlDate) & "',"

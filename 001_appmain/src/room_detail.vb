@@ -57,7 +57,7 @@ Public Class room_detail
         myPic1.picID = id
         myPic1.viewPic()
 
-        CtrlAttachFile1.AddLogApp = Me.Name
+        CtrlAttachFile1.AddLogApp = sysName
         CtrlAttachFile1.attachID = id
         CtrlAttachFile1.attachTable = "attachRoom"
         CtrlAttachFile1.listAttchFile()
