@@ -37,6 +37,7 @@ Partial Class Ref_PIM_IdName
         '
         'lName
         '
+        Me.lName.AutoSize = True
         Me.lName.ForeColor = System.Drawing.Color.Red
         Me.lName.Location = New System.Drawing.Point(3, 8)
         Me.lName.Name = "lName"

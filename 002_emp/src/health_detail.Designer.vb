@@ -58,6 +58,7 @@ Partial Class health_detail
         '
         'Label1
         '
+        Me.Label1.AutoSize = True
         Me.Label1.ForeColor = System.Drawing.Color.Gray
         Me.Label1.Location = New System.Drawing.Point(15, 32)
         Me.Label1.Name = "Label1"
@@ -67,6 +68,7 @@ Partial Class health_detail
         '
         'lName
         '
+        Me.lName.AutoSize = True
         Me.lName.ForeColor = System.Drawing.Color.Red
         Me.lName.Location = New System.Drawing.Point(15, 60)
         Me.lName.Name = "lName"
@@ -97,6 +99,7 @@ Partial Class health_detail
         '
         'lFrom
         '
+        Me.lFrom.AutoSize = True
         Me.lFrom.ForeColor = System.Drawing.Color.Red
         Me.lFrom.Location = New System.Drawing.Point(15, 88)
         Me.lFrom.Name = "lFrom"
@@ -115,6 +118,7 @@ Partial Class health_detail
         '
         'lTo
         '
+        Me.lTo.AutoSize = True
         Me.lTo.ForeColor = System.Drawing.Color.Red
         Me.lTo.Location = New System.Drawing.Point(250, 88)
         Me.lTo.Name = "lTo"
@@ -133,6 +137,7 @@ Partial Class health_detail
         '
         'lSubject
         '
+        Me.lSubject.AutoSize = True
         Me.lSubject.ForeColor = System.Drawing.Color.Red
         Me.lSubject.Location = New System.Drawing.Point(15, 116)
         Me.lSubject.Name = "lSubject"
@@ -149,6 +154,7 @@ Partial Class health_detail
         '
         'lLocation
         '
+        Me.lLocation.AutoSize = True
         Me.lLocation.ForeColor = System.Drawing.Color.Gray
         Me.lLocation.Location = New System.Drawing.Point(15, 144)
         Me.lLocation.Name = "lLocation"
@@ -165,6 +171,7 @@ Partial Class health_detail
         '
         'lRemark
         '
+        Me.lRemark.AutoSize = True
         Me.lRemark.ForeColor = System.Drawing.Color.Gray
         Me.lRemark.Location = New System.Drawing.Point(15, 172)
         Me.lRemark.Name = "lRemark"

@@ -57,6 +57,7 @@ Partial Class loandef_detail
         '
         'Label1
         '
+        Me.Label1.AutoSize = True
         Me.Label1.ForeColor = System.Drawing.Color.Gray
         Me.Label1.Location = New System.Drawing.Point(15, 32)
         Me.Label1.Name = "Label1"
@@ -66,6 +67,7 @@ Partial Class loandef_detail
         '
         'lName
         '
+        Me.lName.AutoSize = True
         Me.lName.ForeColor = System.Drawing.Color.Red
         Me.lName.Location = New System.Drawing.Point(15, 60)
         Me.lName.Name = "lName"
@@ -82,6 +84,7 @@ Partial Class loandef_detail
         '
         'lFrom
         '
+        Me.lFrom.AutoSize = True
         Me.lFrom.ForeColor = System.Drawing.Color.Red
         Me.lFrom.Location = New System.Drawing.Point(15, 88)
         Me.lFrom.Name = "lFrom"
@@ -100,6 +103,7 @@ Partial Class loandef_detail
         '
         'cbDateTo
         '
+        Me.cbDateTo.AutoSize = True
         Me.cbDateTo.ForeColor = System.Drawing.Color.Red
         Me.cbDateTo.Location = New System.Drawing.Point(250, 87)
         Me.cbDateTo.Name = "cbDateTo"
@@ -118,6 +122,7 @@ Partial Class loandef_detail
         '
         'lAmtMax
         '
+        Me.lAmtMax.AutoSize = True
         Me.lAmtMax.ForeColor = System.Drawing.Color.Red
         Me.lAmtMax.Location = New System.Drawing.Point(15, 116)
         Me.lAmtMax.Name = "lAmtMax"
@@ -134,6 +139,7 @@ Partial Class loandef_detail
         '
         'lInterest
         '
+        Me.lInterest.AutoSize = True
         Me.lInterest.ForeColor = System.Drawing.Color.Red
         Me.lInterest.Location = New System.Drawing.Point(250, 116)
         Me.lInterest.Name = "lInterest"
@@ -150,6 +156,7 @@ Partial Class loandef_detail
         '
         'lRemark
         '
+        Me.lRemark.AutoSize = True
         Me.lRemark.ForeColor = System.Drawing.Color.Gray
         Me.lRemark.Location = New System.Drawing.Point(15, 144)
         Me.lRemark.Name = "lRemark"

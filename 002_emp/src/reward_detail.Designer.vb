@@ -54,6 +54,7 @@ Partial Class reward_detail
         '
         'Label1
         '
+        Me.Label1.AutoSize = True
         Me.Label1.ForeColor = System.Drawing.Color.Gray
         Me.Label1.Location = New System.Drawing.Point(15, 32)
         Me.Label1.Name = "Label1"
@@ -63,6 +64,7 @@ Partial Class reward_detail
         '
         'lName
         '
+        Me.lName.AutoSize = True
         Me.lName.ForeColor = System.Drawing.Color.Red
         Me.lName.Location = New System.Drawing.Point(15, 60)
         Me.lName.Name = "lName"
@@ -93,6 +95,7 @@ Partial Class reward_detail
         '
         'lDate
         '
+        Me.lDate.AutoSize = True
         Me.lDate.ForeColor = System.Drawing.Color.Red
         Me.lDate.Location = New System.Drawing.Point(15, 88)
         Me.lDate.Name = "lDate"
@@ -111,6 +114,7 @@ Partial Class reward_detail
         '
         'lTypes
         '
+        Me.lTypes.AutoSize = True
         Me.lTypes.ForeColor = System.Drawing.Color.Gray
         Me.lTypes.Location = New System.Drawing.Point(15, 116)
         Me.lTypes.Name = "lTypes"
@@ -127,6 +131,7 @@ Partial Class reward_detail
         '
         'lSubject
         '
+        Me.lSubject.AutoSize = True
         Me.lSubject.ForeColor = System.Drawing.Color.Red
         Me.lSubject.Location = New System.Drawing.Point(15, 144)
         Me.lSubject.Name = "lSubject"

@@ -57,7 +57,6 @@ Partial Class select_list
         Me.DataGridView1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DataGridView1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DataGridView1.BackgroundColor = System.Drawing.SystemColors.Window
         Me.DataGridView1.Location = New System.Drawing.Point(12, 40)
         Me.DataGridView1.MultiSelect = False
@@ -75,7 +74,7 @@ Partial Class select_list
         Me.OK_Button.Name = "OK_Button"
         Me.OK_Button.Size = New System.Drawing.Size(75, 25)
         Me.OK_Button.TabIndex = 2
-        Me.OK_Button.Text = "ตกลง"
+        Me.OK_Button.Text = "OK"
         '
         'Cancel_Button
         '
@@ -85,7 +84,7 @@ Partial Class select_list
         Me.Cancel_Button.Name = "Cancel_Button"
         Me.Cancel_Button.Size = New System.Drawing.Size(75, 25)
         Me.Cancel_Button.TabIndex = 4
-        Me.Cancel_Button.Text = "ยกเลิก"
+        Me.Cancel_Button.Text = "Cancel"
         '
         'select_list
         '

@@ -37,6 +37,7 @@ Public Class select_list
         For Each c As DataGridViewColumn In DataGridView1.Columns
             c.HeaderText = dt.Columns(c.DataPropertyName).Caption
             c.Visible = Not c.DataPropertyName.StartsWith("id")
+            c.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         Next
     End Sub
 
