@@ -92,7 +92,7 @@ Public Class EmpPickerTests
         dbSAVE("INSERT INTO EmploymentStatus(id, name) VALUES('1', 'Permanent')")
         dbSAVE("INSERT INTO Position(ID, Name) VALUES(7, @p0)", Encode("Engineer"))
         dbSAVE("INSERT INTO HrDept(deptID, deptName) VALUES('D1', 'Production')")
-        dbSAVE("INSERT INTO HrSection(deptID, sectionID, sectionName) VALUES('D1', 'S1', 'Line 1')")
+        dbSAVE("INSERT INTO HrSection(deptID, sectionName) VALUES('D1', 'Line 1')")
         Dim f As New jobcontract_detail With {.actionMode = "ADD"}
         f.Show()
         Using d As New Dialogs(pick(""), pick("Eng"), pick("Prod"))
@@ -102,7 +102,7 @@ Public Class EmpPickerTests
         End Using
         Assert.Equal({"1", "Permanent"}, {f.tEmploy.Tag, f.tEmploy.Text})
         Assert.Equal({"7", "Engineer"}, {f.tPosition.Tag, f.tPosition.Text})
-        Assert.Equal({"D1", "Production", "S1", "Line 1"}, {f.tDept.Tag, f.tDept.Text, f.tSection.Tag, f.tSection.Text})
+        Assert.Equal({"D1", "Production", "Line 1", "Line 1"}, {f.tDept.Tag, f.tDept.Text, f.tSection.Tag, f.tSection.Text})
         f.Dispose()
     End Sub
 
@@ -202,7 +202,7 @@ Public Class EmpPickerTests
         FreshStart()
         drarobex.userName = "admin"
         addEmp("E1", "A001", "Somsri", "Rakdee", "Clerk")
-        dbSAVE("INSERT INTO ReportMethod(ID, Name) VALUES(1, 'Direct'), (2, 'Dotted line')")
+        ' The schema's seeds: 1 Direct, 2 Indirect.
         dbSAVE("INSERT INTO SubordinatePerEmp(EmpID, SubordinateID, ReportMethodID) VALUES('E1', 'E9', 1)")
         drarobex.mySpace = "' '"
         Dim f As New report_to With {.targetID = "E1"}

@@ -2,8 +2,9 @@ Imports fn
 
 ''' <summary>
 ''' Picks a department and one of its sections in one go, a row per section (a department without
-''' sections has one row with no section): selectID/selectName are HrDept's deptID/deptName,
-''' selectID_section/selectName_section are HrSection's sectionID/sectionName.
+''' sections has one row with no section): selectID/selectName are HrDept's deptID/deptName. HrSection
+''' knows a section by its name within the department, so selectID_section and selectName_section
+''' both hold sectionName.
 ''' </summary>
 Public Class select_dept
     Inherits select_list
@@ -19,7 +20,7 @@ Public Class select_dept
     End Sub
 
     Protected Overrides Function loadRows() As DataTable
-        Dim dt As DataTable = drarobex.dbSELECT("SELECT d.deptID AS id, d.deptName AS name, s.sectionID AS id_section, s.sectionName AS section" &
+        Dim dt As DataTable = drarobex.dbSELECT("SELECT d.deptID AS id, d.deptName AS name, s.sectionName AS section" &
                                                 " FROM HrDept d LEFT JOIN HrSection s ON s.deptID = d.deptID ORDER BY d.deptName, s.sectionName")
         dt.Columns("name").Caption = drarobex.lg("Department", "แผนก")
         dt.Columns("section").Caption = drarobex.lg("Section", "หน่วยงาน")
@@ -29,7 +30,7 @@ Public Class select_dept
     Protected Overrides Sub pickRow(r As DataRow)
         selectID = r("id").ToString
         selectName = r("name").ToString
-        selectID_section = r("id_section").ToString
+        selectID_section = r("section").ToString
         selectName_section = r("section").ToString
     End Sub
 
