@@ -223,9 +223,11 @@ Public Class EmpPickerTests
     End Sub
 
     <Fact>
-    Public Sub AssignJobToTakesThePlantChosen()
+    Public Sub AssignJobToListsTheWorkersOfThePlantChosen()
         FreshStart()
         dbSAVE("INSERT INTO CompanyBranch(branchId, branchName) VALUES('B1', 'Bangkok'), ('B2', 'Rayong')")
+        dbSAVE("INSERT INTO Ref_Employee(ID, Name) VALUES('W1', 'Anan'), ('W2', 'Boon')")
+        dbSAVE("INSERT INTO MntWO(JobID, WoStatus, WrkID, PlantID) VALUES('J1', 1, 'W1', 'B1'), ('J2', 1, 'W2', 'B2'), ('J3', 3, 'W2', 'B2')")
         Dim c As New ctrlAssignJobTo
         drarobex.isDesktopVerison = False
         Try
@@ -241,5 +243,8 @@ Public Class EmpPickerTests
             drarobex.isDesktopVerison = True
         End Try
         Assert.Equal("B2", c.plantID)
+        Dim workers As DataTable = CType(c.comboAssignTo.DataSource, DataTable)
+        Assert.Equal({"Boon"}, workers.Rows.Cast(Of DataRow)().Select(Function(r) r("Name")))
+        Assert.Equal(2, CInt(workers.Rows(0)("Jobs")))
     End Sub
 End Class

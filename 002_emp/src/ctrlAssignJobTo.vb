@@ -8,13 +8,12 @@ Public Class ctrlAssignJobTo
     Dim isAllBranch As Boolean = True
     Public Sub loadFromDB()
         If isAllBranch = False Then
-            ' PlantID is grouped as well, so each row is one worker's job count within that plant;
-            ' plantID is appended as given.
-            mSql = "SELECT Name, WrkID, PlantID, COUNT(JobID) AS Jobs FROM vmntworkload GROUP BY Name, WrkID, PlantID HAVING PlantID=" & plantID
+            ' PlantID is grouped as well, so each row is one worker's job count within that plant.
+            mSql = "SELECT Name, WrkID, PlantID, COUNT(JobID) AS Jobs FROM vmntworkload GROUP BY Name, WrkID, PlantID HAVING PlantID=@p0"
         ElseIf isAllBranch = True Then
             mSql = "SELECT Name, WrkID, COUNT(JobID) AS Jobs FROM vmntworkload GROUP BY Name, WrkID"
         End If
-        Dim tbl As DataTable = fn.drarobex.dbSELECT(mSql)
+        Dim tbl As DataTable = fn.drarobex.dbSELECT(mSql, plantID)
 
         ' Value and display members are set before DataSource so the binding picks up WrkID and
         ' Name when the table arrives.
