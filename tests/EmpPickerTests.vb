@@ -19,14 +19,14 @@ Public Class EmpPickerTests
     End Function
 
     ''' <summary>
-    ''' Works a modal form, answering the windows it opens with its own Dialogs (the outer one waits
-    ''' meanwhile), keeps their message texts in messages, then closes it.
+    ''' Works a modal form, closing the message boxes it opens with its own Dialogs (the outer one
+    ''' waits meanwhile), keeps their texts in messages, then closes it.
     ''' </summary>
-    Private Function work(Of T As Form)(body As Action(Of T), ParamArray answers() As Object) As Action(Of Form)
+    Private Function work(Of T As Form)(body As Action(Of T)) As Action(Of Form)
         Return Sub(w)
                    ' The first window the inner Dialogs meets is w itself: it is left as it is.
-                   Using d As New Dialogs(New Object() {New Action(Of Form)(Sub(x)
-                                                                            End Sub)}.Concat(answers).ToArray())
+                   Using d As New Dialogs(New Action(Of Form)(Sub(x)
+                                                              End Sub))
                        body(CType(w, T))
                        messages.AddRange(d.Messages)
                    End Using
