@@ -19,14 +19,14 @@ Public Class EmpPickerTests
     End Function
 
     ''' <summary>
-    ''' Works a modal form, answering the windows it opens with its own Dialogs (the outer one waits
-    ''' meanwhile), keeps their message texts in messages, then closes it.
+    ''' Works a modal form, closing the message boxes it opens with its own Dialogs (the outer one
+    ''' waits meanwhile), keeps their texts in messages, then closes it.
     ''' </summary>
-    Private Function work(Of T As Form)(body As Action(Of T), ParamArray answers() As Object) As Action(Of Form)
+    Private Function work(Of T As Form)(body As Action(Of T)) As Action(Of Form)
         Return Sub(w)
                    ' The first window the inner Dialogs meets is w itself: it is left as it is.
-                   Using d As New Dialogs(New Object() {New Action(Of Form)(Sub(x)
-                                                                            End Sub)}.Concat(answers).ToArray())
+                   Using d As New Dialogs(New Action(Of Form)(Sub(x)
+                                                              End Sub))
                        body(CType(w, T))
                        messages.AddRange(d.Messages)
                    End Using
@@ -92,7 +92,7 @@ Public Class EmpPickerTests
         dbSAVE("INSERT INTO EmploymentStatus(id, name) VALUES('1', 'Permanent')")
         dbSAVE("INSERT INTO Position(ID, Name) VALUES(7, @p0)", Encode("Engineer"))
         dbSAVE("INSERT INTO HrDept(deptID, deptName) VALUES('D1', 'Production')")
-        dbSAVE("INSERT INTO HrSection(deptID, sectionID, sectionName) VALUES('D1', 'S1', 'Line 1')")
+        dbSAVE("INSERT INTO HrSection(deptID, sectionName) VALUES('D1', 'Line 1')")
         Dim f As New jobcontract_detail With {.actionMode = "ADD"}
         f.Show()
         Using d As New Dialogs(pick(""), pick("Eng"), pick("Prod"))
@@ -102,7 +102,7 @@ Public Class EmpPickerTests
         End Using
         Assert.Equal({"1", "Permanent"}, {f.tEmploy.Tag, f.tEmploy.Text})
         Assert.Equal({"7", "Engineer"}, {f.tPosition.Tag, f.tPosition.Text})
-        Assert.Equal({"D1", "Production", "S1", "Line 1"}, {f.tDept.Tag, f.tDept.Text, f.tSection.Tag, f.tSection.Text})
+        Assert.Equal({"D1", "Production", "Line 1", "Line 1"}, {f.tDept.Tag, f.tDept.Text, f.tSection.Tag, f.tSection.Text})
         f.Dispose()
     End Sub
 
@@ -202,7 +202,7 @@ Public Class EmpPickerTests
         FreshStart()
         drarobex.userName = "admin"
         addEmp("E1", "A001", "Somsri", "Rakdee", "Clerk")
-        dbSAVE("INSERT INTO ReportMethod(ID, Name) VALUES(1, 'Direct'), (2, 'Dotted line')")
+        ' The schema's seeds: 1 Direct, 2 Indirect.
         dbSAVE("INSERT INTO SubordinatePerEmp(EmpID, SubordinateID, ReportMethodID) VALUES('E1', 'E9', 1)")
         drarobex.mySpace = "' '"
         Dim f As New report_to With {.targetID = "E1"}
@@ -223,9 +223,11 @@ Public Class EmpPickerTests
     End Sub
 
     <Fact>
-    Public Sub AssignJobToTakesThePlantChosen()
+    Public Sub AssignJobToListsTheWorkersOfThePlantChosen()
         FreshStart()
         dbSAVE("INSERT INTO CompanyBranch(branchId, branchName) VALUES('B1', 'Bangkok'), ('B2', 'Rayong')")
+        dbSAVE("INSERT INTO Ref_Employee(ID, Name) VALUES('W1', 'Anan'), ('W2', 'Boon')")
+        dbSAVE("INSERT INTO MntWO(JobID, WoStatus, WrkID, PlantID) VALUES('J1', 1, 'W1', 'B1'), ('J2', 1, 'W2', 'B2'), ('J3', 3, 'W2', 'B2')")
         Dim c As New ctrlAssignJobTo
         drarobex.isDesktopVerison = False
         Try
@@ -241,5 +243,8 @@ Public Class EmpPickerTests
             drarobex.isDesktopVerison = True
         End Try
         Assert.Equal("B2", c.plantID)
+        Dim workers As DataTable = CType(c.comboAssignTo.DataSource, DataTable)
+        Assert.Equal({"Boon"}, workers.Rows.Cast(Of DataRow)().Select(Function(r) r("Name")))
+        Assert.Equal(2, CInt(workers.Rows(0)("Jobs")))
     End Sub
 End Class
