@@ -49,7 +49,11 @@ CREATE TABLE RightPIM (
     Ref_PIM_PayGrade INTEGER DEFAULT 0,
     Ref_PIM_Position INTEGER DEFAULT 0,
     Ref_PIM_Race INTEGER DEFAULT 0,
-    Ref_PIM_Relation INTEGER DEFAULT 0
+    Ref_PIM_Relation INTEGER DEFAULT 0,
+    Ref_PIM_MaritalStatus INTEGER DEFAULT 0,
+    Ref_PIM_NamePrefix INTEGER DEFAULT 0,
+    Ref_PIM_Religion INTEGER DEFAULT 0,
+    Ref_PIM_ReportMethod INTEGER DEFAULT 0
 );
 CREATE TABLE RightRef (
     Username VARCHAR(255) PRIMARY KEY,
@@ -321,7 +325,7 @@ CREATE TABLE HrEmp (
     departmentName TEXT,
     section VARCHAR(255),
     sectionName TEXT,
-    Position INTEGER,
+    Position TEXT,
     positionName TEXT,
     employmentStatus VARCHAR(255),
     WorkShift VARCHAR(255),
@@ -1111,7 +1115,7 @@ FROM c_qt q LEFT JOIN Ref_Customer c ON c.custID = q.id_cust;
 -- admin / admin (password = AES_Encrypt("admin", "123456")), full rights (2) everywhere
 INSERT INTO Login (Username, Password, Owner, EmpID, AllowMaxLevel) VALUES ('admin', 'o0ai9PfSwkoaOIpVffq3uQ==', 'Administrator', NULL, 9);
 INSERT INTO RightAPP (Username, ref_branch, user) VALUES ('admin', 2, 2);
-INSERT INTO RightPIM (Username, Info_Education, Info_EmergencyContact, Info_FileAttach, Info_License, Info_Personel, Info_ReportTo, Info_WorkExp, Ref_PIM_Currency, Ref_PIM_Department, Ref_PIM_Income, Ref_PIM_MilitaryStatus, Ref_PIM_Nationality, Ref_PIM_PayGrade, Ref_PIM_Position, Ref_PIM_Race, Ref_PIM_Relation) VALUES ('admin', 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2);
+INSERT INTO RightPIM (Username, Info_Education, Info_EmergencyContact, Info_FileAttach, Info_License, Info_Personel, Info_ReportTo, Info_WorkExp, Ref_PIM_Currency, Ref_PIM_Department, Ref_PIM_Income, Ref_PIM_MilitaryStatus, Ref_PIM_Nationality, Ref_PIM_PayGrade, Ref_PIM_Position, Ref_PIM_Race, Ref_PIM_Relation, Ref_PIM_MaritalStatus, Ref_PIM_NamePrefix, Ref_PIM_Religion, Ref_PIM_ReportMethod) VALUES ('admin', 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2, 2);
 INSERT INTO RightRef (Username, fmShowSystemLOG, ref_dept, ref_part, sys_company, sys_license) VALUES ('admin', 2, 2, 2, 2, 2);
 INSERT INTO Language (current, Height, Width) VALUES ('en', 768, 1024);
 INSERT INTO CompanyBranch (branchID, branchName, Address, AddressENG, Province, Country, ZipCode, Phone, Fax, SsoSiteCode, TaxSiteCode) VALUES ('00000', 'Head Office', '', '', '', 'Thailand', '', '', '', '000000', '0000');

@@ -41,4 +41,103 @@ Public Class StartTests
         Assert.Equal(1, GetRight("sys_company"))
         Assert.Equal(0, GetRight_APP("user"))
     End Sub
+
+    ''' <summary>Signs in through the login window as the program starts it; main asks about the Kanit font (No).</summary>
+    Private Shared Function SignInToMain(d As Dialogs) As app_main.main
+        Dim f As app_main.login = app_main.My.MyProject.Forms.login
+        f.Show()
+        f.tUsr.Text = "admin"
+        f.tPwd.Text = "admin"
+        f.bLogin.PerformClick()
+        Return Application.OpenForms.OfType(Of app_main.main)().Single()
+    End Function
+
+    <Fact>
+    Public Sub SignInOpensMainAndAWrongPasswordIsRefused()
+        FreshStart()
+        Using d As New Dialogs(DialogResult.OK, DialogResult.No)
+            Dim f As app_main.login = app_main.My.MyProject.Forms.login
+            f.Show()
+            f.tUsr.Text = "admin"
+            f.tPwd.Text = "wrong"
+            f.bLogin.PerformClick()
+            Assert.Equal("ชื่อหรือรหัสผ่านไม่ถูกต้อง !", d.Messages.Single())
+            Assert.Empty(Application.OpenForms.OfType(Of app_main.main)())
+
+            f.tPwd.Text = "admin"
+            f.bLogin.PerformClick()
+            Dim m As app_main.main = Application.OpenForms.OfType(Of app_main.main)().Single()
+            Assert.False(f.Visible)
+            Assert.Equal("Administrator", userNameFULL)
+            Assert.Equal("Company | Administrator", m.Text)
+            Assert.Equal("Dormitory rent", m.m_dorm.Text)
+            m.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LockScreenAsksThePasswordToUnlock()
+        FreshStart()
+        Using d As New Dialogs(DialogResult.No, DialogResult.Yes,
+                               New Action(Of Form)(Sub(f)
+                                                       Dim l As app_main.login = f
+                                                       Assert.False(l.tUsr.Enabled)
+                                                       l.tPwd.Text = "admin"
+                                                       l.bLogin.PerformClick()
+                                                   End Sub))
+            Dim m As app_main.main = SignInToMain(d)
+            m.M_LockScreen.PerformClick()
+            Assert.False(m.Enabled)
+            Assert.False(m.MenuStrip1.Enabled)
+            m.LockScreen()
+            Assert.True(m.Enabled)
+            Assert.True(m.MenuStrip1.Enabled)
+            m.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LogOutReturnsToAnEmptyLoginWindow()
+        FreshStart()
+        Using d As New Dialogs(DialogResult.No)
+            Dim m As app_main.main = SignInToMain(d)
+            m.M_fmLogin.PerformClick()
+            Assert.True(m.IsDisposed)
+            Dim f As app_main.login = app_main.My.MyProject.Forms.login
+            Assert.True(f.Visible)
+            Assert.Equal("", f.tUsr.Text)
+            Assert.Equal("", f.tPwd.Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LanguageToggleRelocalisesTheMenuAndIsSaved()
+        FreshStart()
+        Using d As New Dialogs(DialogResult.No, DialogResult.No)
+            Dim m As app_main.main = SignInToMain(d)
+            Dim english As String = m.M_About.Text
+            m.bLanguage.PerformClick()
+            Assert.Equal("th", dbSELECT("SELECT current FROM Language").Rows(0)(0))
+            Assert.Equal("th", currentLanguage)
+            Assert.NotEqual(english, m.M_About.Text)
+            m.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProduct()
+        FreshStart()
+        Dim shown As String = ""
+        Using d As New Dialogs(DialogResult.No,
+                               New Action(Of Form)(Sub(f)
+                                                       shown = CType(f, app_main.about).lProduct.Text
+                                                       CType(f, app_main.about).bOK.PerformClick()
+                                                   End Sub))
+            Dim m As app_main.main = SignInToMain(d)
+            m.M_About.PerformClick()
+            Assert.Equal("mini Dorm", shown)
+            m.Close()
+        End Using
+    End Sub
 End Class

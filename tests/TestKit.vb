@@ -7,8 +7,11 @@ Imports MySql.Data.MySqlClient
 ''' <summary>What the tests share: a fresh start of the program and answers to its dialogs.</summary>
 Public Module TestKit
 
-    ''' <summary>The program's own start-up routine on a new database file beside the test assembly.</summary>
+    ''' <summary>The program's own start-up routine on a new database file beside the test assembly, no window left open.</summary>
     Public Sub FreshStart()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         File.Delete(Path.Combine("DB", "data.db"))
         drarobex.startUp()
