@@ -72,7 +72,7 @@ Public Module TestKit
 End Module
 
 ''' <summary>
-''' Answers the modal windows that open while it lives, in the order they open: a DialogResult
+''' Answers the modal windows that open while it lives (not those already open), in the order they open: a DialogResult
 ''' closes the window with that result, an Action(Of Form) works the window itself. A message box
 ''' with no answer left is closed with OK; another window with no answer left is cancelled.
 ''' The texts of the message boxes are kept in Messages.
@@ -89,6 +89,7 @@ Public Class Dialogs
         For Each a As Object In answers
             replies.Enqueue(a)
         Next
+        seen.UnionWith(Application.OpenForms.Cast(Of Form)())
         tmr.Start()
     End Sub
 
