@@ -1141,3 +1141,7 @@ INSERT INTO Religion (ID, Name) VALUES (3, 'Islam');
 INSERT INTO Religion (ID, Name) VALUES (4, 'Other');
 INSERT INTO ReportMethod (ID, Name) VALUES (1, 'Direct');
 INSERT INTO ReportMethod (ID, Name) VALUES (2, 'Indirect');
+-- personal.vb selects the first row of these lists for an employee who has none yet
+INSERT INTO Nationality (ID, Name) VALUES (1, 'Thai');
+INSERT INTO Race (ID, Name) VALUES (1, 'Thai');
+INSERT INTO MilitaryStatus (ID, Name, tDesc) VALUES (1, 'Not applicable', '');
