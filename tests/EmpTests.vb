@@ -1,10 +1,31 @@
+Imports System.Reflection
 Imports emp
 
-''' <summary>The employee jobs, each run from c_main as the program opens it.</summary>
+''' <summary>The employee jobs, each run from c_main as emp's start opens it, then the rules they rest on.</summary>
 Public Class EmpTests
 
-    ''' <summary>The texts of the message boxes the windows worked by use() showed.</summary>
+    Private hub As c_main
+    ''' <summary>The texts of the message boxes that the windows worked by use() showed.</summary>
     Private msgs As New List(Of String)
+
+    ''' <summary>A fresh database, emp's own start and sign-in, and the employee main form.</summary>
+    Private Sub start()
+        FreshStart()
+        Using init As New _0_Init
+            init.Show()
+        End Using
+        Assert.True(signIn("admin", "admin"))
+        hub = New c_main
+        hub.Show()
+    End Sub
+
+    ''' <summary>Clicks the main form's menu entry; answers work the windows it opens, in order.</summary>
+    Private Sub menu(text As String, ParamArray answers() As Object)
+        Using d As New Dialogs(answers)
+            hub.ToolStrip1.Items.OfType(Of ToolStripDropDownButton)().SelectMany(Function(b) b.DropDownItems.Cast(Of ToolStripItem)()).First(Function(i) i.Text = text).PerformClick()
+            msgs.AddRange(d.Messages)
+        End Using
+    End Sub
 
     ''' <summary>
     ''' An answer that works the window as a T: body runs while a Dialogs of its own answers the
@@ -20,8 +41,47 @@ Public Class EmpTests
                End Sub
     End Function
 
+    ''' <summary>An employee made through New employee, with the code personal would give; the main form selects it.</summary>
+    Private Function addEmp(th As String, en As String, code As String) As String
+        menu("New employee", use(Of Ask_NewEmp)(Sub(a)
+                                                    a.tFirstNameTH.Text = th.Split(" "c)(0)
+                                                    a.tLastNameTH.Text = th.Split(" "c)(1)
+                                                    a.tFirstNameEN.Text = en.Split(" "c)(0)
+                                                    a.tLastNameEN.Text = en.Split(" "c)(1)
+                                                    a.bSubmit.PerformClick()
+                                                End Sub))
+        dbSAVE("UPDATE HrEmp SET EmpID=@p0 WHERE ID=@p1", Encode(code), hub.id)
+        Return hub.id
+    End Function
+
+    Private Function shownIds() As String()
+        Return hub.gEmp.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("ID").Value.ToString).ToArray()
+    End Function
+
+    Private Function one(sql As String, ParamArray values() As Object) As DataRow
+        Return dbSELECT(sql, values).Rows.Cast(Of DataRow)().Single()
+    End Function
+
+    ''' <summary>Answers a picker by taking the row whose name holds text.</summary>
+    Private Function pick(text As String) As Action(Of Form)
+        Return Sub(w)
+                   Dim p As select_list = CType(w, select_list)
+                   p.tFilter.Text = text
+                   p.OK_Button.PerformClick()
+               End Sub
+    End Function
+
+    Private Function tempFile(name As String) As String
+        Dim f As String = Path.Combine(Path.GetTempPath(), name)
+        Using b As New Bitmap(8, 8)
+            b.Save(f)
+        End Using
+        Return f
+    End Function
+
     <Fact>
     Public Sub EmpStartSignsInThenOpensTheEmployeeMainForm()
+        FreshStart()
         Dim init As New _0_Init
         init.Show()
         Using d As New Dialogs(DialogResult.OK, use(Of c_main)(Sub(f) f.bLoanAdd.PerformClick()))
@@ -34,5 +94,92 @@ Public Class EmpTests
         End Using
         Assert.Equal("Require [Employee], [Loan scheme] and [Amount] !", msgs.Single())
         Assert.Equal("Administrator", userNameFULL)
+    End Sub
+
+    <Fact>
+    Public Sub NewEmployeesNeedTheirFourNamesAndAreStoredEncoded()
+        start()
+        menu("New employee", use(Of Ask_NewEmp)(Sub(a)
+                                                    a.tFirstNameEN.Text = "Somchai"
+                                                    a.tLastNameEN.Text = "Jaidee"
+                                                    a.tFirstNameTH.Text = "สมชาย"
+                                                    a.bSubmit.PerformClick()
+                                                End Sub))
+        Assert.Equal("Require [Last Name - Thai] !", msgs.Single())
+        Assert.Empty(shownIds())
+        Dim a1 As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        Dim a2 As String = addEmp("สมศรี รักดี", "Somsri Rakdee", "E002")
+        Assert.Equal(2, shownIds().Length)
+        Assert.Equal(a2, hub.id)
+        Dim r As DataRow = one("SELECT * FROM HrEmp WHERE ID=@p0", a2)
+        Assert.Equal(Encode("สมศรี รักดี"), r("name"))
+        Assert.Equal({"สมศรี", "รักดี", "Somsri", "Rakdee", "1"}, {Decode(r("FirstName")), Decode(r("LastName")), Decode(r("FirstNameENG")), Decode(r("LastNameENG")), r("isActive").ToString})
+    End Sub
+
+    <Fact>
+    Public Sub FilterMatchesTheDecodedNamesDepartmentAndLevel()
+        start()
+        Dim a1 As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        Dim a2 As String = addEmp("สมศรี รักดี", "Somsri Rakdee", "E002")
+        ' As the forms store them: encoded (a1 has no level: the first one).
+        dbSAVE("UPDATE HrEmp SET departmentName=@p0, EmpLevel=@p1 WHERE ID=@p2", Encode("Sales"), Encode("Level 5"), a2)
+        menu("Filter", use(Of Ask_Filter_Emp)(Sub(f)
+                                                  f.tName.Text = "SOMCHAI"
+                                                  f.bFilter.PerformClick()
+                                              End Sub))
+        Assert.Equal({a1}, shownIds())
+        menu("Filter", use(Of Ask_Filter_Emp)(Sub(f)
+                                                  f.tDeptName.Text = "sal"
+                                                  f.cbbEmpLevel_From.SelectedIndex = 2
+                                                  f.bFilter.PerformClick()
+                                              End Sub))
+        Assert.Equal({a2}, shownIds())
+        menu("Filter", use(Of Ask_Filter_Emp)(Sub(f)
+                                                  f.cbbEmpLevel_To.SelectedIndex = 3
+                                                  f.bFilter.PerformClick()
+                                              End Sub))
+        Assert.Equal({a1}, shownIds())
+    End Sub
+
+    <Fact>
+    Public Sub PersonalDataIsSavedEncodedWithItsPictures()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        Dim pic As String = tempFile("emp.png")
+        menu("Personal data", use(Of personal)(Sub(p)
+                                                   p.tEmpID.Text = "A-17"
+                                                   p.tNickName.Text = "Chai"
+                                                   ' A double-click on a picture asks for the file.
+                                                   GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.myPic2.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
+                                                   p.tsbSAVE.PerformClick()
+                                               End Sub, New Action(Of Form)(Sub(d) FillFileDialog(d, pic))))
+        Dim r As DataRow = one("SELECT * FROM HrEmp WHERE ID=@p0", id)
+        Assert.Equal({"A-17", "Chai"}, {Decode(r("EmpID")), Decode(r("NickName"))})
+        Assert.Equal("emp.png", one("SELECT Name FROM imageEmp WHERE ID=@p0", id & "_2")(0))
+        Assert.Equal("A-17", hub.emp("Code"))
+        Assert.Equal({"Save completed"}, msgs.Skip(1))
+    End Sub
+
+    <Fact>
+    Public Sub EmergencyContactsNeedARelationWhichThenCannotBeDeleted()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Emergency contacts", use(Of contact_emerg)(Sub(c)
+                                                             c.tEmergencyName.Text = "Malee"
+                                                             c.bAddEContact.PerformClick()
+                                                             c.bMoreRelationEmergency.PerformClick()
+                                                             c.tEmergencyName.Text = "Malee"
+                                                             c.tEmergencyMobile.Text = "0812345678"
+                                                             c.bAddEContact.PerformClick()
+                                                         End Sub, DialogResult.OK, use(Of Ref_PIM_Relation)(Sub(r)
+                                                                                                                 r.tRelation.Text = "Mother"
+                                                                                                                 r.bAdd.PerformClick()
+                                                                                                             End Sub)))
+        Assert.Contains("Require [Relation] !", msgs)
+        Dim row As DataRow = one("SELECT * FROM EmergencyContactPerEmp WHERE EmpID=@p0", id)
+        Assert.Equal({"Malee", "0812345678"}, {Decode(row("EContactName")), Decode(row("Mobile"))})
+        menu("Relations", use(Of Ref_PIM_Relation)(Sub(r) r.bRemove.PerformClick()))
+        Assert.Equal("Can't delete ! Employee [E001 : สมชาย ใจดี- Emergency Contact] refer to it.", msgs.Last())
+        Assert.Equal(1, dbSELECT("SELECT * FROM Relation").Rows.Count)
     End Sub
 End Class

@@ -3,6 +3,8 @@ Public Class _0_Init
 
     Private Sub _0_Init_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         startUp()
+        ' The blank name column report_to fills, as app_main's main form sets it.
+        mySpace = If(isDesktopVerison, "'" & Space(201) & "'", "SPACE(200)")
     End Sub
 
     Private Sub bLogin_Click(sender As Object, e As EventArgs) Handles bLogin.Click

@@ -80,7 +80,7 @@ Partial Class c_main
         Me.gEmp.ReadOnly = True
         Me.gEmp.RowHeadersVisible = False
         Me.gEmp.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.gEmp.Size = New System.Drawing.Size(876, 330)
+        Me.gEmp.Size = New System.Drawing.Size(876, 280)
         Me.gEmp.TabIndex = 0
         '
         'lLoan
@@ -88,7 +88,7 @@ Partial Class c_main
         Me.lLoan.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lLoan.AutoSize = True
         Me.lLoan.ForeColor = System.Drawing.Color.Gray
-        Me.lLoan.Location = New System.Drawing.Point(12, 372)
+        Me.lLoan.Location = New System.Drawing.Point(12, 322)
         Me.lLoan.Name = "lLoan"
         '
         'gLoan
@@ -99,7 +99,7 @@ Partial Class c_main
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.gLoan.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.gLoan.BackgroundColor = System.Drawing.SystemColors.Window
-        Me.gLoan.Location = New System.Drawing.Point(12, 392)
+        Me.gLoan.Location = New System.Drawing.Point(12, 342)
         Me.gLoan.MultiSelect = False
         Me.gLoan.Name = "gLoan"
         Me.gLoan.ReadOnly = True
@@ -112,7 +112,7 @@ Partial Class c_main
         '
         Me.cbLoandef.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.cbLoandef.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbLoandef.Location = New System.Drawing.Point(12, 555)
+        Me.cbLoandef.Location = New System.Drawing.Point(12, 505)
         Me.cbLoandef.Name = "cbLoandef"
         Me.cbLoandef.Size = New System.Drawing.Size(250, 21)
         Me.cbLoandef.TabIndex = 2
@@ -120,7 +120,7 @@ Partial Class c_main
         'tLoanAmt
         '
         Me.tLoanAmt.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.tLoanAmt.Location = New System.Drawing.Point(270, 555)
+        Me.tLoanAmt.Location = New System.Drawing.Point(270, 505)
         Me.tLoanAmt.Name = "tLoanAmt"
         Me.tLoanAmt.Size = New System.Drawing.Size(100, 20)
         Me.tLoanAmt.TabIndex = 3
@@ -129,7 +129,7 @@ Partial Class c_main
         'bLoanAdd
         '
         Me.bLoanAdd.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.bLoanAdd.Location = New System.Drawing.Point(380, 553)
+        Me.bLoanAdd.Location = New System.Drawing.Point(380, 503)
         Me.bLoanAdd.Name = "bLoanAdd"
         Me.bLoanAdd.Size = New System.Drawing.Size(120, 24)
         Me.bLoanAdd.TabIndex = 4
@@ -138,7 +138,7 @@ Partial Class c_main
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(900, 590)
+        Me.ClientSize = New System.Drawing.Size(900, 540)
         Me.Controls.Add(Me.gEmp)
         Me.Controls.Add(Me.lLoan)
         Me.Controls.Add(Me.gLoan)
