@@ -29,11 +29,13 @@ Public Class EmpTests
 
     ''' <summary>
     ''' An answer that works the window as a T: body runs while a Dialogs of its own answers the
-    ''' windows body opens (the window itself is left open: None), then the window is closed.
+    ''' windows body opens (the windows open already, this one too, are left open: None), then
+    ''' the window is closed.
     ''' </summary>
     Private Function use(Of T As Form)(body As Action(Of T), ParamArray answers() As Object) As Action(Of Form)
         Return Sub(w)
-                   Using d As New Dialogs(New Object() {DialogResult.None}.Concat(answers).ToArray())
+                   Dim open As Integer = Application.OpenForms.Cast(Of Form)().Count(Function(f) f.Modal AndAlso f.Visible)
+                   Using d As New Dialogs(Enumerable.Repeat(CObj(DialogResult.None), open).Concat(answers).ToArray())
                        body(CType(w, T))
                        msgs.AddRange(d.Messages)
                    End Using
@@ -181,5 +183,110 @@ Public Class EmpTests
         menu("Relations", use(Of Ref_PIM_Relation)(Sub(r) r.bRemove.PerformClick()))
         Assert.Equal("Can't delete ! Employee [E001 : สมชาย ใจดี- Emergency Contact] refer to it.", msgs.Last())
         Assert.Equal(1, dbSELECT("SELECT * FROM Relation").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EducationNeedsInstituteAndLevelAndIsStoredEncoded()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Education", use(Of edu)(Sub(e)
+                                          e.tEduInstitute.Text = "Chulalongkorn"
+                                          e.bAddEdu.PerformClick()
+                                          e.tEduLevel.Text = "Bachelor"
+                                          e.tEduGPA.Text = "3.25"
+                                          e.bAddEdu.PerformClick()
+                                      End Sub))
+        Assert.Equal("Require [Level] !", msgs(0))
+        Dim r As DataRow = one("SELECT * FROM EduPerEmp WHERE EmpID=@p0", id)
+        Assert.Equal({"Chulalongkorn", "Bachelor", "3.25"}, {Decode(r("Institute")), Decode(r("Level")), Decode(r("GPA"))})
+    End Sub
+
+    <Fact>
+    Public Sub WorkExperienceNeedsCompanyAndPosition()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Work experience", use(Of work_exp)(Sub(w)
+                                                     w.tWorkExpCompany.Text = "Siam Steel"
+                                                     w.bAddWorkExp.PerformClick()
+                                                     w.tWorkExpPosition.Text = "Welder"
+                                                     w.tWorkExpSalary.Text = "15000"
+                                                     w.bAddWorkExp.PerformClick()
+                                                 End Sub))
+        Assert.Equal("Require [Position] !", msgs(0))
+        Dim r As DataRow = one("SELECT * FROM WorkExpPerEmp WHERE EmpID=@p0", id)
+        Assert.Equal({"Siam Steel", "Welder", "15000"}, {Decode(r("Company")), Decode(r("Position")), Decode(r("Salary"))})
+    End Sub
+
+    <Fact>
+    Public Sub LicencesNeedANumberAndAreRemovedByIt()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Licences", use(Of license)(Sub(l)
+                                             l.tLicenseName.Text = "Forklift"
+                                             l.bAddLicense.PerformClick()
+                                             l.tLicenseID.Text = "FL-001"
+                                             l.bAddLicense.PerformClick()
+                                         End Sub))
+        Assert.Equal("Require [License Number] !", msgs(0))
+        Assert.Equal("FL-001", Decode(one("SELECT ID FROM LicensePerEmp WHERE EmpID=@p0", id)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub AttachmentsAreStoredEncryptedUnderTheEmployee()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        Dim doc As String = tempFile("cv.png")
+        menu("Attachments", use(Of file_attach)(Sub(f) f.myAttachFile.bAdd.PerformClick(), New Action(Of Form)(Sub(d) FillFileDialog(d, doc))))
+        Dim r As DataRow = one("SELECT * FROM attachEmp WHERE ID=@p0", id)
+        Assert.Equal("cv.png", r("Name"))
+        Assert.NotEqual(File.ReadAllBytes(doc), CType(r("fData"), Byte()))
+    End Sub
+
+    <Fact>
+    Public Sub ReportingLinesLinkOtherEmployeesOnly()
+        start()
+        Dim boss As String = addEmp("สมศรี รักดี", "Somsri Rakdee", "E002")
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Reporting lines", use(Of report_to)(Sub(r)
+                                                      r.cbbChairman.SelectedValue = id
+                                                      r.bAddChairman.PerformClick()
+                                                      r.cbbChairman.SelectedValue = boss
+                                                      r.bAddChairman.PerformClick()
+                                                  End Sub))
+        Assert.Equal("Not allow to add yourselve !", msgs(0))
+        Assert.Equal(boss, one("SELECT ChairmanID FROM ChairManPerEmp WHERE EmpID=@p0", id)(0))
+    End Sub
+
+    <Fact>
+    Public Sub HealthRecordsAreListedForTheEmployee()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        Dim rows As Integer = 0
+        menu("Health", use(Of health)(Sub(h)
+                                          h.tsbAdd.PerformClick()
+                                          rows = h.DataGridView1.RowCount
+                                      End Sub, use(Of health_detail)(Sub(d)
+                                                                         d.bMoreEmp.PerformClick()
+                                                                         d.tSubject.Text = "Flu"
+                                                                         d.tsbSAVE.PerformClick()
+                                                                     End Sub, pick("สมชาย"))))
+        Assert.Equal(1, rows)
+        Assert.Equal({id, "Flu"}, one("SELECT id_emp, subject FROM c_health").ItemArray)
+    End Sub
+
+    <Fact>
+    Public Sub RewardsAreListedForTheEmployee()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        Dim rows As Integer = 0
+        menu("Rewards", use(Of reward)(Sub(h)
+                                           h.tsbAdd.PerformClick()
+                                           rows = h.DataGridView1.RowCount
+                                       End Sub, use(Of reward_detail)(Sub(d)
+                                                                          d.tSubject.Text = "Best worker"
+                                                                          d.tsbSAVE.PerformClick()
+                                                                      End Sub)))
+        Assert.Equal(1, rows)
+        Assert.Equal({id, "สมชาย ใจดี", "Best worker"}, one("SELECT id_emp, name_emp, subject FROM c_reward").ItemArray)
     End Sub
 End Class
