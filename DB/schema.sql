@@ -321,7 +321,7 @@ CREATE TABLE HrEmp (
     departmentName TEXT,
     section VARCHAR(255),
     sectionName TEXT,
-    Position INTEGER,
+    Position TEXT,
     positionName TEXT,
     employmentStatus VARCHAR(255),
     WorkShift VARCHAR(255),
