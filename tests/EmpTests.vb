@@ -289,4 +289,114 @@ Public Class EmpTests
         Assert.Equal(1, rows)
         Assert.Equal({id, "สมชาย ใจดี", "Best worker"}, one("SELECT id_emp, name_emp, subject FROM c_reward").ItemArray)
     End Sub
+
+    ''' <summary>The salary row no form writes: income 1 is the salary (เงินเดือน) that the penalty and the certificate read.</summary>
+    Private Sub addSalary(id As String, amt As Double)
+        dbSAVE("INSERT INTO Income(ID, Name) VALUES(1, 'เงินเดือน')")
+        dbSAVE("INSERT INTO IncomePerEmp(EmpID, IncomeID, Amount) VALUES(@p0, 1, @p1)", id, Encode(amt))
+    End Sub
+
+    <Fact>
+    Public Sub PenaltyWithDemotionLowersTheSalaryAndThePosition()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        addSalary(id, 30000)
+        dbSAVE("UPDATE HrEmp SET Position=@p0, positionName=@p1 WHERE ID=@p2", Encode(2), Encode("Supervisor"), id)
+        dbSAVE("INSERT INTO Position(ID, Name) VALUES(3, @p0)", Encode("Clerk"))
+        menu("Penalties", use(Of punish)(Sub(p) p.tsbAdd.PerformClick(),
+                                         use(Of punish_detail)(Sub(d)
+                                                                   d.tsbSAVE.PerformClick()
+                                                                   d.tSubject.Text = "Late ten times"
+                                                                   d.cbPunish_DePosition.Checked = True
+                                                                   d.bMorePosition.PerformClick()
+                                                                   d.tIncomeNew.Text = "25000"
+                                                                   d.tsbSAVE.PerformClick()
+                                                               End Sub, DialogResult.OK, pick("Clerk"), DialogResult.OK, DialogResult.Yes, DialogResult.Yes)))
+        Assert.Equal("ต้องใส่ [ ความผิด ]!", msgs(0))
+        Assert.Equal("25000", Decode(one("SELECT Amount FROM IncomePerEmp WHERE EmpID=@p0", id)(0)))
+        Dim e As DataRow = one("SELECT Position, positionName FROM HrEmp WHERE ID=@p0", id)
+        Assert.Equal({"3", "Clerk"}, {Decode(e(0)), Decode(e(1))})
+        Dim r As DataRow = one("SELECT status, p_deposition_oldincome, p_deposition_oldpositionname FROM c_punish WHERE id_emp=@p0", id)
+        Assert.Equal({"มีผล", "30000", "Supervisor"}, {r(0).ToString, r(1).ToString, r(2).ToString})
+    End Sub
+
+    <Fact>
+    Public Sub PromotionSavedTwiceKeepsOneRecord()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Promotions", use(Of promote)(Sub(p) p.tsbAdd.PerformClick(),
+                                           use(Of promote_detail)(Sub(d)
+                                                                      d.tReason.Text = "Good work"
+                                                                      d.tRemark.Text = "Yearly review"
+                                                                      d.tPositionNew.Text = "Lead"
+                                                                      d.tDeptNew.Text = "Sales"
+                                                                      d.tSectionNew.Text = "Team A"
+                                                                      d.tIncomeNew.Text = "32000"
+                                                                      d.tsbSAVE.PerformClick()
+                                                                      d.tReason.Text = "Very good work"
+                                                                      d.tsbSAVE.PerformClick()
+                                                                  End Sub)))
+        Assert.Equal({id, "Very good work", "Lead"}, one("SELECT id_emp, reason, position_new FROM c_promote").ItemArray.Select(Function(v) v.ToString))
+    End Sub
+
+    <Fact>
+    Public Sub ProbationIsRecordedThenApprovedAndLocked()
+        start()
+        Dim boss As String = addEmp("สมศรี รักดี", "Somsri Rakdee", "E002")
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Probation", use(Of probation)(Sub(p)
+                                                p.tRemark.Text = "Three months"
+                                                p.tsbSAVE.PerformClick()
+                                            End Sub))
+        menu("Probation", use(Of probation)(Sub(p)
+                                                p.bApprove.PerformClick()
+                                                p.bMore_Approver.PerformClick()
+                                                p.rdPass.Checked = True
+                                                p.bApprove.PerformClick()
+                                            End Sub, DialogResult.OK, pick("สมศรี")))
+        Assert.Contains("ต้องใส่ [ ผู้ประเมินผล ]!", msgs)
+        Dim r As DataRow = one("SELECT name_emp, remark, id_approver, is_approve FROM c_probation WHERE id_emp=@p0", id)
+        Assert.Equal({"สมชาย ใจดี", "Three months", boss, "1"}, r.ItemArray.Select(Function(v) v.ToString))
+        Dim locked As Boolean = False
+        menu("Probation", use(Of probation)(Sub(p) locked = Not p.tsbSAVE.Enabled))
+        Assert.True(locked)
+    End Sub
+
+    <Fact>
+    Public Sub GuaranteeNeedsTwoGuarantors()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Guarantee", use(Of guarantee_detail)(Sub(g)
+                                                       g.tInLocation.Text = "Bangkok"
+                                                       g.tAmt.Text = "50000"
+                                                       g.tPerson1.Text = "Malee"
+                                                       g.tsbSAVE.PerformClick()
+                                                       g.tPerson2.Text = "Mana"
+                                                       g.tsbSAVE.PerformClick()
+                                                   End Sub))
+        Assert.Equal("ต้องใส่ [ ผู้ค้ำประกันลำดับ 2 ]!", msgs(0))
+        Assert.Equal({"HR000001", "Malee", "Mana", "50000"}, one("SELECT id, person1, person2, amt FROM c_guarantee WHERE id_emp=@p0", id).ItemArray.Select(Function(v) v.ToString))
+    End Sub
+
+    <Fact>
+    Public Sub EmploymentContractIsAddedOnceThenOpensForEditing()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Employment contract", use(Of jobcontract_detail)(Sub(c)
+                                                                   c.tInLocation.Text = "Bangkok"
+                                                                   c.tsbSAVE.PerformClick()
+                                                                   c.tEmploy.Tag = "1" : c.tEmploy.Text = "Permanent"
+                                                                   c.tPosition.Tag = "3" : c.tPosition.Text = "Clerk"
+                                                                   c.tDept.Tag = "D1" : c.tDept.Text = "Sales"
+                                                                   c.tSection.Tag = "" : c.tIncome.Text = "20000"
+                                                                   c.tsbSAVE.PerformClick()
+                                                                   c.tRemark.Text = "Signed"
+                                                                   c.tsbSAVE.PerformClick()
+                                                               End Sub))
+        Assert.Equal("ต้องใส่ [ รูปแบบการจ้างงาน ]!", msgs(0))
+        Assert.Equal({"HR000001", id, "Signed"}, one("SELECT id, id_emp, remark FROM c_contract").ItemArray.Select(Function(v) v.ToString))
+        Dim shown As String = ""
+        menu("Employment contract", use(Of jobcontract_detail)(Sub(c) shown = c.tId.Text & " " & c.tRemark.Text))
+        Assert.Equal("HR000001 Signed", shown)
+    End Sub
 End Class

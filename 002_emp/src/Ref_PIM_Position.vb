@@ -59,7 +59,7 @@ Public NotInheritable Class Ref_PIM_Position
 
         ' A position still referenced by any employee is kept; only the first match is named in
         ' the message.
-        Dim dt As DataTable = drarobex.dbSELECT("SELECT empID, FirstName, LastName FROM HrEmp WHERE Position=" & selID)
+        Dim dt As DataTable = drarobex.dbSELECT("SELECT empID, FirstName, LastName FROM HrEmp WHERE Position='" & drarobex.Encode(selID) & "'")
         If 0 <> dt.Rows.Count Then
             MsgBox("Can't delete ! Employee [" & drarobex.Decode(dt.Rows(0)("empID")) & " : " & drarobex.Decode(dt.Rows(0)("FirstName")) & " " & drarobex.Decode(dt.Rows(0)("LastName")) & "] refer to it.", MsgBoxStyle.Information, "")
             Return
