@@ -399,4 +399,105 @@ Public Class EmpTests
         menu("Employment contract", use(Of jobcontract_detail)(Sub(c) shown = c.tId.Text & " " & c.tRemark.Text))
         Assert.Equal("HR000001 Signed", shown)
     End Sub
+
+    ''' <summary>The rows of a grid the report stand-in shows: "Parameters" or a data set.</summary>
+    Private Function reportRows(viewer As Control, grid As String) As DataGridViewRow()
+        Return Descendants(viewer).OfType(Of DataGridView)().Single(Function(g) g.Name = grid).Rows.Cast(Of DataGridViewRow)().ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ProvidentFundMembershipsGoToTheListedEmployee()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Provident funds", use(Of pfdef)(Sub(p) p.tsbAdd.PerformClick(),
+                                              use(Of pfdef_detail)(Sub(d)
+                                                                       d.tName.Text = "กองทุน ก"
+                                                                       d.tNameEN.Text = "Fund A"
+                                                                       d.tNameBrief.Text = "FA"
+                                                                       d.tCode.Text = "001"
+                                                                       d.tDeduct_corp.Text = "3"
+                                                                       d.tDeduct_emp.Text = "5"
+                                                                       d.tsbSAVE.PerformClick()
+                                                                   End Sub)))
+        ' The first membership is added to an empty list: the employee is picked. The second one
+        ' takes the employee of the listed membership.
+        menu("Provident fund", use(Of pf)(Sub(p)
+                                              p.tsbAdd.PerformClick()
+                                              p.tsbAdd.PerformClick()
+                                          End Sub, use(Of pf_detail)(Sub(d)
+                                                                         d.bMoreEmp.PerformClick()
+                                                                         d.bMorePF.PerformClick()
+                                                                         d.tsbSAVE.PerformClick()
+                                                                     End Sub, pick("สมชาย"), pick("")),
+                                                   use(Of pf_detail)(Sub(d)
+                                                                         d.bMorePF.PerformClick()
+                                                                         d.tsbSAVE.PerformClick()
+                                                                     End Sub, pick(""))))
+        Dim rows As DataTable = dbSELECT("SELECT id_emp, name_pf, deduct_emp FROM c_pf")
+        Assert.Equal({id, id}, rows.Rows.Cast(Of DataRow)().Select(Function(r) r("id_emp").ToString))
+        Assert.Equal({"กองทุน ก", "5"}, {rows.Rows(1)("name_pf").ToString, rows.Rows(1)("deduct_emp").ToString})
+    End Sub
+
+    <Fact>
+    Public Sub LeaveEntitlementsAreTheShiftHoursOfTheTickedDays()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        ' The work shift and the leave types come from app_main's forms.
+        dbSAVE("INSERT INTO c_shift(id, name, hrs_day) VALUES('S1', 'Day', 8)")
+        dbSAVE("UPDATE HrEmp SET WorkShift='S1' WHERE ID=@p0", id)
+        dbSAVE("INSERT INTO c_leavetype(id, name, days, is_money) VALUES('L1', 'Sick', 30, 1), ('L2', 'Personal', 3, 0)")
+        menu("Leave entitlements", use(Of c_leave_emp)(Sub(l)
+                                                           l.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("name").Value = "Sick").Cells("isActive").Value = True
+                                                           l.tsbSave.PerformClick()
+                                                       End Sub, DialogResult.Yes))
+        Assert.Equal({id, "L1", "240"}, one("SELECT id_emp, id_lv, hrs FROM c_leave_emp").ItemArray.Select(Function(v) v.ToString))
+    End Sub
+
+    <Fact>
+    Public Sub LoanIsPaidOutAndRepaidWithinItsTotals()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Loan schemes", use(Of loandef)(Sub(l) l.tsbAdd.PerformClick(),
+                                             use(Of loandef_detail)(Sub(d)
+                                                                        d.tName.Text = "Emergency loan"
+                                                                        d.tAmtMax.Text = "50000"
+                                                                        d.tInterest.Text = "0"
+                                                                        d.tsbSAVE.PerformClick()
+                                                                    End Sub)))
+        hub.tLoanAmt.Text = "10000"
+        hub.bLoanAdd.PerformClick()
+        Dim receipt As DataGridViewRow() = Nothing
+        menu("Payout", use(Of loan_issue)(Sub(i)
+                                              i.tPaidAmt.Text = "12000"
+                                              i.tsbSAVE.PerformClick()
+                                              i.tPaidAmt.Text = "10000"
+                                              i.tsbSAVE.PerformClick()
+                                              i.tsbPrint.PerformClick()
+                                          End Sub, DialogResult.OK, DialogResult.OK, DialogResult.OK, use(Of printdoc)(Sub(p) receipt = reportRows(p, "DataSet1"))))
+        Assert.Contains("จำนวนเงินที่จ่าย เกินจำนวนค้างจ่าย!", msgs)
+        Assert.Equal("10000", receipt.Single().Cells("amt").Value.ToString)
+        menu("Repayment", use(Of loan_receive)(Sub(r)
+                                                   r.tReceiveAmt.Text = "12000"
+                                                   r.tsbSAVE.PerformClick()
+                                                   r.tReceiveAmt.Text = "4000"
+                                                   r.tsbSAVE.PerformClick()
+                                               End Sub))
+        Assert.Contains("จำนวนเงินที่รับ เกินจำนวนเงินที่ค้างชำระคืน!", msgs)
+        Assert.Equal({id, "Emergency loan", "10000", "10000", "4000"}, one("SELECT id_emp, name_loan, total_loan, total_paid, total_return FROM c_loan").ItemArray.Select(Function(v) v.ToString))
+        Dim hist As Integer = 0
+        menu("History", use(Of loan_hist)(Sub(h) hist = h.DataGridView1.RowCount))
+        Assert.Equal(2, hist)
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeCardSettingsAreSavedAndRestored()
+        start()
+        menu("Employee card settings", use(Of Ask_EmpCardParam)(Sub(c)
+                                                                    c.numCardWidth.Value = 300
+                                                                    c.tsbSAVE.PerformClick()
+                                                                End Sub))
+        Assert.Equal("300", one("SELECT cWidth FROM HrEmpCard WHERE isDefault=0")(0).ToString)
+        menu("Employee card settings", use(Of Ask_EmpCardParam)(Sub(c) c.tsbRESTORE.PerformClick()))
+        Assert.Equal("340", one("SELECT cWidth FROM HrEmpCard WHERE isDefault=0")(0).ToString)
+    End Sub
 End Class
