@@ -29,13 +29,11 @@ Public Class EmpTests
 
     ''' <summary>
     ''' An answer that works the window as a T: body runs while a Dialogs of its own answers the
-    ''' windows body opens (the windows open already, this one too, are left open: None), then
-    ''' the window is closed.
+    ''' windows body opens, then the window is closed.
     ''' </summary>
     Private Function use(Of T As Form)(body As Action(Of T), ParamArray answers() As Object) As Action(Of Form)
         Return Sub(w)
-                   Dim open As Integer = Application.OpenForms.Cast(Of Form)().Count(Function(f) f.Modal AndAlso f.Visible)
-                   Using d As New Dialogs(Enumerable.Repeat(CObj(DialogResult.None), open).Concat(answers).ToArray())
+                   Using d As New Dialogs(answers)
                        body(CType(w, T))
                        msgs.AddRange(d.Messages)
                    End Using
@@ -53,6 +51,7 @@ Public Class EmpTests
                                                     a.bSubmit.PerformClick()
                                                 End Sub))
         dbSAVE("UPDATE HrEmp SET EmpID=@p0 WHERE ID=@p1", Encode(code), hub.id)
+        hub.refreshList()
         Return hub.id
     End Function
 
@@ -416,6 +415,8 @@ Public Class EmpTests
                                                                        d.tNameBrief.Text = "FA"
                                                                        d.tCode.Text = "001"
                                                                        d.tDeduct_corp.Text = "3"
+                                                                       d.tDeduct_emp.Text = "4"
+                                                                       d.tsbSAVE.PerformClick()
                                                                        d.tDeduct_emp.Text = "5"
                                                                        d.tsbSAVE.PerformClick()
                                                                    End Sub)))
@@ -435,6 +436,7 @@ Public Class EmpTests
                                                                      End Sub, pick(""))))
         Dim rows As DataTable = dbSELECT("SELECT id_emp, name_pf, deduct_emp FROM c_pf")
         Assert.Equal({id, id}, rows.Rows.Cast(Of DataRow)().Select(Function(r) r("id_emp").ToString))
+        ' The fund, saved twice, keeps the second deduction.
         Assert.Equal({"กองทุน ก", "5"}, {rows.Rows(1)("name_pf").ToString, rows.Rows(1)("deduct_emp").ToString})
     End Sub
 
@@ -499,5 +501,62 @@ Public Class EmpTests
         Assert.Equal("300", one("SELECT cWidth FROM HrEmpCard WHERE isDefault=0")(0).ToString)
         menu("Employee card settings", use(Of Ask_EmpCardParam)(Sub(c) c.tsbRESTORE.PerformClick()))
         Assert.Equal("340", one("SELECT cWidth FROM HrEmpCard WHERE isDefault=0")(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub EveryReferenceEditorOpensAndAPositionInUseIsKept()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        For Each entry As ToolStripItem In hub.tsRef.DropDownItems
+            menu(entry.Text, use(Of Form)(Sub(f)
+                                          End Sub))
+        Next
+        Assert.Equal(New String() {}, msgs.ToArray())
+        menu("Positions", use(Of Ref_PIM_Position)(Sub(p)
+                                                       p.tPosition.Text = "Clerk"
+                                                       p.bAdd.PerformClick()
+                                                   End Sub))
+        ' As a demotion leaves it: the position id encoded.
+        dbSAVE("UPDATE HrEmp SET Position=@p0 WHERE ID=@p1", Encode(1), id)
+        menu("Positions", use(Of Ref_PIM_Position)(Sub(p) p.bRemove.PerformClick()))
+        Assert.Equal("Can't delete ! Employee [E001 : สมชาย ใจดี] refer to it.", msgs.Last())
+        Assert.Equal(1, dbSELECT("SELECT * FROM Position").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub SalaryAndWorkCertificatesShowTheEmployee()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        addSalary(id, 30000)
+        dbSAVE("UPDATE HrEmp SET positionName=@p0 WHERE ID=@p1", Encode("Clerk"), id)
+        Dim salary As DataGridViewRow() = Nothing, work As DataGridViewRow() = Nothing
+        menu("Salary certificate", use(Of repSalaryConfirm)(Sub(r) salary = reportRows(r, "Parameters")))
+        menu("Work certificate", use(Of repWorkConfirm)(Sub(r) work = reportRows(r, "DataSet1")))
+        Assert.Equal({"HR000001", "30000"}, salary.Where(Function(r) {"docID", "salary"}.Contains(r.Cells(0).Value)).Select(Function(r) r.Cells(1).Value))
+        Assert.Equal({"E001", "สมชาย", "Clerk"}, {"empID", "firstName", "PositionName"}.Select(Function(c) work.Single().Cells(c).Value.ToString))
+    End Sub
+
+    <Fact>
+    Public Sub IncomeAdjustmentAndTimeAttendanceReportsPrint()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        ' A promotion and a demotion as their forms write them; a period's attendance as payroll writes it.
+        dbSAVE("INSERT INTO c_promote(id, id_emp, name_emp, reason, date_effect, income_old, income_new) VALUES('P1', @p0, 'สมชาย ใจดี', 'Good', @p1, 25000, 28000)", id, Now.AddDays(-1))
+        dbSAVE("INSERT INTO c_punish(id, status, id_emp, name_emp, subject, punish_date, p_deposition, p_deposition_oldincome, p_deposition_newincome) VALUES('HR000001', 'มีผล', @p0, 'สมชาย ใจดี', 'Late', @p1, 1, 30000, 25000)", id, Now.AddDays(-5))
+        dbSAVE("INSERT INTO c_payroll_period(id, name, dayFrom, dayTo) VALUES('P1', 'Period 1', @p0, @p1)", Now.AddDays(-30).Date, Now.AddDays(-1).Date)
+        dbSAVE("INSERT INTO c_ta(id_period, id_emp, name_emp, cnt_late, cnt_absent) VALUES('P1', @p0, 'สมชาย ใจดี', 2, 1)", id)
+        Dim shown As New List(Of Integer)
+        Dim printed As New List(Of Integer)
+        Dim print As Action(Of Form) = use(Of printdoc)(Sub(p) printed.Add(reportRows(p, "DataSet1").Length))
+        menu("Income adjustments", use(Of repIncomeAdjust)(Sub(r)
+                                                               shown.Add(r.DataGridView1.RowCount)
+                                                               r.tsbPrint.PerformClick()
+                                                           End Sub, print))
+        menu("Time attendance", use(Of repTA)(Sub(r)
+                                                  shown.Add(r.DataGridView1.RowCount)
+                                                  r.tsbPrint.PerformClick()
+                                              End Sub, print))
+        Assert.Equal({2, 1}, shown)
+        Assert.Equal({2, 1}, printed)
     End Sub
 End Class

@@ -86,6 +86,9 @@ Public Class repSalaryConfirm
         Dim p033 As New ReportParameter("AddrENG", dt02.Rows(0)("AddressENG").ToString)
 
 
+        ' As repWorkConfirm does: a date not yet set shows today instead of failing the load.
+        If IsDBNull(dta.Rows(0)("joinDate")) Then dta.Rows(0)("joinDate") = Now
+        If IsDBNull(dta.Rows(0)("ResignDate")) Then dta.Rows(0)("ResignDate") = Now
         Dim p1 = New ReportParameter("joinDate", CDate(dta.Rows(0)("joinDate")).ToString("dd MMMM yyyy", myDTFI))
         Dim p2 = New ReportParameter("endDate", CDate(dta.Rows(0)("ResignDate")).ToString("dd MMMM yyyy", myDTFI))
         Dim p3 = New ReportParameter("createDate", Now.ToString("dd MMMM yyyy", myDTFI))
