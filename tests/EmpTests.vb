@@ -559,4 +559,32 @@ Public Class EmpTests
         Assert.Equal({2, 1}, shown)
         Assert.Equal({2, 1}, printed)
     End Sub
+
+    <Fact>
+    Public Sub MainMenuAndTheLeaveFormOpenTheEmployeeMainForm()
+        start()
+        addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        Dim id As String = addEmp("สมศรี รักดี", "Somsri Rakdee", "E002")
+        hub.Close()
+        Using d As New Dialogs(DialogResult.No)
+            Dim f As app_main.login = app_main.My.MyProject.Forms.login
+            f.Show()
+            f.tUsr.Text = "admin"
+            f.tPwd.Text = "admin"
+            f.bLogin.PerformClick()
+            Dim m As app_main.main = Application.OpenForms.OfType(Of app_main.main)().Single()
+            m.M_Ref_Employee.PerformClick()
+            Assert.Equal(2, m.MdiChildren.OfType(Of c_main)().Single().gEmp.RowCount)
+            m.Close()
+        End Using
+        ' The leave form shows its employee's record by HrEmp.ID.
+        Dim l As New app_main.leave_detail With {.actionMode = "ADD"}
+        l.Show()
+        l.tId.Tag = id
+        Dim shown As String = ""
+        Using d As New Dialogs(use(Of c_main)(Sub(c) shown = c.emp("ID")))
+            l.Button1.PerformClick()
+        End Using
+        Assert.Equal(id, shown)
+    End Sub
 End Class
