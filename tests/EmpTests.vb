@@ -520,7 +520,11 @@ Public Class EmpTests
         dbSAVE("UPDATE HrEmp SET Position=@p0 WHERE ID=@p1", Encode(1), id)
         menu("Positions", use(Of Ref_PIM_Position)(Sub(p) p.bRemove.PerformClick()))
         Assert.Equal("Can't delete ! Employee [E001 : สมชาย ใจดี] refer to it.", msgs.Last())
-        Assert.Equal(1, dbSELECT("SELECT * FROM Position").Rows.Count)
+        dbSAVE("INSERT INTO Income(ID, Name) VALUES(2, 'Overtime')")
+        dbSAVE("INSERT INTO IncomePerEmp(EmpID, IncomeID, Amount) VALUES(@p0, 2, @p1)", id, Encode(500))
+        menu("Incomes", use(Of Ref_PIM_Income)(Sub(p) p.bRemove.PerformClick()))
+        Assert.Equal("Can't delete ! Employee [E001 : สมชาย ใจดี] refer to it.", msgs.Last())
+        Assert.Equal(2, dbSELECT("SELECT * FROM Position UNION ALL SELECT ID, Name FROM Income").Rows.Count)
     End Sub
 
     <Fact>
