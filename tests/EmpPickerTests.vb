@@ -24,9 +24,7 @@ Public Class EmpPickerTests
     ''' </summary>
     Private Function work(Of T As Form)(body As Action(Of T)) As Action(Of Form)
         Return Sub(w)
-                   ' The first window the inner Dialogs meets is w itself: it is left as it is.
-                   Using d As New Dialogs(New Action(Of Form)(Sub(x)
-                                                              End Sub))
+                   Using d As New Dialogs()
                        body(CType(w, T))
                        messages.AddRange(d.Messages)
                    End Using
