@@ -544,8 +544,7 @@ Public Class EmpTests
     Public Sub IncomeAdjustmentAndTimeAttendanceReportsPrint()
         start()
         Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
-        ' A promotion and a demotion as their forms write them; a period's attendance as payroll writes it.
-        dbSAVE("INSERT INTO c_promote(id, id_emp, name_emp, reason, date_effect, income_old, income_new) VALUES('P1', @p0, 'สมชาย ใจดี', 'Good', @p1, 25000, 28000)", id, Now.AddDays(-1))
+        ' A demotion without any promotion, as its form writes it; a period's attendance as payroll writes it.
         dbSAVE("INSERT INTO c_punish(id, status, id_emp, name_emp, subject, punish_date, p_deposition, p_deposition_oldincome, p_deposition_newincome) VALUES('HR000001', 'มีผล', @p0, 'สมชาย ใจดี', 'Late', @p1, 1, 30000, 25000)", id, Now.AddDays(-5))
         dbSAVE("INSERT INTO c_payroll_period(id, name, dayFrom, dayTo) VALUES('P1', 'Period 1', @p0, @p1)", Now.AddDays(-30).Date, Now.AddDays(-1).Date)
         dbSAVE("INSERT INTO c_ta(id_period, id_emp, name_emp, cnt_late, cnt_absent) VALUES('P1', @p0, 'สมชาย ใจดี', 2, 1)", id)
@@ -560,8 +559,8 @@ Public Class EmpTests
                                                   shown.Add(r.DataGridView1.RowCount)
                                                   r.tsbPrint.PerformClick()
                                               End Sub, print))
-        Assert.Equal({2, 1}, shown)
-        Assert.Equal({2, 1}, printed)
+        Assert.Equal({1, 1}, shown)
+        Assert.Equal({1, 1}, printed)
     End Sub
 
     <Fact>

@@ -69,7 +69,7 @@ Public Class repIncomeAdjust
         dtRes.DefaultView.Sort = "name_emp ASC, date_effect"
         dtRes = dtRes.DefaultView.ToTable
 
-        If dtPromote.Rows.Count <> 0 Then
+        If dtRes.Rows.Count <> 0 Then
             DataGridView1.DataSource = dtRes
         Else
             DataGridView1.DataSource = Nothing

@@ -176,9 +176,18 @@ Partial Public Class drarobex
         Return prefix & Format(num, "000000")
     End Function
 
+    ''' <summary>
+    ''' The rows of both tables, which have the same columns in the same order. The columns take
+    ''' any value: a query that finds no rows may type a column otherwise than one that does.
+    ''' </summary>
     Public Shared Function mergeDt(dt1 As DataTable, dt2 As DataTable) As DataTable
-        Dim dt As DataTable = dt1.Copy()
-        dt.Merge(dt2, False, MissingSchemaAction.Add)
+        Dim dt As DataTable = dt1.Clone()
+        For Each c As DataColumn In dt.Columns
+            c.DataType = GetType(Object)
+        Next
+        For Each r As DataRow In dt1.Rows.Cast(Of DataRow)().Concat(dt2.Rows.Cast(Of DataRow)())
+            dt.Rows.Add(r.ItemArray)
+        Next
         Return dt
     End Function
 
