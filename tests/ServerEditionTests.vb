@@ -87,4 +87,12 @@ Public Class ServerEditionTests
         End Using
         Assert.Equal("สัญญาเช่า 12 เดือน", File.ReadAllText(Path.Combine("DB", "TEM4", "8", "3", "TEMP", "server-note.txt")))
     End Sub
+    <Fact>
+    Public Sub PartsStartedOnTheirOwnSignInOnTheServer()
+        FreshServer()
+        ServerValue("UPDATE Login SET Password='" & AES_Encrypt("on-server", "123456") & "'")
+        Assert.False(signIn("admin", "admin"))
+        Assert.True(signIn("admin", "on-server"))
+        Assert.Contains("Server=127.0.0.1;", connString_mySql)
+    End Sub
 End Class
