@@ -2,10 +2,12 @@ Imports fn.drarobex
 
 ''' <summary>
 ''' ID/Name list of product categories. Ref_Product stores Category unquoted, so IDs are numbers:
-''' the highest in the table plus one. unit and vendor are the same list over their own tables.
+''' the highest in the table plus one. unit and vendor are the same list over their own tables,
+''' whose IDs are text (Ref_Product.UnitID, MntAssetPartAlter.vendorID): a new getID().
 ''' </summary>
 Public Class category
     Protected refTableName As String = "MntRefCategory"
+    Protected isTextID As Boolean = False
     Dim colID As Integer = 0
     Dim colName As Integer = 1
 
@@ -15,7 +17,7 @@ Public Class category
 
     Sub refreshList()
         DataGridView1.DataSource = dbSELECT("SELECT ID, Name FROM " & refTableName & " ORDER BY Name")
-        DataGridView1.Columns(colID).Width = 60
+        DataGridView1.Columns(colID).Visible = False
         DataGridView1.Columns(colName).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
     End Sub
 
@@ -30,7 +32,7 @@ Public Class category
             Exit Sub
         End If
         If MsgBox("Add [" & name & "] ?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-            dbSAVE("INSERT INTO " & refTableName & "(ID, Name) VALUES(@p0, @p1)", GetMaxID(refTableName) + 1, name)
+            dbSAVE("INSERT INTO " & refTableName & "(ID, Name) VALUES(@p0, @p1)", If(isTextID, getID(), CObj(GetMaxID(refTableName) + 1)), name)
             addLog(Me.Name, "", "Add [" & name & "]")
             tName.Text = ""
             refreshList()

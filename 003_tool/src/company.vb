@@ -24,16 +24,9 @@ Public NotInheritable Class company
             With dt.Rows(0)
                 tName.Text = .Item("Name").ToString
                 tNameENG.Text = .Item("NameENG").ToString
-                tAddress.Text = .Item("Address").ToString
-                tAddressENG.Text = .Item("AddressENG").ToString
-                tProvince.Text = .Item("Province").ToString
-                tCountry.Text = .Item("Country").ToString
-                tZipCode.Text = .Item("ZipCode").ToString
-                tPhone.Text = .Item("Phone").ToString
-                tFax.Text = .Item("Fax").ToString
+                tRegisterID.Text = .Item("RegisterID").ToString
                 tMail.Text = .Item("MailPrimary").ToString
                 tWebSite.Text = .Item("WebSite").ToString
-                tRegisterID.Text = .Item("RegisterID").ToString
                 tVAT.Text = Math.Round(100 * Val(.Item("VAT").ToString), 4)
                 tHoldingTax.Text = Math.Round(100 * Val(.Item("HoldingTax").ToString), 4)
                 tCurrency.Text = .Item("mainCurrency").ToString
@@ -48,6 +41,24 @@ Public NotInheritable Class company
         myPicLogo.AddLogPicID = "Company"
         myPicLogo.SetBorder(1)
         myPicLogo.viewPic()
+    End Sub
+
+    ''' <summary>
+    ''' The company's address is its main branch's (vCompany joins the two), so picking a branch shows
+    ''' its address and saving writes the address back to it.
+    ''' </summary>
+    Private Sub cbBranch_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbBranch.SelectedIndexChanged
+        Dim dt As DataTable = dbSELECT("SELECT * FROM CompanyBranch WHERE branchID=@p0", CStr(cbBranch.SelectedValue))
+        If dt.Rows.Count = 0 Then Exit Sub
+        With dt.Rows(0)
+            tAddress.Text = .Item("Address").ToString
+            tAddressENG.Text = .Item("AddressENG").ToString
+            tProvince.Text = .Item("Province").ToString
+            tCountry.Text = .Item("Country").ToString
+            tZipCode.Text = .Item("ZipCode").ToString
+            tPhone.Text = .Item("Phone").ToString
+            tFax.Text = .Item("Fax").ToString
+        End With
     End Sub
 
     Private Sub tVAT_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tVAT.KeyPress, tHoldingTax.KeyPress
@@ -66,9 +77,10 @@ Public NotInheritable Class company
         End If
         If MsgBox("บันทึก?", MsgBoxStyle.OkCancel, "") <> MsgBoxResult.Ok Then Exit Sub
 
-        dbSAVE("UPDATE Company SET Name=@p0, NameENG=@p1, Address=@p2, AddressENG=@p3, Province=@p4, Country=@p5, ZipCode=@p6, Phone=@p7, Fax=@p8, MailPrimary=@p9, WebSite=@p10, RegisterID=@p11, VAT=@p12, HoldingTax=@p13, mainCurrency=@p14, mainBranch=@p15",
-               tName.Text, tNameENG.Text, tAddress.Text, tAddressENG.Text, tProvince.Text, tCountry.Text, tZipCode.Text, tPhone.Text, tFax.Text,
-               tMail.Text, tWebSite.Text, tRegisterID.Text, Val(tVAT.Text) / 100, Val(tHoldingTax.Text) / 100, tCurrency.Text, cbBranch.SelectedValue)
+        dbSAVE("UPDATE Company SET Name=@p0, NameENG=@p1, RegisterID=@p2, MailPrimary=@p3, WebSite=@p4, VAT=@p5, HoldingTax=@p6, mainCurrency=@p7, mainBranch=@p8",
+               tName.Text, tNameENG.Text, tRegisterID.Text, tMail.Text, tWebSite.Text, Val(tVAT.Text) / 100, Val(tHoldingTax.Text) / 100, tCurrency.Text, cbBranch.SelectedValue)
+        dbSAVE("UPDATE CompanyBranch SET Address=@p0, AddressENG=@p1, Province=@p2, Country=@p3, ZipCode=@p4, Phone=@p5, Fax=@p6 WHERE branchID=@p7",
+               tAddress.Text, tAddressENG.Text, tProvince.Text, tCountry.Text, tZipCode.Text, tPhone.Text, tFax.Text, cbBranch.SelectedValue)
         addLog(Me.Name, "Company", "Modify company info " & tName.Text)
         MsgBox("Save completed", MsgBoxStyle.Information, "")
     End Sub

@@ -4,6 +4,7 @@ Public Class unit
 
     Public Sub New()
         refTableName = "MntRefUnit"
+        isTextID = True
         Name = "unit"
         Text = "Product unit"
     End Sub

@@ -4,6 +4,7 @@ Public Class vendor
 
     Public Sub New()
         refTableName = "MntRefVendor"
+        isTextID = True
         Name = "vendor"
         Text = "Vendor"
     End Sub
