@@ -1141,3 +1141,9 @@ INSERT INTO Religion (ID, Name) VALUES (3, 'Islam');
 INSERT INTO Religion (ID, Name) VALUES (4, 'Other');
 INSERT INTO ReportMethod (ID, Name) VALUES (1, 'Direct');
 INSERT INTO ReportMethod (ID, Name) VALUES (2, 'Indirect');
+-- account types of the chart of accounts (select_acc_edit numbers an account after its type: 1000001)
+INSERT INTO ref_acc_type (ID, Name) VALUES ('1', 'Assets');
+INSERT INTO ref_acc_type (ID, Name) VALUES ('2', 'Liabilities');
+INSERT INTO ref_acc_type (ID, Name) VALUES ('3', 'Equity');
+INSERT INTO ref_acc_type (ID, Name) VALUES ('4', 'Revenue');
+INSERT INTO ref_acc_type (ID, Name) VALUES ('5', 'Expenses');
