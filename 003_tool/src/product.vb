@@ -288,7 +288,7 @@ Public NotInheritable Class product
         ComboCategory.SelectedIndex = 0
         ComboUnit.SelectedIndex = 0
 
-        If checkExistID("partID", Trim(tPartName.Tag), "Part") Then
+        If checkExistID("partID", Trim(tPartName.Tag), "Ref_Product") Then
             MsgBox("Duplicate part ID. Can't save !", MsgBoxStyle.Information, "")
             Exit Sub
         End If
