@@ -184,4 +184,124 @@ Public Class ToolTests
         End Using
         Assert.Equal(6, dbSELECT("SELECT ID FROM HistLog WHERE Module IN ('category', 'unit', 'vendor')").Rows.Count)
     End Sub
+
+    Private Function aFile() As String
+        Dim txt As String = Path.Combine(Path.GetTempPath(), "tooltest.txt")
+        File.WriteAllText(txt, "quotation terms")
+        Return txt
+    End Function
+
+    Private Sub seedProductLists()
+        dbSAVE("INSERT INTO MntRefCategory(ID, Name) VALUES(1, 'Spare')")
+        dbSAVE("INSERT INTO MntRefUnit(ID, Name) VALUES('U1', 'Piece')")
+        dbSAVE("INSERT INTO MntRefVendor(ID, Name) VALUES('V1', 'Siam Parts')")
+    End Sub
+
+    <Fact>
+    Public Sub ProductAddWithAlternatePartPictureAttachmentAndFilter()
+        Using init As _0_Init = signIn(), f As New product
+            seedProductLists()
+            f.Show()
+            Assert.Empty(click(f.tsbAdd))
+            Dim id As String = f.tPartName.Tag
+            f.tPartName.Text = "Bolt"
+            f.tQty.Text = "5"
+            click(f.tsbSAVE, OK, OK)
+            click(f.bMoreAlternatePart, act(Of product_alter)(Sub(a)
+                                                                  a.bAdd.PerformClick()
+                                                                  a.Close()
+                                                              End Sub),
+                  act(Of product_alter_ask)(Sub(k)
+                                                k.tName.Text = "Bolt B"
+                                                k.tID.Text = "SP-1"
+                                                k.tPrice.Text = "12"
+                                                k.bSave.PerformClick()
+                                            End Sub), OK, OK)
+            Dim png As String = aPicture(), txt As String = aFile()
+            Using New Dialogs(New Action(Of Form)(Sub(d) FillFileDialog(d, png)))
+                doubleClick(f.myPic1.PictureBox1)
+            End Using
+            click(f.myAttachFile.bAdd, New Action(Of Form)(Sub(d) FillFileDialog(d, txt)))
+
+            Assert.Equal("Bolt", cell("SELECT PartName FROM Ref_Product WHERE PartID=@p0 AND CategoryName='Spare' AND UnitID='U1' AND Qty=5", id))
+            Assert.Equal("V1", cell("SELECT vendorID FROM MntAssetPartAlter WHERE MainPartID=@p0 AND Name='Bolt B' AND Price=12", id))
+            Assert.Equal(1, f.gridAlterPart.RowCount)
+            Assert.NotNull(cell("SELECT ID FROM c_img_prod WHERE ID=@p0", id & "_1"))
+            Assert.Equal("tooltest.txt", cell("SELECT Name FROM attachMntPart WHERE ID=@p0", id))
+
+            click(f.tsbFilter, act(Of product_filter)(Sub(p)
+                                                          p.tName.Text = "Nut"
+                                                          p.OK_Button.PerformClick()
+                                                      End Sub))
+            Assert.Equal(0, f.lbPart.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProductInUseIsNotDeleted()
+        Using init As _0_Init = signIn(), f As New product
+            seedProductLists()
+            f.Show()
+            click(f.tsbAdd)
+            Dim id As String = f.tPartName.Tag
+            dbSAVE("INSERT INTO MntStock(partID) VALUES(@p0)", id)
+            Assert.Contains("Part still in machine stock. Can't delete !", click(f.tsbRemove, OK, OK))
+            Assert.NotNull(cell("SELECT PartID FROM Ref_Product WHERE PartID=@p0", id))
+            dbSAVE("DELETE FROM MntStock")
+            click(f.tsbRemove, OK, OK)
+            Assert.Null(cell("SELECT PartID FROM Ref_Product WHERE PartID=@p0", id))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomerAddEditPicturesAttachmentAndFilter()
+        Using init As _0_Init = signIn(), f As New cust
+            f.Show()
+            f.tbADD.PerformClick()
+            f.tCustName.Text = "Acme"
+            f.tCustProvince.Text = "Bangkok"
+            click(f.tbSAVE, OK, OK)
+            f.tCustPhone.Text = "02-111"
+            click(f.tbSAVE, OK, OK)
+            Dim id As String = cell("SELECT custID FROM Ref_Customer WHERE custName='Acme' AND Phone='02-111'")
+            Dim png As String = aPicture(), txt As String = aFile()
+            Using New Dialogs(New Action(Of Form)(Sub(d) FillFileDialog(d, png)))
+                doubleClick(f.myPicSupplierContact.PictureBox1)
+            End Using
+            click(f.myAttachFile.bAdd, New Action(Of Form)(Sub(d) FillFileDialog(d, txt)))
+            Assert.NotNull(cell("SELECT ID FROM imageMntCustomer WHERE ID=@p0", id & "_Person"))
+            Assert.Equal("tooltest.txt", cell("SELECT Name FROM attachCust WHERE ID=@p0", id))
+
+            click(f.tsbFilter, act(Of cust_filter)(Sub(c)
+                                                       c.tFilterProvince.Text = "Chiang Mai"
+                                                       c.bFilter.PerformClick()
+                                                   End Sub))
+            Assert.Equal(0, f.lbCustomer.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomerExportThenImportGivesTheSameRows()
+        Const rows As String = "SELECT custID, custName, taxID, contactName, contactPosition, ContactInfo, Addr, Province, Country, ZipCode, Phone, Fax, Mail, WebSite, Remark FROM Ref_Customer ORDER BY custID"
+        Dim show As Func(Of String) = Function() String.Join("|", dbSELECT(rows).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray)))
+        Dim xlsx As String = Path.Combine(Path.GetTempPath(), "customer_test.xlsx")
+        File.Delete(xlsx)
+        Using init As _0_Init = signIn(), f As New cust
+            For Each c As String In {"C1", "C2"}
+                dbSAVE("INSERT INTO Ref_Customer(custID, custName, taxID, contactName, contactPosition, ContactInfo, Addr, Province, Country, ZipCode, Phone, Fax, Mail, WebSite, Remark) VALUES(@p0, 'Name ' || @p0, '0105', 'Jim', 'Buyer', 'ext 2', '1 Road', 'Bangkok', 'Thailand', '10100', '02-1', '02-2', 'a@b.th', 'b.th', 'ok')", c)
+            Next
+            Dim before As String = show()
+            f.Show()
+            click(f.tsbExport, New Action(Of Form)(Sub(d) FillFileDialog(d, xlsx)))
+            Using d As New Dialogs(New Action(Of Form)(Sub(x) FillFileDialog(x, xlsx)))
+                f.tsbImport.PerformClick()
+                Dim until As Date = Now.AddSeconds(30)
+                While Not d.Messages.Contains("เรียบร้อย") AndAlso Now < until
+                    Application.DoEvents()
+                End While
+            End Using
+            Assert.Equal(before, show())
+            Assert.Equal(2, f.lbCustomer.Items.Count)
+        End Using
+    End Sub
 End Class
