@@ -78,6 +78,8 @@ Public NotInheritable Class user
     End Sub
     Private Sub DataGridView1_SelectionChanged(sender As Object, e As EventArgs) Handles DataGridView1.SelectionChanged
         addNewFlag = False
+        ' Rebinding the grid (refreshList) raises this with no current row under Mono.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         If Not (IsDBNull(DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value)) And Not (DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Is Nothing) Then
             tUsername.Text = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value
             tOwner.Text = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value
