@@ -304,4 +304,187 @@ Public Class ToolTests
             Assert.Equal(2, f.lbCustomer.Items.Count)
         End Using
     End Sub
+
+    Private Sub selectRow(grid As DataGridView, value As String)
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(0).Value.ToString() = value).Cells(0)
+    End Sub
+
+    Private Function addAccount(f As select_acc, type As String, name As String) As List(Of String)
+        Return click(f.bAdd, OK, act(Of select_acc_edit)(Sub(e)
+                                                             e.cbbType.SelectedValue = type
+                                                             e.tName.Text = name
+                                                             e.tsbSAVE.PerformClick()
+                                                             e.Close()
+                                                         End Sub))
+    End Function
+
+    <Fact>
+    Public Sub AccountsAreNumberedPerTypeAndEdited()
+        Using init As _0_Init = signIn(), f As New select_acc
+            f.Show()
+            addAccount(f, "1", "Cash")
+            addAccount(f, "1", "Bank")
+            addAccount(f, "4", "Rent")
+            Assert.Equal({"1000001", "1000002", "4000001"}, dbSELECT("SELECT id FROM c_acc ORDER BY id").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+            selectRow(f.DataGridView1, "1000002")
+            click(f.bEdit, act(Of select_acc_edit)(Sub(e)
+                                                       e.tName.Text = "Bank BKK"
+                                                       e.tsbSAVE.PerformClick()
+                                                       e.Close()
+                                                   End Sub))
+            Assert.Equal("Bank BKK", cell("SELECT name FROM vc_acc WHERE id='1000002' AND types_name='Assets'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AccountInUseIsNotDeleted()
+        Using init As _0_Init = signIn(), f As New select_acc
+            f.Show()
+            addAccount(f, "1", "Cash")
+            addAccount(f, "4", "Rent")
+            dbSAVE("INSERT INTO c_receivable(id, id_acc) VALUES('R1', '1000001')")
+            selectRow(f.DataGridView1, "1000001")
+            Assert.Equal("Can't delete! It still used by transaction [ R1 ]", click(f.bRemove)(0))
+            selectRow(f.DataGridView1, "4000001")
+            click(f.bRemove, OK)
+            Assert.Equal(1, f.DataGridView1.RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserAddResetPasswordAndDelete()
+        Using init As _0_Init = signIn(), f As New user
+            f.Show()
+            f.ToolStripButtonNEW.PerformClick()
+            f.tUsername.Text = "somchai"
+            f.tOwner.Text = "Somchai K."
+            click(f.tsbSAVE, OK, OK)
+            Assert.Equal(AES_Encrypt("somchai", "123456"), cell("SELECT Password FROM Login WHERE Username='somchai'"))
+            Assert.Equal(0L, cell("SELECT ref_part FROM RightRef WHERE Username='somchai'"))
+            selectRow(f.DataGridView1, "somchai")
+            f.tcMain.SelectedTab = f.TabPagePWD
+            f.tPassword.Text = "newpass"
+            f.tConfirmPassword.Text = "newpass"
+            click(f.tsbSAVE, OK, OK)
+            Assert.Equal(AES_Encrypt("newpass", "123456"), cell("SELECT Password FROM Login WHERE Username='somchai'"))
+            selectRow(f.DataGridView1, "somchai")
+            click(f.tsbDELETE, OK, OK)
+            Assert.Null(cell("SELECT Username FROM Login WHERE Username='somchai'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserCannotDeleteItselfOrAdmin()
+        FreshStart()
+        dbSAVE("INSERT INTO Login(Username, Password, Owner, EmpID, AllowMaxLevel) VALUES('boss', @p0, 'Boss', '', 9)", AES_Encrypt("boss1", "123456"))
+        dbSAVE("INSERT INTO RightAPP(Username, user) VALUES('boss', 2)")
+        Using init As _0_Init = signIn("boss", "boss1", False), f As New user
+            f.Show()
+            selectRow(f.DataGridView1, "admin")
+            Assert.False(f.tsbDELETE.Enabled)
+            selectRow(f.DataGridView1, "boss")
+            Assert.Equal("Can't delete while currently using !", click(f.tsbDELETE)(0))
+        End Using
+        Assert.Equal(2, dbSELECT("SELECT Username FROM Login").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ChangePasswordThenSignInWithIt()
+        Using init As _0_Init = signIn(), f As New change_pwd
+            f.Show()
+            f.tCurrentPwd.Text = "admin"
+            f.tPwd.Text = "secret"
+            f.tConfirmPwd.Text = "secret"
+            click(f.tsbSave, OK, OK)
+        End Using
+        Using init As _0_Init = signIn("admin", "secret", False)
+            Assert.True(init.Panel1.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChangePasswordRefusesAWrongCurrentOrShortPassword()
+        Using init As _0_Init = signIn(), f As New change_pwd
+            f.Show()
+            f.tCurrentPwd.Text = "wrong"
+            f.tPwd.Text = "secret"
+            f.tConfirmPwd.Text = "secret"
+            Assert.Equal("รหัสผ่านไม่ถูกต้อง [รหัสผ่านปัจจุบัน] !", click(f.tsbSave)(0))
+            f.tCurrentPwd.Text = "admin"
+            f.tPwd.Text = "abc"
+            f.tConfirmPwd.Text = "abc"
+            Assert.Equal("รหัสผ่านสั้นเกินไป !", click(f.tsbSave)(0))
+        End Using
+        Assert.Equal(AES_Encrypt("admin", "123456"), cell("SELECT Password FROM Login WHERE Username='admin'"))
+    End Sub
+
+    <Fact>
+    Public Sub LicenceWithAWrongSerialShowsRedAndSavesNone()
+        Using init As _0_Init = signIn(), f As New sn With {.prodName = "mini Dorm"}
+            f.Show()
+            f.tCust.Text = "Acme Co."
+            f.tSN.Text = "abcd-1234"
+            Assert.Equal(Color.Red, f.lSN.ForeColor)
+            click(f.OK_Button, OK, OK)
+        End Using
+        Assert.False(isRegisteredLicense)
+        Assert.Equal("None", Decode(cell("SELECT LicenseTo FROM SN")))
+        Assert.Equal("ABCD-1234", cell("SELECT Serial FROM SN"))
+    End Sub
+
+    <Fact>
+    Public Sub LicenceRefusesEmptyFields()
+        Using init As _0_Init = signIn(), f As New sn With {.prodName = "mini Dorm"}
+            f.Show()
+            f.tCust.Text = ""
+            f.tSN.Text = "X1"
+            Assert.Equal("Require [License To] !", click(f.OK_Button)(0))
+            f.tCust.Text = "Acme Co."
+            f.tSN.Text = ""
+            Assert.Equal("Require [Serial Number] !", click(f.OK_Button)(0))
+        End Using
+        Assert.Equal("", cell("SELECT Serial FROM SN"))
+    End Sub
+
+    <Fact>
+    Public Sub ClearExamDbEmptiesBusinessDataAndKeepsSettings()
+        Using init As _0_Init = signIn(), f As New clear_exam_db
+            dbSAVE("INSERT INTO Ref_Customer(custID, custName) VALUES('C1', 'Acme')")
+            dbSAVE("INSERT INTO Ref_Employee(ID, Name) VALUES('E1', 'Somchai')")
+            dbSAVE("INSERT INTO MntRefCategory(ID, Name) VALUES(1, 'Spare')")
+            f.Show()
+            click(f.bClear, OK, OK)
+        End Using
+        For Each t As String In {"Ref_Customer", "Ref_Employee"}
+            Assert.Empty(dbSELECT("SELECT * FROM " & t).Rows)
+        Next
+        For Each t As String In {"Login", "RightRef", "Company", "CompanyBranch", "SN", "DB", "MntRefCategory", "HistLog"}
+            Assert.NotEmpty(dbSELECT("SELECT * FROM " & t).Rows)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LogShowsARecordsHistoryItsDeletionsAndExportsCsv()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "tooltest.csv")
+        Dim history, deletions As Integer
+        Using init As _0_Init = signIn(), f As New branch
+            dbSAVE("INSERT INTO CompanyBranch(branchID, branchName, Address, AddressENG, Province, Country, ZipCode, Phone, Fax, SsoSiteCode, TaxSiteCode) VALUES('B02', 'Chiang Mai', '', '', '', '', '', '', '', '000002', '0002')")
+            addLog("branch", "B02", "Add new branch B02 : Chiang Mai")
+            addLog("branch", "B02", "Modify company branch info B02 : Chiang Mai")
+            addLog("branch", "B03 : Phuket", "Delete branch record B03 : Phuket")
+            addLog("cust", "B02", "Add new customer B02 : other")
+            f.Show()
+            f.lbBranch.SelectedValue = "B02"
+            click(f.tbLOG, act(Of log)(Sub(l)
+                                           history = l.DataGridView1.RowCount
+                                           l.rdShowDeleted.Checked = True
+                                           deletions = l.DataGridView1.RowCount
+                                           l.bExportExcel.PerformClick()
+                                           l.Close()
+                                       End Sub), New Action(Of Form)(Sub(d) FillFileDialog(d, csv)))
+        End Using
+        Assert.Equal(2, history)
+        Assert.Equal(1, deletions)
+        Assert.Contains("Delete branch record B03 : Phuket", File.ReadAllText(csv))
+    End Sub
 End Class
