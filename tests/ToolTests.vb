@@ -466,6 +466,7 @@ Public Class ToolTests
     <Fact>
     Public Sub LogShowsARecordsHistoryItsDeletionsAndExportsCsv()
         Dim csv As String = Path.Combine(Path.GetTempPath(), "tooltest.csv")
+        File.Delete(csv)
         Dim history, deletions As Integer
         Using init As _0_Init = signIn(), f As New branch
             dbSAVE("INSERT INTO CompanyBranch(branchID, branchName, Address, AddressENG, Province, Country, ZipCode, Phone, Fax, SsoSiteCode, TaxSiteCode) VALUES('B02', 'Chiang Mai', '', '', '', '', '', '', '', '000002', '0002')")
