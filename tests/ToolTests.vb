@@ -293,7 +293,8 @@ Public Class ToolTests
             Dim before As String = show()
             f.Show()
             click(f.tsbExport, New Action(Of Form)(Sub(d) FillFileDialog(d, xlsx)))
-            Using d As New Dialogs(New Action(Of Form)(Sub(x) FillFileDialog(x, xlsx)))
+            ' The import's last message box belongs to its worker thread: it is answered on that thread.
+            Using d As New Dialogs(New Action(Of Form)(Sub(x) FillFileDialog(x, xlsx)), act(Of Form)(Sub(m) m.DialogResult = OK))
                 f.tsbImport.PerformClick()
                 Dim until As Date = Now.AddSeconds(30)
                 While Not d.Messages.Contains("เรียบร้อย") AndAlso Now < until
