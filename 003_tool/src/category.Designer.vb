@@ -61,21 +61,17 @@ Partial Class category
         'tName
         '
         Me.tName.Location = New System.Drawing.Point(60, 36)
-        Me.tName.Size = New System.Drawing.Size(280, 20)
+        Me.tName.Size = New System.Drawing.Size(230, 20)
         Me.tName.TabIndex = 0
         Me.tName.Name = "tName"
         '
         'bAdd
         '
-        Me.bAdd.BackColor = System.Drawing.Color.Transparent
-        Me.bAdd.BackgroundImage = My.Resources.Resources.addA
-        Me.bAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.bAdd.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.bAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.bAdd.Location = New System.Drawing.Point(350, 36)
-        Me.bAdd.Size = New System.Drawing.Size(20, 20)
+        Me.bAdd.Location = New System.Drawing.Point(300, 34)
+        Me.bAdd.Size = New System.Drawing.Size(70, 23)
         Me.bAdd.TabIndex = 1
-        Me.bAdd.UseVisualStyleBackColor = False
+        Me.bAdd.Text = "Add"
+        Me.bAdd.UseVisualStyleBackColor = True
         Me.bAdd.Name = "bAdd"
         '
         'DataGridView1
@@ -89,21 +85,17 @@ Partial Class category
         Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.RowHeadersVisible = False
         Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridView1.Size = New System.Drawing.Size(328, 290)
+        Me.DataGridView1.Size = New System.Drawing.Size(358, 260)
         Me.DataGridView1.TabIndex = 2
         Me.DataGridView1.Name = "DataGridView1"
         '
         'bRemove
         '
-        Me.bRemove.BackColor = System.Drawing.Color.Transparent
-        Me.bRemove.BackgroundImage = My.Resources.Resources.deleteA
-        Me.bRemove.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.bRemove.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.bRemove.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.bRemove.Location = New System.Drawing.Point(350, 334)
-        Me.bRemove.Size = New System.Drawing.Size(20, 20)
+        Me.bRemove.Location = New System.Drawing.Point(300, 330)
+        Me.bRemove.Size = New System.Drawing.Size(70, 23)
         Me.bRemove.TabIndex = 3
-        Me.bRemove.UseVisualStyleBackColor = False
+        Me.bRemove.Text = "Delete"
+        Me.bRemove.UseVisualStyleBackColor = True
         Me.bRemove.Name = "bRemove"
         '
         'category

@@ -30,7 +30,7 @@ Partial Class clear_exam_db
         '
         Me.Label1.Location = New System.Drawing.Point(12, 12)
         Me.Label1.Size = New System.Drawing.Size(360, 90)
-        Me.Label1.Text = "Deletes the example data: employees, payroll, time attendance, leave, rooms, contracts, bills, customers, products and accounts, with their pictures and files. Company settings, branches, reference lists, users and rights, the licence and the history stay."
+        Me.Label1.Text = "Deletes the example data: employees, payroll, time attendance, leave, rooms, contracts, bills, customers, products and sales documents, with their pictures and files. Company settings, branches, reference lists, users and rights, the licence and the history stay."
         Me.Label1.Name = "Label1"
         '
         'bClear
