@@ -1151,3 +1151,7 @@ INSERT INTO ref_acc_type (ID, Name) VALUES ('2', 'Liabilities');
 INSERT INTO ref_acc_type (ID, Name) VALUES ('3', 'Equity');
 INSERT INTO ref_acc_type (ID, Name) VALUES ('4', 'Revenue');
 INSERT INTO ref_acc_type (ID, Name) VALUES ('5', 'Expenses');
+-- personal.vb selects the first row of these lists for an employee who has none yet
+INSERT INTO Nationality (ID, Name) VALUES (1, 'Thai');
+INSERT INTO Race (ID, Name) VALUES (1, 'Thai');
+INSERT INTO MilitaryStatus (ID, Name, tDesc) VALUES (1, 'Not applicable', '');
