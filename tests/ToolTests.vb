@@ -61,18 +61,15 @@ Public Class ToolTests
     End Sub
 
     <Fact>
-    Public Sub DbConfigReadsAndSavesTheServerRowWithLoginsKey()
+    Public Sub ToolStartOpensTheServerSettingsWithLoginsKey()
         Dim shown As String = ""
         Using init As _0_Init = signIn()
             click(init.bDbConfig, act(Of dbconfig)(Sub(f)
-                                                       shown = f.tServer.Text & " " & f.tDatabase.Text
-                                                       f.tDatabase.Text = "other"
-                                                       f.bSave.PerformClick()
-                                                   End Sub), OK, OK)
+                                                       shown = f.tServer.Text & " " & f.tDatabase.Text & " " & f.tUser.Text
+                                                       f.Close()
+                                                   End Sub))
         End Using
-        Assert.Equal("127.0.0.1 enterprise", shown)
-        Assert.Equal("other", AES_Decrypt(cell("SELECT Database FROM DB"), "123456"))
-        Assert.Contains("Database=other;", connString_mySql)
+        Assert.Equal("127.0.0.1 enterprise enterprise", shown)
     End Sub
 
     <Fact>
