@@ -98,8 +98,6 @@ Public Class ToolTests
             dbSAVE("INSERT INTO Ref_Customer(custID, custName, Mail, Phone, Fax, Addr, AddrShipTo, Grade, WebSite, contactName, contactInfo, Remark, contactPosition, taxID, Province, ZipCode) VALUES('C1', 'Acme', '', '02', '', 'Road 1', '', 'A', '', 'Jim', '', '', '', '', 'Bangkok', '10100')")
             dbSAVE("INSERT INTO Ref_Employee(ID, Name, position, Phone, Mail) VALUES('E1', 'Somchai', 'Clerk', '', '')")
             dbSAVE("INSERT INTO c_iv(id, doc_date, due_date, id_cust, amt, vat, wht, netamt, deposit, by_emp, status, remark) VALUES('IV1', '2024-01-05', '2024-02-05', 'C1', 100, 7, 3, 104, 0, 'Somchai', @p0, '')", Done)
-            dbSAVE("INSERT INTO c_cn(id, doc_date, due_date, id_cust, amt, vat, netamt, status) VALUES('CN1', '2024-01-02', '2024-01-02', 'C1', 10, 0.7, 10.7, @p0)", Done)
-            dbSAVE("INSERT INTO c_dn(id, doc_date, due_date, id_cust, amt, vat, netamt, status) VALUES('DN1', '2024-01-03', '2024-01-03', 'C1', 20, 1.4, 21.4, @p0)", Done)
             dbSAVE("INSERT INTO c_bl(id, doc_date, due_date, id_cust, amt, vat, wht, netamt, deposit, status) VALUES('BL1', '2024-01-06', '2024-02-06', 'C1', 200, 14, 6, 208, 0, @p0)", Done)
             dbSAVE("INSERT INTO c_qt(id, rev, doc_date, id_cust, netamt, by_emp, status, remark) VALUES('QT1', 2, '2024-01-01', 'C1', 50, 'Somchai', '', '')")
             Dim ok As Action(Of Form) = Sub(f) Descendants(f).OfType(Of Button)().First(Function(b) b.Name = "OK_Button" OrElse b.Name = "bSubmit").PerformClick()
