@@ -117,7 +117,7 @@ Public Class leave
     Private Sub DataGridView1_SelectionChanged(sender As Object, e As EventArgs) Handles DataGridView1.SelectionChanged
         '------------- set button status
         If DataGridView1.Rows.Count = 0 Then Exit Sub
-        If DataGridView1.RowCount = 0 Then Exit Sub
+        If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         DataGridView1.Focus()
 
         Dim statusStr = DataGridView1.Item(colStatus, DataGridView1.CurrentCell.RowIndex).Value.ToString
@@ -134,7 +134,7 @@ Public Class leave
         If DataGridView1.RowCount = 0 Then Exit Sub
         DataGridView1.Focus()
 
-        Dim ID As String = DataGridView1.Item(colId, DataGridView1.CurrentCell.RowIndex).Value.ToString
+        Dim ID As String = DataGridView1.Item(colIdEmp, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim log As New tool.log
         log.targetName = applicationName
         log.targetID = ID

@@ -204,7 +204,7 @@ Public Class leave_detail
                 If rdDisappr.Checked = True Then approveVal = "ไม่อนุมัติ"
                 mSql &= "     appr_result='" & approveVal & "',"
                 mSql &= "     usedHrs=" & usedHrsTmp2 & ","
-                mSql &= "     status='อนุมัติ',"
+                mSql &= "     status='" & approveVal & "',"
                 mSql &= "     appr_remark='" & sqlStr(tApproveComment.Text) & "'"
                 mSql &= " WHERE id='" & sqlStr(id) & "'"
                 dbSAVE(mSql)

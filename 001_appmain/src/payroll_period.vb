@@ -219,7 +219,7 @@ Public Class payroll_period
         Dim dateFrom As DateTime = New DateTime(ondate.Year, ondate.Month, 1)
         Dim dateTo As DateTime
         If ondate.Month = 12 Then
-            dateTo = (New DateTime(ondate.Year, 12, 1)).AddDays(-1)
+            dateTo = (New DateTime(ondate.Year + 1, 1, 1)).AddDays(-1)
         Else
             dateTo = (New DateTime(ondate.Year, ondate.Month + 1, 1)).AddDays(-1)
         End If
@@ -458,7 +458,7 @@ Public Class payroll_period
         Dim dateFrom As DateTime = New DateTime(ondate.Year, ondate.Month, 1)
         Dim dateTo As DateTime
         If ondate.Month = 12 Then
-            dateTo = (New DateTime(ondate.Year, 12, 1)).AddDays(-1)
+            dateTo = (New DateTime(ondate.Year + 1, 1, 1)).AddDays(-1)
         Else
             dateTo = (New DateTime(ondate.Year, ondate.Month + 1, 1)).AddDays(-1)
         End If

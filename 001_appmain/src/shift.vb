@@ -114,7 +114,7 @@ Public Class shift
         Dim name As String = DataGridView1(colName, DataGridView1.CurrentCell.RowIndex).Value.ToString()
         '=======================================================================================================================================
         ''check data
-        Dim dtC As DataTable = fn.drarobex.dbSELECT("SELECT WorkShift, FirstName, LastName FROM HrEmp WHERE id='" & id.Replace("'", "''") & "'")
+        Dim dtC As DataTable = fn.drarobex.dbSELECT("SELECT WorkShift, FirstName, LastName FROM HrEmp WHERE WorkShift='" & id.Replace("'", "''") & "'")
         If dtC.Rows.Count <> 0 Then
             Dim fullName As String = fn.drarobex.Decode(CStr(dtC.Rows(0)("FirstName"))) & " " & fn.drarobex.Decode(CStr(dtC.Rows(0)("LastName")))
             MsgBox("ลบไม่ได้! เพราะพนักงาน [ " & fullName & " ] อ้างอิงกะนี้อยู่", vbInformation, "")

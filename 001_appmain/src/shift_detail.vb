@@ -174,7 +174,7 @@ Public Class shift_detail
         f.tName.Text = tName.Text
         If f.ShowDialog = DialogResult.OK Then
 
-            Dim dDefault As Date = Now
+            Dim dDefault As Date = New Date(2000, 1, 30)
 
             Dim dt As DataTable = dbSELECT("SELECT timeFrom FROM c_shift_detail WHERE id='" & id & "' ORDER BY timeFrom")
             If dt.Rows.Count <> 0 Then
@@ -202,8 +202,8 @@ Public Class shift_detail
             If dt.Rows.Count <> 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
 
-                    Dim dFrom As Date = DateTime.ParseExact("30/01/2000 " & Format(CDate(dt.Rows(i)("timeFrom")), "HH:mm"), "dd/MM/yyyy HH:mm", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                    Dim dTo As Date = DateTime.ParseExact("30/01/2000 " & Format(CDate(dt.Rows(i)("timeTo")), "HH:mm"), "dd/MM/yyyy HH:mm", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                    Dim dFrom As Date = CDate(dt.Rows(i)("timeFrom"))
+                    Dim dTo As Date = CDate(dt.Rows(i)("timeTo"))
 
                     If isTimeOverlap(dInFrom, dInTo, dFrom, dTo) = True Then
                         inRange = True
