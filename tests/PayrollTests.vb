@@ -37,9 +37,9 @@ Public Class PayrollTests
     ''' </summary>
     Private Function use(Of T As Form)(body As Action(Of T), ParamArray answers() As Object) As Action(Of Form)
         Return Sub(w)
-                   ' The inner Dialogs first meets w itself, and leaves it open.
-                   Using d As New Dialogs(New Object() {New Action(Of Form)(Sub(x)
-                                                                            End Sub)}.Concat(answers).ToArray())
+                   ' The inner Dialogs first meets the windows already open, w among them, and leaves them.
+                   Dim open As Integer = Application.OpenForms.Cast(Of Form)().Count(Function(f) f.Modal AndAlso f.Visible)
+                   Using d As New Dialogs(Enumerable.Repeat(CObj(waiter), open).Concat(answers).ToArray())
                        Dim outer As Dialogs = inner
                        inner = d
                        body(CType(w, T))
@@ -50,14 +50,23 @@ Public Class PayrollTests
                End Sub
     End Function
 
-    ''' <summary>Lets the form's worker thread run until it shows its closing message.</summary>
+    ''' <summary>
+    ''' Runs the message loop in a modal window of its own until the form's worker thread has shown
+    ''' its closing message; the Dialogs in use must leave that window to it (a waiter reply).
+    ''' </summary>
     Private Sub waitFor(d As Dialogs, text As String)
         Dim until As Date = Now.AddSeconds(30)
-        Do Until d.Messages.Any(Function(m) m.StartsWith(text)) OrElse Now > until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+        Using w As New Form, t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   If d.Messages.Any(Function(m) m.StartsWith(text)) OrElse Now > until Then w.Close()
+                               End Sub
+            t.Start()
+            w.ShowDialog()
+        End Using
     End Sub
+
+    Private ReadOnly waiter As New Action(Of Form)(Sub(w)
+                                                   End Sub)
 
     Private Function one(sql As String, ParamArray values() As Object) As Object
         Return dbSELECT(sql, values).Rows(0)(0)
@@ -280,7 +289,7 @@ Public Class PayrollTests
                                                      waitFor(inner, "เรียบร้อย")
                                                      x.tsbADD.PerformClick()
                                                      waitFor(inner, "งวด")
-                                                 End Sub, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK))
+                                                 End Sub, DialogResult.OK, waiter, DialogResult.OK, DialogResult.OK, waiter, DialogResult.OK))
             list.tsbPeriodEdit.PerformClick()
         End Using
         Assert.Equal("งวดการจ่ายเงินเดือน มีอยู่แล้ว !", said.Last())
@@ -383,13 +392,16 @@ Public Class PayrollTests
         addPayroll(PeriodId, EmpCode, "R1")
         Dim list As payroll = open(Of payroll)(home.m_payroll)
         list.tsbRefresh.PerformClick()
-        Using d As New Dialogs(DialogResult.Yes)
+        Using d As New Dialogs(DialogResult.Yes, waiter)
             list.tsbCompletePeriod.PerformClick()
             waitFor(d, "เรียบร้อย")
         End Using
         Assert.True(isPeriodClose(PeriodId))
         Assert.Equal("ปิดงวดแล้ว", one("SELECT status FROM c_payroll"))
-        Assert.False(list.tsbCompletePeriod.Enabled)
+        Using d As New Dialogs()
+            list.tsbCompletePeriod.PerformClick()
+            Assert.Equal("ทำไม่ได้ เพราะปิดงวด payroll ไปแล้ว!", d.Messages.Single())
+        End Using
         Dim canEdit As Boolean = True
         Using New Dialogs(New Action(Of Form)(Sub(w)
                                                   canEdit = CType(w, payroll_detail).bAddIncome.Enabled
@@ -417,7 +429,7 @@ Public Class PayrollTests
         End Using
         Assert.Equal(1, list.DataGridView1.RowCount)
 
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "payroll_export")
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
         Directory.CreateDirectory(dir)
         Dim saveAs As Func(Of String, Action(Of Form)) = Function(name) Sub(w) FillFileDialog(w, Path.Combine(dir, name))
         Using d As New Dialogs(saveAs("bad.txt"))
