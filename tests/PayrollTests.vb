@@ -37,9 +37,7 @@ Public Class PayrollTests
     ''' </summary>
     Private Function use(Of T As Form)(body As Action(Of T), ParamArray answers() As Object) As Action(Of Form)
         Return Sub(w)
-                   ' The inner Dialogs first meets the windows already open, w among them, and leaves them.
-                   Dim open As Integer = Application.OpenForms.Cast(Of Form)().Count(Function(f) f.Modal AndAlso f.Visible)
-                   Using d As New Dialogs(Enumerable.Repeat(CObj(waiter), open).Concat(answers).ToArray())
+                   Using d As New Dialogs(answers)
                        Dim outer As Dialogs = inner
                        inner = d
                        body(CType(w, T))

@@ -7,8 +7,11 @@ Imports MySql.Data.MySqlClient
 ''' <summary>What the tests share: a fresh start of the program and answers to its dialogs.</summary>
 Public Module TestKit
 
-    ''' <summary>The program's own start-up routine on a new database file beside the test assembly.</summary>
+    ''' <summary>The program's own start-up routine on a new database file beside the test assembly, no window left open.</summary>
     Public Sub FreshStart()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         File.Delete(Path.Combine("DB", "data.db"))
         drarobex.startUp()
@@ -69,7 +72,7 @@ Public Module TestKit
 End Module
 
 ''' <summary>
-''' Answers the modal windows that open while it lives, in the order they open: a DialogResult
+''' Answers the modal windows that open while it lives (not those already open), in the order they open: a DialogResult
 ''' closes the window with that result, an Action(Of Form) works the window itself. A message box
 ''' with no answer left is closed with OK; another window with no answer left is cancelled.
 ''' The texts of the message boxes are kept in Messages.
@@ -86,6 +89,7 @@ Public Class Dialogs
         For Each a As Object In answers
             replies.Enqueue(a)
         Next
+        seen.UnionWith(Application.OpenForms.Cast(Of Form)())
         tmr.Start()
     End Sub
 
