@@ -55,7 +55,7 @@ Public Class DormTests
     ''' <summary>Answers a message box, then goes on once it is gone.</summary>
     Private Shared Function Answer(result As DialogResult, work As Action) As Action(Of Form)
         Return Sub(f)
-                   f.DialogResult = result
+                   Dialogs.Close(f, result)
                    WhenTrue(Function() Not f.Visible, work)
                End Sub
     End Function

@@ -102,12 +102,19 @@ Public Class Dialogs
             Dim reply As Object = If(replies.Count > 0, replies.Dequeue(), Nothing)
             If TypeOf reply Is Action(Of Form) Then
                 CType(reply, Action(Of Form))(f)
-            ElseIf reply IsNot Nothing Then
-                f.DialogResult = CType(reply, DialogResult)
             Else
-                f.DialogResult = If(isMessage, DialogResult.OK, DialogResult.Cancel)
+                Close(f, If(reply, If(isMessage, DialogResult.OK, DialogResult.Cancel)))
             End If
         Next
+    End Sub
+
+    ''' <summary>Closes the window with the result, on the thread that opened it (a worker thread's message box too).</summary>
+    Public Shared Sub Close(f As Form, result As DialogResult)
+        If f.InvokeRequired Then
+            f.BeginInvoke(Sub() f.DialogResult = result)
+        Else
+            f.DialogResult = result
+        End If
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
