@@ -159,8 +159,8 @@ Public Class rec_period
     End Sub
 
     ''' <summary>
-    ''' Runs on the worker thread started by tsbADD_Click, so every UI change goes through invokeMe;
-    ''' the database calls and message boxes run on that thread.
+    ''' Runs on the worker thread started by tsbADD_Click, so every UI change, message boxes too,
+    ''' goes through invokeMe; the database calls run on that thread.
     ''' </summary>
     Sub addPeriod(ByVal periodName As String, ByVal ondate As Date)
         invokeMe(Sub() Me.ProgressBar1.Visible = True)
@@ -170,7 +170,7 @@ Public Class rec_period
         ' inserted.
         Dim dtCheck = drarobex.dbSELECT("SELECT name FROM c_room_period WHERE name='" + periodName + "'")
         If dtCheck.Rows.Count <> 0 Then
-            MsgBox("งวดการจ่าย มีอยู่แล้ว !", vbExclamation, "")
+            invokeMe(Sub() MsgBox("งวดการจ่าย มีอยู่แล้ว !", vbExclamation, ""))
             Exit Sub
         End If
 
@@ -283,7 +283,7 @@ Public Class rec_period
         invokeMe(Sub() refreshList(whereText))
         invokeMe(Sub() Me.ProgressBar1.Value = 100)
         invokeMe(Sub() Me.ProgressBar1.Visible = False)
-        MsgBox("เรียบร้อย " & periodName & " - " & ondate, MsgBoxStyle.Information, "")
+        invokeMe(Sub() MsgBox("เรียบร้อย " & periodName & " - " & ondate, MsgBoxStyle.Information, ""))
     End Sub
 
     Public Function getLastElect(ByVal id_room As String) As Double
