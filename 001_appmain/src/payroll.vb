@@ -883,7 +883,7 @@ Public Class payroll
         invokeMe(Sub()
                      ProgressBar1.Visible = False
                  End Sub)
-        MsgBox("เรียบร้อย", MsgBoxStyle.Information)
+        invokeMe(Sub() MsgBox("เรียบร้อย", MsgBoxStyle.Information))
     End Sub
     '-----------------------------------------------------------------
     Private Sub tscPeriod_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tscPeriod.SelectedIndexChanged

@@ -449,7 +449,7 @@ Public Class payroll_period
         '...check duplicate period name
         Dim dt As DataTable = dbSELECT("SELECT name FROM c_payroll_period WHERE name='" & periodName & "'")
         If dt.Rows.Count <> 0 Then
-            MsgBox("งวดการจ่ายเงินเดือน มีอยู่แล้ว !", vbOKOnly + vbExclamation, "")
+            invokeMe(Sub() MsgBox("งวดการจ่ายเงินเดือน มีอยู่แล้ว !", vbOKOnly + vbExclamation, ""))
             Exit Sub
         End If
 
@@ -486,6 +486,6 @@ Public Class payroll_period
                                 ProgressBar1.Visible = False
                             End Sub, Action))
 
-        MsgBox("เรียบร้อย " & periodName & " - " & ondate, vbOKOnly + vbInformation, "")
+        invokeMe(Sub() MsgBox("เรียบร้อย " & periodName & " - " & ondate, vbOKOnly + vbInformation, ""))
     End Sub
 End Class

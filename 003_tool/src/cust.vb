@@ -459,7 +459,7 @@ Public NotInheritable Class cust
         invokeMe(Sub() ProgressBar1.Visible = False)
         invokeMe(Sub() refreshList())
 
-        MsgBox("เรียบร้อย", vbInformation + vbOKOnly, "")
+        invokeMe(Sub() MsgBox("เรียบร้อย", vbInformation + vbOKOnly, ""))
 
     End Sub
 
