@@ -344,6 +344,36 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
+    Public Sub AnEmployeeWithoutAnAllowanceKeepsTheBaseAllowanceWhenItemsChangeAndTheRowKeepsItsHistory()
+        addEmployee()
+        Dim list As payroll = open(Of payroll)(home.m_payroll)
+        Using New Dialogs(use(Of payroll_detail)(Sub(x)
+                                                     x.bMoreEmp.PerformClick()
+                                                     x.bAddIncome.PerformClick()
+                                                 End Sub, New Action(Of Form)(Sub(w) CType(w, emp.select_list).OK_Button.PerformClick()),
+                                                          use(Of payroll_detail_item)(Sub(x)
+                                                                                          x.tName.Text = "Bonus"
+                                                                                          x.tAmt.Text = "10000"
+                                                                                          x.bSave.PerformClick()
+                                                                                      End Sub, DialogResult.OK)))
+            list.tsbAdd.PerformClick()
+        End Using
+        Assert.Equal(calWHT(60000, 60000).ToString(), Decode(one("SELECT wht FROM c_payroll")))
+
+        addLog("PAYROLL", "another row", "เพิ่มรายการ [ Other ]")
+        Dim shown As New List(Of String)
+        Using New Dialogs(New Action(Of Form)(Sub(w)
+                                                  Dim g As DataGridView = CType(w, tool.log).DataGridView1
+                                                  shown.AddRange(g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)))
+                                                  w.Close()
+                                              End Sub))
+            list.tsbLog.PerformClick()
+        End Using
+        Assert.Equal(2, shown.Count)
+        Assert.Contains(shown, Function(s) s.StartsWith("เพิ่มรายการ [ Bonus ]"))
+    End Sub
+
+    <Fact>
     Public Sub TimeAttendanceOfAnEmployeeInAPeriodFeedsThePayroll()
         addEmployee()
         addPayroll(PeriodId, EmpCode, "R1")

@@ -749,8 +749,8 @@ Public Class payroll
     Private Sub tsbLog_Click(sender As Object, e As EventArgs) Handles tsbLog.Click
         If DataGridView1.RowCount = 0 Then Exit Sub
         DataGridView1.Focus()
-        ' The log form is keyed by the hrIdEmp value, not the raw id_emp.
-        Dim id_emp As String = drarobex.hrIdEmp(DataGridView1.Item(colIdEmp, DataGridView1.CurrentCell.RowIndex).Value.ToString)
+        ' The log form is keyed by the payroll row's id, which its entries are logged under.
+        Dim id_emp As String = DataGridView1.Item(colId, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim name_emp As String = DataGridView1.Item(colNameEmp, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim fm As New log
         fm.targetName = name_emp

@@ -330,7 +330,7 @@ Partial Public Class drarobex
 
     'ค่าลดหย่อนภาษี
     Shared Function taxDiscount(id_emp As String) As Double
-        Dim discount As Double = 0
+        Dim discount As Double = 60000
         Dim dt As DataTable = dbSELECT("SELECT amt FROM c_taxdiscount WHERE id_emp='" & id_emp & "'")
         If dt.Rows.Count Then
             discount = dt.Rows(0)("amt")
