@@ -98,6 +98,16 @@ Public Class EmpTests
     End Sub
 
     <Fact>
+    Public Sub ANewEmployeeEntersAPayrollPeriod()
+        start()
+        addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        dbSAVE("INSERT INTO c_shift(id, name, isDaily, hrs_day) VALUES('S1', 'Day', 0, 8)")
+        dbSAVE("INSERT INTO EmploymentStatus(id, name) VALUES('1', 'ทำงานประจำ')")
+        addPayroll("P1", "E001")
+        Assert.Equal(Encode("E001"), one("SELECT id_empcorp FROM c_payroll WHERE id_period='P1'")(0))
+    End Sub
+
+    <Fact>
     Public Sub NewEmployeesNeedTheirFourNamesAndAreStoredEncoded()
         start()
         menu("New employee", use(Of Ask_NewEmp)(Sub(a)

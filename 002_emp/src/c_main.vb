@@ -155,7 +155,9 @@ Public Class c_main
         f.StartPosition = FormStartPosition.CenterScreen
         If f.ShowDialog() <> DialogResult.OK Then Exit Sub
         id = getID()
-        dbSAVE("INSERT INTO HrEmp(ID, isActive, name, FirstName, LastName, FirstNameENG, LastNameENG) VALUES(@p0, 1, @p1, @p2, @p3, @p4, @p5)",
+        ' No form sets the work fields, which payroll reads: a new employee is at the main branch, with no
+        ' employment status or shift yet.
+        dbSAVE("INSERT INTO HrEmp(ID, isActive, name, FirstName, LastName, FirstNameENG, LastNameENG, Branch, EmploymentStatus, WorkShift) VALUES(@p0, 1, @p1, @p2, @p3, @p4, @p5, (SELECT mainBranch FROM Company), '', '')",
                id, Encode(f.tFirstNameTH.Text & " " & f.tLastNameTH.Text), Encode(f.tFirstNameTH.Text), Encode(f.tLastNameTH.Text), Encode(f.tFirstNameEN.Text), Encode(f.tLastNameEN.Text))
         addLog(Name, id, "Add employee [" & f.tFirstNameEN.Text & " " & f.tLastNameEN.Text & "]")
         refreshList()
