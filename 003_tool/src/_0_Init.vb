@@ -13,15 +13,10 @@ Public Class _0_Init
     End Sub
 
     Private Sub bLogin_Click(sender As Object, e As EventArgs) Handles bLogin.Click
-        Dim dt As DataTable = dbSELECT("SELECT Owner, EmpID, AllowMaxLevel FROM Login WHERE userName=@p0 AND password=@p1", tUsr.Text, AES_Encrypt(tPwd.Text, "123456"))
-        If dt.Rows.Count = 0 Then
+        If Not signIn(tUsr.Text, tPwd.Text) Then
             MsgBox("ชื่อหรือรหัสผ่านไม่ถูกต้อง !", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
-        userName = tUsr.Text
-        userNameFULL = dt.Rows(0).Item("Owner").ToString
-        userNameEmpID = dt.Rows(0).Item("EmpID").ToString
-        AllowMaxLevel = dt.Rows(0).Item("AllowMaxLevel")
         Panel1.Enabled = True
         tResult.Text = userNameFULL
     End Sub
