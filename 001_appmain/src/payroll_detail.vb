@@ -15,6 +15,8 @@ Public Class payroll_detail
     Dim id_empcorp As String = ""   ' employee code, the key of the time-attendance tables
     Dim wht As Double = 0
     Dim sso As Double = 0
+    Dim totIncome As Double = 0
+    Dim totDeduct As Double = 0
     Dim whtName As String = "ภาษีหัก ณ ที่จ่าย"
     Dim ssoName As String = "หักประกันสังคม"
 
@@ -46,9 +48,11 @@ Public Class payroll_detail
             If r("name") = whtName Then wht = CDbl(r("amt"))
             If r("name") = ssoName Then sso = CDbl(r("amt"))
         Next
-        tTotIncome.Text = Format(totalIncome(id), myNumericFormat)
-        tTotDeduct.Text = Format(totalDeduct(id), myNumericFormat)
-        tTotPay.Text = Format(totalIncome(id) - totalDeduct(id), myNumericFormat)
+        totIncome = totalIncome(id)
+        totDeduct = totalDeduct(id)
+        tTotIncome.Text = Format(totIncome, myNumericFormat)
+        tTotDeduct.Text = Format(totDeduct, myNumericFormat)
+        tTotPay.Text = Format(totIncome - totDeduct, myNumericFormat)
     End Sub
 
     Function lines(table As String) As DataTable
@@ -64,7 +68,7 @@ Public Class payroll_detail
     Sub saveTotal()
         refreshList()
         dbSAVE("UPDATE c_payroll SET total_income=@p0, total_deduct=@p1, wht=@p2, sso=@p3 WHERE id=@p4",
-               Encode(totalIncome(id)), Encode(totalDeduct(id)), Encode(wht), Encode(sso), id)
+               Encode(totIncome), Encode(totDeduct), Encode(wht), Encode(sso), id)
     End Sub
 
     Private Sub DataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dgvIncome.CellFormatting, dgvDeduct.CellFormatting
