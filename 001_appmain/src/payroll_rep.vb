@@ -457,8 +457,12 @@ Public Class payroll_rep
         '
         ' parameter logo, signature
         Dim yourLogo As String = Environment.CurrentDirectory + "/DB/YourLogo.png"
-        Dim abc As Image = viewFileSqlite("logo", "imagecompany")
-        abc.Save(yourLogo)
+        ' The picture is read and written on the window's thread, as the control changes here are:
+        ' Mono's image library is not safe beside the window's own painting.
+        invokeMe(Sub()
+                     Dim abc As Image = viewFileSqlite("logo", "imagecompany")
+                     abc.Save(yourLogo)
+                 End Sub)
 
         '1.โลโก้
         Dim rp1 As New Microsoft.Reporting.WinForms.ReportParameter("YourLogo", "file:\\\" + yourLogo)
