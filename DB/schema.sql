@@ -1155,3 +1155,10 @@ INSERT INTO ref_acc_type (ID, Name) VALUES ('5', 'Expenses');
 INSERT INTO Nationality (ID, Name) VALUES (1, 'Thai');
 INSERT INTO Race (ID, Name) VALUES (1, 'Thai');
 INSERT INTO MilitaryStatus (ID, Name, tDesc) VALUES (1, 'Not applicable', '');
+-- employment statuses and sections that no form edits (jobcontract_detail and promote_detail require one; payroll.vb shows 'ทำงานประจำ' in green)
+INSERT INTO EmploymentStatus (id, name) VALUES ('1', 'ทำงานประจำ');
+INSERT INTO EmploymentStatus (id, name) VALUES ('2', 'ทดลองงาน');
+INSERT INTO EmploymentStatus (id, name) VALUES ('3', 'รายวัน');
+INSERT INTO HrDept (deptID, deptName, deptRemark) VALUES ('D01', 'สำนักงาน', '');
+INSERT INTO HrSection (deptID, sectionName) VALUES ('D01', 'บัญชี');
+INSERT INTO HrSection (deptID, sectionName) VALUES ('D01', 'บุคคล');

@@ -126,6 +126,8 @@ Public Class DormTests
                        End Using
                    End Sub
         fill("A101", True)
+        ' The saved dialog closed so that the list and the main window take input again.
+        Assert.True(rm.Enabled AndAlso rm.MdiParent.Enabled)
         Dim id As String = Values("SELECT id FROM c_room")
         Assert.Equal(id & "|room.png", Values("SELECT ID, Name FROM imageRoom"))
         Assert.Equal(id & "|lease.txt", Values("SELECT ID, Name FROM attachRoom"))
@@ -233,7 +235,9 @@ Public Class DormTests
         Assert.Equal(0, ct.DataGridView1.RowCount)
     End Sub
 
-    ''' <summary>rec_period creates the period on a worker thread; the wait ends at its closing message.</summary>
+    Private Shared periodsShown As Integer
+
+    ''' <summary>rec_period creates the period on a worker thread; the wait ends at its closing message (periodsShown: the rows then listed).</summary>
     Private Shared Function AddPeriod(r As rec, month As Date) As List(Of String)
         Dim rp As rec_period = Nothing
         Using d As New Dialogs(Work(Sub(f)
@@ -244,7 +248,10 @@ Public Class DormTests
                                                        CType(f, payroll_period_ask).dtpPeriod.Value = month
                                                        CType(f, payroll_period_ask).bSave.PerformClick()
                                                    End Sub),
-                               Answer(DialogResult.OK, Sub() rp.DialogResult = DialogResult.Cancel))
+                               Answer(DialogResult.OK, Sub()
+                                                           periodsShown = rp.DataGridView1.RowCount
+                                                           rp.DialogResult = DialogResult.Cancel
+                                                       End Sub))
             r.tsbPeriodEdit.PerformClick()
             Return d.Messages
         End Using
@@ -266,6 +273,10 @@ Public Class DormTests
 
         Assert.Equal({"งวดการจ่าย มีอยู่แล้ว !"}, AddPeriod(r, New Date(2026, 12, 20)))
         Assert.Equal("118", Values("SELECT COUNT(*) FROM c_room_pay"))
+
+        ' A second month beside the one listed: the list, refreshed by the worker, shows both.
+        Assert.StartsWith("เรียบร้อย 2027-01 - ", AddPeriod(r, New Date(2027, 1, 5)).Single())
+        Assert.Equal(2, periodsShown)
     End Sub
 
     <Fact>

@@ -86,21 +86,19 @@ Public Class EmpPickerTests
 
     <Fact>
     Public Sub JobContractPicksEmploymentPositionAndDepartmentWithSection()
+        ' Employment statuses, departments and sections come with the shipped schema: no form adds them.
         FreshStart()
-        dbSAVE("INSERT INTO EmploymentStatus(id, name) VALUES('1', 'Permanent')")
         dbSAVE("INSERT INTO Position(ID, Name) VALUES(7, @p0)", Encode("Engineer"))
-        dbSAVE("INSERT INTO HrDept(deptID, deptName) VALUES('D1', 'Production')")
-        dbSAVE("INSERT INTO HrSection(deptID, sectionName) VALUES('D1', 'Line 1')")
         Dim f As New jobcontract_detail With {.actionMode = "ADD"}
         f.Show()
-        Using d As New Dialogs(pick(""), pick("Eng"), pick("Prod"))
+        Using d As New Dialogs(pick("ประจำ"), pick("Eng"), pick("สำนัก"))
             f.bMore_Employ.PerformClick()
             f.bMore_Position.PerformClick()
             f.bMore_Dept.PerformClick()
         End Using
-        Assert.Equal({"1", "Permanent"}, {f.tEmploy.Tag, f.tEmploy.Text})
+        Assert.Equal({"1", "ทำงานประจำ"}, {f.tEmploy.Tag, f.tEmploy.Text})
         Assert.Equal({"7", "Engineer"}, {f.tPosition.Tag, f.tPosition.Text})
-        Assert.Equal({"D1", "Production", "Line 1", "Line 1"}, {f.tDept.Tag, f.tDept.Text, f.tSection.Tag, f.tSection.Text})
+        Assert.Equal({"D01", "สำนักงาน", "บัญชี", "บัญชี"}, {f.tDept.Tag, f.tDept.Text, f.tSection.Tag, f.tSection.Text})
         f.Dispose()
     End Sub
 

@@ -102,7 +102,6 @@ Public Class EmpTests
         start()
         addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
         dbSAVE("INSERT INTO c_shift(id, name, isDaily, hrs_day) VALUES('S1', 'Day', 0, 8)")
-        dbSAVE("INSERT INTO EmploymentStatus(id, name) VALUES('1', 'ทำงานประจำ')")
         addPayroll("P1", "E001")
         Assert.Equal(Encode("E001"), one("SELECT id_empcorp FROM c_payroll WHERE id_period='P1'")(0))
     End Sub
@@ -160,15 +159,19 @@ Public Class EmpTests
         menu("Personal data", use(Of personal)(Sub(p)
                                                    p.tEmpID.Text = "A-17"
                                                    p.tNickName.Text = "Chai"
+                                                   p.dtpDrivingExpire.Value = New Date(2030, 12, 31) : p.dtpBirthday.Value = New Date(1990, 5, 17)
+                                                   p.cbbReligion.SelectedIndex = 2 : p.tBloodGroup.Text = "O"
                                                    ' A double-click on a picture asks for the file.
                                                    GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.myPic2.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
                                                    p.tsbSAVE.PerformClick()
                                                End Sub, New Action(Of Form)(Sub(d) FillFileDialog(d, pic))))
+        ' Reopened and saved again, the form keeps what it loads back.
+        menu("Personal data", use(Of personal)(Sub(p) p.tsbSAVE.PerformClick()))
         Dim r As DataRow = one("SELECT * FROM HrEmp WHERE ID=@p0", id)
-        Assert.Equal({"A-17", "Chai"}, {Decode(r("EmpID")), Decode(r("NickName"))})
+        Assert.Equal({"A-17", "Chai", "2030-12-31", "1990-05-17", "3", "O"}, {Decode(r("EmpID")), Decode(r("NickName")), Format(r("DrivingExpire"), mySqlDate), Format(r("BirthDate"), mySqlDate), r("Religion").ToString, r("bloodGroup").ToString})
         Assert.Equal("emp.png", one("SELECT Name FROM imageEmp WHERE ID=@p0", id & "_2")(0))
         Assert.Equal("A-17", hub.emp("Code"))
-        Assert.Equal({"Save completed"}, msgs.Skip(1))
+        Assert.Equal({"Save completed", "Save ?", "Save completed"}, msgs.Skip(1))
     End Sub
 
     <Fact>
@@ -382,7 +385,10 @@ Public Class EmpTests
                                                        g.tsbSAVE.PerformClick()
                                                        g.tPerson2.Text = "Mana"
                                                        g.tsbSAVE.PerformClick()
+                                                       ' Escape closes it so that the main form behind takes input again.
+                                                       GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Escape)})
                                                    End Sub))
+        Assert.True(hub.Enabled)
         Assert.Equal("ต้องใส่ [ ผู้ค้ำประกันลำดับ 2 ]!", msgs(0))
         Assert.Equal({"HR000001", "Malee", "Mana", "50000"}, one("SELECT id, person1, person2, amt FROM c_guarantee WHERE id_emp=@p0", id).ItemArray.Select(Function(v) v.ToString))
     End Sub

@@ -24,7 +24,7 @@ Public Class FormsTests
         Assert.True(signIn("admin", "admin"))
         Dim month As New Date(Today.Year, Today.Month, 1)
         dbSAVE("INSERT INTO c_shift(id, name, isDaily, hrs_day) VALUES('S1', 'Day', 0, 8)")
-        dbSAVE("INSERT INTO HrEmp(ID, EmpID, isActive, name, FirstName, LastName, FirstNameENG, LastNameENG, WorkShift, branch) VALUES(@p0, @p1, 1, @p2, @p3, @p4, @p3, @p4, 'S1', '00000')",
+        dbSAVE("INSERT INTO HrEmp(ID, EmpID, isActive, name, FirstName, LastName, FirstNameENG, LastNameENG, WorkShift, branch, EmploymentStatus) VALUES(@p0, @p1, 1, @p2, @p3, @p4, @p3, @p4, 'S1', '00000', '1')",
                EmpId, Encode(EmpCode), Encode(Nm), Encode("Somchai"), Encode("Jaidee"))
         dbSAVE("INSERT INTO c_payroll_period(id, name, dayFrom, dayTo, status) VALUES(@p0, @p1, @p2, @p3, 'รอ')", PeriodId, Format(month, "yyyy-MM"), Format(month, mySqlDate), Format(month.AddMonths(1).AddDays(-1), mySqlDate))
         addPayroll(PeriodId, EmpCode, "R1")

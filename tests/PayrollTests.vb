@@ -74,7 +74,6 @@ Public Class PayrollTests
     Private Sub addEmployee(Optional id As String = EmpId, Optional code As String = EmpCode, Optional first As String = "Somchai")
         If id = EmpId Then
             dbSAVE("INSERT INTO Income(ID, Name) VALUES(1, 'เงินเดือน')")
-            dbSAVE("INSERT INTO EmploymentStatus(id, name) VALUES('1', 'ทำงานประจำ')")
             dbSAVE("INSERT INTO c_shift(id, name, isDaily, hrs_day) VALUES('S1', 'Day', 0, 8)")
             For Each s As String In {"08:00 12:00 Work", "12:00 13:00 Break", "13:00 17:00 Work"}
                 Dim p As String() = s.Split(" "c)
@@ -149,6 +148,16 @@ Public Class PayrollTests
         End Using
         Dim r As DataRow = dbSELECT("SELECT status, usedHrs, appr_by FROM c_leave WHERE id_emp=@p0", EmpCode).Rows(0)
         Assert.Equal({"อนุมัติ", "8", "Manager"}, {r("status").ToString, r("usedHrs").ToString, r("appr_by").ToString})
+        ' The next request counts the approved day against the 30 the type gives.
+        Dim quota As String = ""
+        Using New Dialogs(use(Of leave_detail)(Sub(x)
+                                                   x.bMoreEmp.PerformClick()
+                                                   x.bMoreLvType.PerformClick()
+                                                   quota = x.tDayUsed.Text & "/" & x.tDayAvai.Text
+                                               End Sub, pickFirst, New Action(Of Form)(Sub(w) CType(w, select_leavetype).bSelect.PerformClick())))
+            list.tsbADD.PerformClick()
+        End Using
+        Assert.Equal("1/29", quota)
 
         list.cbShowCurrentYear.Checked = False
         Assert.Equal(2, list.DataGridView1.RowCount)
@@ -243,16 +252,17 @@ Public Class PayrollTests
 
     <Fact>
     Public Sub PunchPairsAreAddedAndListedWithTheArchive()
-        Dim day As String = Format(month, "yyyy-MM-dd")
-        dbSAVE("INSERT INTO c_payroll_period(id, name, dayFrom, dayTo, status) VALUES('P1', @p0, @p1, @p2, 'รอ')", Format(month, "yyyy-MM"), day, Format(month.AddMonths(1).AddDays(-1), mySqlDate))
+        Dim day As String = Format(month, "yyyy-MM-dd"), lastDay As String = Format(month.AddMonths(1).AddDays(-1), mySqlDate)
+        dbSAVE("INSERT INTO c_payroll_period(id, name, dayFrom, dayTo, status) VALUES('P1', @p0, @p1, @p2, 'รอ')", Format(month, "yyyy-MM"), day, lastDay)
         dbSAVE("INSERT INTO c_device_emp(id_emp, name, rg) VALUES(@p0, 'Somchai Jaidee', 0)", EmpCode)
-        dbSAVE("INSERT INTO c_device_punch(id_emp, punch) VALUES(@p0, @p1)", EmpCode, day & " 07:58:00")
+        ' The period's last day counts whole: its morning punch is listed too.
+        dbSAVE("INSERT INTO c_device_punch(id_emp, punch) VALUES(@p0, @p1), (@p0, @p2)", EmpCode, day & " 07:58:00", lastDay & " 08:00:00")
         Dim archive As String = "c_punch_" & Format(month, "yyyy_MM")
         dbSAVE("CREATE TABLE " & archive & " (punch DATETIME, id_emp VARCHAR(255))")
         dbSAVE("INSERT INTO " & archive & " VALUES(@p0, @p1), (@p2, @p1)", day & " 07:58:00", EmpCode, day & " 17:02:00")
 
         Dim list As punch = open(Of punch)(home.m_punch)
-        Assert.Equal(1, list.DataGridView1.RowCount)
+        Assert.Equal(2, list.DataGridView1.RowCount)
         Using New Dialogs(use(Of punch_pair_add)(Sub(x)
                                                      Assert.Equal(EmpCode, x.tId.Text)
                                                      x.dtpTo.Value = x.dtpFrom.Value
@@ -265,7 +275,7 @@ Public Class PayrollTests
             list.tsbPairAdd.PerformClick()
         End Using
         Assert.Equal("ช่วงเวลาไม่ถูกต้อง!", said(0))
-        Assert.Equal(day & " 17:00:00", Format(CDate(one("SELECT MAX(punch) FROM c_punch_manual WHERE id_emp=@p0 AND by_name='Tester'", EmpCode)), mySqlTime))
+        Assert.Equal(lastDay & " 17:00:00", Format(CDate(one("SELECT MAX(punch) FROM c_punch_manual WHERE id_emp=@p0 AND by_name='Tester'", EmpCode)), mySqlTime))
 
         Dim rows As New List(Of Integer)
         Dim count As Action(Of Form) = Sub(w)
@@ -282,19 +292,30 @@ Public Class PayrollTests
     <Fact>
     Public Sub PayrollPeriodIsAddedOnceForAMonth()
         Dim list As payroll = open(Of payroll)(home.m_payroll)
+        Dim nextMonth As String = Format(month.AddMonths(1), "yyyy-MM")
+        Dim shown As Integer
         Using New Dialogs(use(Of payroll_period)(Sub(x)
                                                      x.tsbADD.PerformClick()
                                                      waitFor(inner, "เรียบร้อย")
                                                      x.tsbADD.PerformClick()
                                                      waitFor(inner, "งวด")
-                                                 End Sub, DialogResult.OK, waiter, DialogResult.OK, DialogResult.OK, waiter, DialogResult.OK))
+                                                     ' The next month beside the one listed: the worker's refresh shows both.
+                                                     x.tsbADD.PerformClick()
+                                                     waitFor(inner, "เรียบร้อย " & nextMonth)
+                                                     shown = x.DataGridView1.RowCount
+                                                 End Sub, DialogResult.OK, waiter, DialogResult.OK, DialogResult.OK, waiter, DialogResult.OK,
+                                                          New Action(Of Form)(Sub(w)
+                                                                                  CType(w, payroll_period_ask).dtpPeriod.Value = month.AddMonths(1)
+                                                                                  CType(w, payroll_period_ask).bSave.PerformClick()
+                                                                              End Sub), waiter, DialogResult.OK))
             list.tsbPeriodEdit.PerformClick()
         End Using
-        Assert.Equal("งวดการจ่ายเงินเดือน มีอยู่แล้ว !", said.Last())
-        Dim r As DataRow = dbSELECT("SELECT name, dayFrom, dayTo, status FROM c_payroll_period").Rows(0)
+        Assert.Equal("งวดการจ่ายเงินเดือน มีอยู่แล้ว !", said(1))
+        Assert.Equal(2, shown)
+        Dim r As DataRow = dbSELECT("SELECT name, dayFrom, dayTo, status FROM c_payroll_period ORDER BY name").Rows(0)
         Assert.Equal({Format(month, "yyyy-MM"), Format(month, mySqlDate), Format(month.AddMonths(1).AddDays(-1), mySqlDate), "รอ"},
                      {r("name").ToString, Format(CDate(r("dayFrom")), mySqlDate), Format(CDate(r("dayTo")), mySqlDate), r("status").ToString})
-        Assert.Equal(1, list.tscPeriod.ComboBox.Items.Count)
+        Assert.Equal(2, list.tscPeriod.ComboBox.Items.Count)
     End Sub
 
     ''' <summary>The payroll row, its lines decoded, as "name=amount".</summary>
@@ -465,11 +486,18 @@ Public Class PayrollTests
             Assert.Equal("ตรวจพบเลขที่นิติบุคคลของบริษัทไม่ถูกต้อง!", d.Messages.Single())
         End Using
         dbSAVE("UPDATE Company SET RegisterID='0-1055-12345-67-8'")
-        Using New Dialogs(saveAs("pnd.txt"), DialogResult.OK, DialogResult.OK, saveAs("sso.xlsx"), DialogResult.OK, DialogResult.OK, saveAs("bank.xlsx"), DialogResult.OK)
+        Using New Dialogs(saveAs("pnd.txt"), DialogResult.OK, DialogResult.OK, saveAs("sso.xlsx"), DialogResult.OK, DialogResult.OK, saveAs("bank.xlsx"), DialogResult.OK, saveAs("list.csv"))
             list.tsbExportWHT.PerformClick()
             list.tsbExportSCC.PerformClick()
             list.tsbExportBank.PerformClick()
+            list.tsbExcel.PerformClick()
         End Using
+        ' The list's CSV holds the code, tax and social security decoded.
+        Dim csv As String = File.ReadAllText(Path.Combine(dir, "list.csv"))
+        For Each v As Object In dbSELECT("SELECT id_empcorp, wht, sso FROM c_payroll WHERE id='R1'").Rows(0).ItemArray
+            Assert.DoesNotContain(v.ToString, csv)
+            Assert.Contains("""" & Decode(v) & """", csv)
+        Next
         Dim pnd As String() = File.ReadAllLines(Path.Combine(dir, "pnd.txt"))
         Assert.Single(pnd)
         Assert.StartsWith("00|0105512345678|0000000000|0000|1234567890123|0000000000|Mr.|Somchai|Jaidee|1 Main Road|Bangkok|10100|", pnd(0))

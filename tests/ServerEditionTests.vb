@@ -88,6 +88,21 @@ Public Class ServerEditionTests
         Assert.Equal("สัญญาเช่า 12 เดือน", File.ReadAllText(Path.Combine("DB", "TEM4", "8", "3", "TEMP", "server-note.txt")))
     End Sub
     <Fact>
+    Public Sub EmergencyContactIsAddedOnTheServer()
+        FreshServer()
+        connString_mySql = ServerDb
+        dbSAVE("INSERT INTO HrEmp(ID, EmpID) VALUES('E1', @p0)", Encode("E001"))
+        dbSAVE("INSERT INTO Relation(ID, Name) VALUES(1, 'Mother')")
+        Using d As New Dialogs(), c As New emp.contact_emerg With {.targetID = "E1"}
+            c.Show()
+            c.tEmergencyName.Text = "Malee"
+            c.bAddEContact.PerformClick()
+            Assert.Empty(d.Messages)
+        End Using
+        Assert.Equal("Malee", Decode(ServerValue("SELECT EContactName FROM EmergencyContactPerEmp WHERE EmpID='E1' AND LastUpdate IS NOT NULL")))
+    End Sub
+
+    <Fact>
     Public Sub PartsStartedOnTheirOwnSignInOnTheServer()
         FreshServer()
         ServerValue("UPDATE Login SET Password='" & AES_Encrypt("on-server", "123456") & "'")

@@ -86,12 +86,14 @@ Public Class StartTests
                                                        l.bLogin.PerformClick()
                                                    End Sub))
             Dim m As app_main.main = SignInToMain(d)
+            m.m_leavetype.PerformClick()
+            Dim child As Form = m.MdiChildren.Single()
             m.M_LockScreen.PerformClick()
-            Assert.False(m.Enabled)
-            Assert.False(m.MenuStrip1.Enabled)
-            m.LockScreen()
+            Assert.False(m.MenuStrip1.Enabled Or child.Enabled)
+            ' Ctrl+L reaches main's KeyDown only while main itself takes keys.
             Assert.True(m.Enabled)
-            Assert.True(m.MenuStrip1.Enabled)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m, {New KeyEventArgs(Keys.Control Or Keys.L)})
+            Assert.True(m.MenuStrip1.Enabled And child.Enabled)
             m.Close()
         End Using
     End Sub

@@ -135,6 +135,15 @@ Public Class ToolTests
             click(f.tbDELETE, OK, OK)
             Assert.Null(cell("SELECT branchID FROM CompanyBranch WHERE branchID='B02'"))
 
+            ' A refused duplicate ID leaves the form adding: the corrected ID is added, the main branch untouched.
+            f.tbADD.PerformClick()
+            f.tID.Text = "00000" : f.tName.Text = "Lampang" : f.tTax.Text = "0003" : f.tSso.Text = "000003"
+            Assert.Equal("รหัสสาขาซ้ำ!", click(f.tbSAVE, OK, OK).Last())
+            Assert.Equal("Head Office", cell("SELECT branchName FROM CompanyBranch WHERE branchID='00000'"))
+            f.tID.Text = "B03"
+            click(f.tbSAVE, OK, OK)
+            Assert.Equal("Lampang", cell("SELECT branchName FROM CompanyBranch WHERE branchID='B03'"))
+
             f.lbBranch.SelectedValue = "00000"
             Assert.Contains("ลบไม่ได้! เพราะถูกเลือกเป็นสาขาหลัก", click(f.tbDELETE)(0))
             Assert.NotNull(cell("SELECT branchID FROM CompanyBranch WHERE branchID='00000'"))

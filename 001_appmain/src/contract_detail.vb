@@ -496,7 +496,7 @@ Public Class contract_detail
             MsgBox(drarobex.lg("Done", "เรียบร้อย"), MsgBoxStyle.Information)
             ' Closes the form. The new stage and its locks appear only when the contract is
             ' reopened.
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 
@@ -515,7 +515,7 @@ Public Class contract_detail
             drarobex.addLog(sysName, id, "ย้ายเข้าห้องพักจริง [ " & tRoom.Text & " ] ณ วันที่ [ " & Format(dtpIn_Actual.Value, drarobex.myDateFormat) & " ]")
 
             MsgBox(drarobex.lg("Done", "เรียบร้อย"), MsgBoxStyle.Information)
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 
@@ -547,7 +547,7 @@ Public Class contract_detail
                 drarobex.addLog(sysName, id, actionString & " [ " & tRoom.Text & " ] ณ วันที่ [ " & Format(dtpOut_Plan.Value, drarobex.myDateFormat) & " ]")
 
                 MsgBox(drarobex.lg("Done", "เรียบร้อย"), MsgBoxStyle.Information)
-                Me.Dispose()
+                Me.Close()
             End If
         End If
     End Sub
@@ -717,7 +717,7 @@ Public Class contract_detail
             drarobex.addLog(sysName, id, "ย้ายออกห้องพักจริง [ " & tRoom.Text & " ] ณ วันที่ [ " & Format(dtpOut_Actual.Value, drarobex.myDateFormat) & " ]")
 
             MsgBox(drarobex.lg("Done", "เรียบร้อย"), MsgBoxStyle.Information)
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

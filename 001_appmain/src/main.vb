@@ -189,8 +189,8 @@ Public Class main
     Sub LockScreen()
         If Not isLockScreen Then
             If MsgBox("ต้องการล็อคหน้าจอ ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                ' Disables every open form, this one included. The unlock dialog is created
-                ' afterwards, so it stays usable.
+                ' Disables every other open form; this one keeps its keys for Ctrl+L but loses its
+                ' menu. The unlock dialog is created afterwards, so it stays usable.
                 formEnable(False)
                 isLockScreen = True
                 Me.MenuStrip1.Enabled = False
@@ -280,7 +280,7 @@ Public Class main
 
     Sub formEnable(isEnable As Boolean)
         For Each fm As Form In Application.OpenForms
-            fm.Enabled = isEnable
+            If fm IsNot Me Then fm.Enabled = isEnable
         Next
     End Sub
     ''' <summary>

@@ -88,6 +88,8 @@ Public Class payroll_period
         End If
 
         If DataGridView1.RowCount = 0 Then Exit Sub
+        ' Rebinding the grid (refreshList) raises this with no current cell under Mono.
+        If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         DataGridView1.Focus()
 
         Dim status As String = DataGridView1.Item(colStatus, DataGridView1.CurrentCell.RowIndex).Value.ToString

@@ -39,7 +39,7 @@ Public Class punch
             Dim tb As DataTable = dbSELECT("SELECT * FROM c_payroll_period WHERE name='" & tslPeriod.Text.Replace("'", "''") & "'")
             ' If no period matches, the latest-N query is used instead.
             If tb.Rows.Count <> 0 Then
-                mSql = "SELECT id_emp, " + mySpace + " AS name, 0 AS rg, punch FROM c_device_punch WHERE punch >='" & Format(CDate(tb.Rows(0)("dayFrom")), mySqlDate) & "' AND punch <='" & Format(CDate(tb.Rows(0)("dayTo")), mySqlDate) & "' ORDER BY punch DESC"
+                mSql = "SELECT id_emp, " + mySpace + " AS name, 0 AS rg, punch FROM c_device_punch WHERE punch >='" & Format(CDate(tb.Rows(0)("dayFrom")), mySqlDate) & "' AND punch <'" & Format(CDate(tb.Rows(0)("dayTo")).AddDays(1), mySqlDate) & "' ORDER BY punch DESC"
             End If
         End If
 

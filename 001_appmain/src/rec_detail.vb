@@ -263,8 +263,7 @@ Public Class rec_detail
             dbSAVE(mSql)
 
             MsgBox(lg("Done", "เรียบร้อย"), vbInformation, "")
-            ' The form is disposed here instead of being closed through DialogResult.
-            Me.Dispose()
+            Me.Close()
 
         End If
     End Sub

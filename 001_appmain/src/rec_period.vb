@@ -76,6 +76,8 @@ Public Class rec_period
         If DataGridView1.RowCount = 0 Then
             Exit Sub
         End If
+        ' Rebinding the grid (refreshList) raises this with no current cell under Mono.
+        If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         DataGridView1.Focus()
         Dim status As String = DataGridView1(colStatus, DataGridView1.CurrentCell.RowIndex).Value.ToString
         If "ปิดงวดแล้ว" = status Then

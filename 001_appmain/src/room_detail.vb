@@ -154,7 +154,7 @@ Public Class room_detail
                 drarobex.addLog(sysName, id, "แก้ไขข้อมูลห้องพัก [ " & tName.Text & " ]")
             End If
             MsgBox(drarobex.lg("Done", "เรียบร้อย"), vbInformation, "")
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

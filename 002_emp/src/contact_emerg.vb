@@ -207,11 +207,11 @@ Public Class contact_emerg
         ' Text fields are encoded before storage, which matches the decoding done on load.
         ' RelationID goes in unquoted, as a number.
         drarobex.dbSAVE("INSERT INTO EmergencyContactPerEmp(EmpID, LastUpdate, RelationID, EContactName, Phone, Mobile) " &
-                      "VALUES('" & SqlText(targetID) & "', DATETIME('NOW','localtime')," &
+                      "VALUES('" & SqlText(targetID) & "', @p0," &
                       cbbRelationEmergency.SelectedValue &
                       ",'" & SqlText(drarobex.Encode(tEmergencyName.Text)) &
                       "','" & SqlText(drarobex.Encode(tEmergencyPhone.Text)) &
-                      "','" & SqlText(drarobex.Encode(tEmergencyMobile.Text)) & "')")
+                      "','" & SqlText(drarobex.Encode(tEmergencyMobile.Text)) & "')", Format(Now, drarobex.mySqlTime))
 
         drarobex.addLog(c_main.Name, targetID, "Modify employee info - Add Emergency Contact [" &
                           tEmpID.Text & " : " & tFirstNameEN.Text & " " & tLastNameEN.Text &

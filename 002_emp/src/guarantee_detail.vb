@@ -135,7 +135,7 @@ Public Class guarantee_detail
     Private Sub me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Closes immediately without asking; unsaved edits are lost.
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     Private Sub bMore_Emp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bMore_Emp.Click

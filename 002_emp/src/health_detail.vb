@@ -36,7 +36,7 @@ Public Class health_detail
     End Sub
 
     Private Sub me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Escape Then Me.Dispose()
+        If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
     Private Sub bMoreEmp_Click(sender As Object, e As EventArgs) Handles bMoreEmp.Click

@@ -194,7 +194,7 @@ Public Class jobcontract_detail
     Private Sub me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Closes without any save prompt, so unsaved edits are dropped.
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

@@ -31,7 +31,7 @@ Public Class loandef_detail
     End Sub
 
     Private Sub me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Escape Then Me.Dispose()
+        If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
     Private Sub tAmtMax_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tAmtMax.KeyPress, tInterest.KeyPress

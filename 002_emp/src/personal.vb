@@ -204,7 +204,7 @@ Public Class personal
             If IsDBNull(tb.Rows(0)("DrivingExpire")) Then
                 dtpDrivingExpire.Text = ""
             Else
-                dtpDrivingExpire.Text = tb.Rows(0)("DrivingExpire")
+                dtpDrivingExpire.Value = tb.Rows(0)("DrivingExpire")
             End If
 
             If IsDBNull(tb.Rows(0)("IsCarOwner")) Then

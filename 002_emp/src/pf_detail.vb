@@ -128,7 +128,7 @@ Public Class pf_detail
     Private Sub me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.Escape) Then
             ' Escape closes the form without saving.
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

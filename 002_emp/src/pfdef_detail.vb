@@ -82,7 +82,7 @@ Public Class pfdef_detail
 
     Private Sub me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.Escape) Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     Private Sub tDeduct_corp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tDeduct_corp.KeyPress, tDeduct_emp.KeyPress

@@ -159,7 +159,7 @@ Public Class probation
 
     Private Sub me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

@@ -111,7 +111,7 @@ Public Class promote_detail
 
     Private Sub me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form without asking, and unsaved input is lost.
-        If e.KeyCode = Keys.Escape Then Me.Dispose()
+        If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
     Private Sub bMoreEmp_Click(sender As Object, e As EventArgs) Handles bMoreEmp.Click

@@ -319,7 +319,7 @@ Public Class punish_detail
     Private Sub me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Closes without saving or asking.
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

@@ -180,7 +180,6 @@ Public NotInheritable Class branch
         If MsgBox("บันทึก?", MsgBoxStyle.OkCancel, "") = MsgBoxResult.Ok Then 'save
             If newRecordFlag Then
                 'Check duplicate ของหนักให้สุด
-                newRecordFlag = False
                 ' Refuses a branch ID that already exists before inserting.
                 Dim dt As DataTable = dbSELECT("SELECT branchID FROM Companybranch WHERE branchID='" & sqlText(tID.Text) & "'")
                 If dt.Rows.Count <> 0 Then
@@ -202,6 +201,7 @@ Public NotInheritable Class branch
                 mSql = mSql & "'" & sqlText(tSso.Text) & "',"
                 mSql = mSql & "'" & sqlText(tTax.Text) & "')"
                 dbSAVE(mSql)
+                newRecordFlag = False
                 addLog(Me.Name, tID.Text, "Add new branch " & tID.Text & " : " & tName.Text)
 
             Else 'edit record    

@@ -476,11 +476,13 @@ Partial Public Class drarobex
         End If
 
         ' Only approved leave for the given year, employee and type is summed. With no such leave
-        ' there is no row, and the days used stay 0.
-        tbl2 = dbSELECT("SELECT SUM(usedHrs) AS usedHrs FROM c_leave GROUP BY yr, id_emp, id_leavetype, status HAVING yr=" & yr & " AND id_emp='" & sqlEsc(EmpID) & "' AND id_leavetype='" & sqlEsc(leaveTypeID) & "' AND status='อนุมัติ'")
+        ' there is no row, and the days used stay 0. c_leave keeps the employee code, not the
+        ' record id that the entitlement is kept under.
+        Dim empCode As String = Decode(hrId(EmpID))
+        tbl2 = dbSELECT("SELECT SUM(usedHrs) AS usedHrs FROM c_leave GROUP BY yr, id_emp, id_leavetype, status HAVING yr=" & yr & " AND id_emp='" & sqlEsc(empCode) & "' AND id_leavetype='" & sqlEsc(leaveTypeID) & "' AND status='อนุมัติ'")
         If tbl2.Rows.Count <> 0 Then
             usedHrs = tbl2.Rows(0).Item("usedHrs")
-            hrsWk = wkHrsStd(EmpID)
+            hrsWk = wkHrsStd(empCode)
 
             ' Hours are turned into days with the standard hours per day. For example, 16 used
             ' hours at 8 hours per day is 2 days, so a budget of 10 leaves 8.
