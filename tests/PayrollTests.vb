@@ -138,6 +138,9 @@ Public Class PayrollTests
 
         list.cbShowCurrentYear.Checked = True
         Assert.Equal(1, list.DataGridView1.RowCount)
+        ' Formatted, the employee's column is wide enough for a name.
+        Assert.NotNull(list.DataGridView1(3, 0).FormattedValue)
+        Assert.InRange(list.DataGridView1.Columns(3).Width, 150, 1000)
         Using New Dialogs(use(Of leave_detail)(Sub(x)
                                                    x.TabControl1.SelectedTab = x.TabPage2
                                                    x.tApproveBy.Text = "Manager"

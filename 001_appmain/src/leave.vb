@@ -98,6 +98,7 @@ Public Class leave
         DataGridView1.Columns(colLvType).Width = 90
         DataGridView1.Columns(colEmp).HeaderText = fn.drarobex.lg("Employee", "พนักงานที่ลาหยุด")
         DataGridView1.Columns(colEmp).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        DataGridView1.Columns(colEmp).Width = 200
 
         DataGridView1.Columns(colIsMoneyText).HeaderText = fn.drarobex.lg("Money", "ได้รับเงิน")
         DataGridView1.Columns(colIsMoneyText).Width = 90
