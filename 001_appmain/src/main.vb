@@ -189,9 +189,11 @@ Public Class main
     Sub LockScreen()
         If Not isLockScreen Then
             If MsgBox("ต้องการล็อคหน้าจอ ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                ' Disables every other open form; this one keeps its keys for Ctrl+L but loses its
-                ' menu. The unlock dialog is created afterwards, so it stays usable.
+                ' Disables every other open form; this one keeps its keys for Ctrl+L (it takes the
+                ' focus from its disabled child) but loses its menu. The unlock dialog is created
+                ' afterwards, so it stays usable.
                 formEnable(False)
+                Me.Focus()
                 isLockScreen = True
                 Me.MenuStrip1.Enabled = False
                 If currentLanguage = "th" Then
