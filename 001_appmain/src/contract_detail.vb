@@ -69,6 +69,7 @@ Public Class contract_detail
                 ' nPayEvery only accepts 1 to 31, so a stored pay_every outside that range throws
                 ' when assigned.
                 If Not IsDBNull(dt.Rows(0)("pay_every")) Then nPayEvery.Value = CInt(dt.Rows(0)("pay_every"))
+                If Not IsDBNull(dt.Rows(0)("price")) Then tPrice.Text = Format(CDbl(dt.Rows(0)("price")), drarobex.myNumericFormat)
                 If Not IsDBNull(dt.Rows(0)("ondate")) Then dtpContract.Value = dt.Rows(0)("ondate")
                 If Not IsDBNull(dt.Rows(0)("date_in_plan")) Then dtpIn_Plan.Value = dt.Rows(0)("date_in_plan")
 
@@ -405,7 +406,7 @@ Public Class contract_detail
             MsgBox("ต้องใส่ [ เลขห้องพัก ]!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        If tPrice.Text = "" Or tPrice.Text = "0" Then
+        If tPrice.Text = "" OrElse CDbl(tPrice.Text) = 0 Then
             MsgBox("ต้องใส่ [ ราคา / เดือน ]!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -421,6 +422,11 @@ Public Class contract_detail
 
         If tGuest_Name.Text = "" Then
             MsgBox("ต้องใส่ [ ชื่อผู้เข้าพักหลัก ]!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If tDeposit.Text <> "" AndAlso Not IsNumeric(tDeposit.Text) Then
+            MsgBox(drarobex.lg("Deposit must be a number!", "ต้องใส่ [ เงินมัดจำ ] เป็นตัวเลข!"), MsgBoxStyle.Exclamation)
+            tDeposit.Focus()
             Exit Sub
         End If
 
@@ -442,11 +448,10 @@ Public Class contract_detail
                 drarobex.mSQL &= nPayEvery.Value & ","
                 drarobex.mSQL &= "'" & Format(dtpContract.Value, drarobex.mySqlDate) & "',"
                 drarobex.mSQL &= "'" & Format(dtpIn_Plan.Value, drarobex.mySqlDate) & "',"
-                ' Warrantee and deposit must hold a number. Empty text throws here. CInt rounds
-                ' the deposit to a whole number, with halves going to the even side, e.g. 1500.5
-                ' becomes 1500.
-                drarobex.mSQL &= CDbl(tWarrantee.Text) & ","
-                drarobex.mSQL &= CInt(tDeposit.Text) & ","
+                ' An empty warrantee or deposit is stored as 0. Both keep their cents, e.g. 1500.5
+                ' stays 1500.5.
+                drarobex.mSQL &= If(tWarrantee.Text = "", 0, CDbl(tWarrantee.Text)) & ","
+                drarobex.mSQL &= If(tDeposit.Text = "", 0, CDbl(tDeposit.Text)) & ","
                 drarobex.mSQL &= "'" & sqlText(tReceiveBy.Text) & "',"
                 drarobex.mSQL &= "'" & sqlText(tRemark.Text) & "',"
                 ' Writing the receipt number here keeps one issued before the first save.
@@ -473,8 +478,8 @@ Public Class contract_detail
                 drarobex.mSQL &= "     pay_every=" & nPayEvery.Value & ","
                 drarobex.mSQL &= "     ondate='" & Format(dtpContract.Value, drarobex.mySqlDate) & "',"
                 drarobex.mSQL &= "     date_in_plan='" & Format(dtpIn_Plan.Value, drarobex.mySqlDate) & "',"
-                drarobex.mSQL &= "     warrantee=" & CDbl(tWarrantee.Text) & ","
-                drarobex.mSQL &= "     deposit=" & CInt(tDeposit.Text) & ","
+                drarobex.mSQL &= "     warrantee=" & If(tWarrantee.Text = "", 0, CDbl(tWarrantee.Text)) & ","
+                drarobex.mSQL &= "     deposit=" & If(tDeposit.Text = "", 0, CDbl(tDeposit.Text)) & ","
                 drarobex.mSQL &= "     receivemoney_by='" & sqlText(tReceiveBy.Text) & "',"
                 drarobex.mSQL &= "     remark='" & sqlText(tRemark.Text) & "',"
                 drarobex.mSQL &= "     id_receipt='" & sqlText(tReceiptID.Text) & "',"
