@@ -58,18 +58,19 @@ Public Class holiday_detail
 
             addLog(sysName, "", "เพิ่มวันหยุดบริษัท [ " & Format(Me.dtpDate.Value, myDateFormat) & " ]")
 
-            ' Switching to EDIT makes the UPDATE below also run for the new row, logging a second
-            ' entry.
+            ' Switching to EDIT makes a later save update this row instead of inserting it again.
             actionMode = "EDIT"
-        End If
-
-        If actionMode = "EDIT" Then
+            Me.ondate = Me.dtpDate.Value
+        ElseIf actionMode = "EDIT" Then
             mSql = "UPDATE c_holiday"
-            mSql &= " SET types=" & Convert.ToInt32(cbType.Checked) & ","
+            mSql &= " SET yr=" & Me.dtpDate.Value.Year & ","
+            mSql &= "     ondate='" & Format(Me.dtpDate.Value, mySqlDate) & "',"
+            mSql &= "     types=" & Convert.ToInt32(cbType.Checked) & ","
             mSql &= "     remark='" & Replace(Me.tRemark.Text, "'", "''") & "'"
-            ' The row is matched by the date now in the picker, not by ondate.
-            mSql &= " WHERE ondate='" & Format(Me.dtpDate.Value, mySqlDate) & "'"
+            ' The row is matched by the date it was loaded with (ondate), not the picker's date.
+            mSql &= " WHERE ondate='" & Format(Me.ondate, mySqlDate) & "'"
             dbSAVE(mSql)
+            Me.ondate = Me.dtpDate.Value
 
             addLog(sysName, "", "แก้ไขวันหยุดบริษัท [ " & Format(Me.dtpDate.Value, myDateFormat) & " ]")
         End If
