@@ -169,9 +169,8 @@ Public Class leave_detail
 
                 dbSAVE(mSql)
                 addLog(sysName, tId.Text, "ยื่นขอลาหยุด [ " & tName.Text & " ] ประเภท [ " & tLvType.Text & " ] ระหว่าง [ " & Format(dtpFrom.Value, myDateFormat) & " - " & Format(dtpTo.Value, myDateFormat) & " ]")
-            End If
-
-            If actionMode = "EDIT" Then
+                actionMode = "EDIT"
+            ElseIf actionMode = "EDIT" Then
                 mSql = "UPDATE c_leave"
                 mSql &= " SET id_emp='" & sqlStr(tId.Text) & "',"
                 mSql &= "     name_emp='" & sqlStr(tName.Text) & "',"

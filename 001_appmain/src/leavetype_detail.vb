@@ -56,8 +56,8 @@ Public Class leavetype_detail
             mSql &= "'" & Replace(tRemark.Text, "'", "''") & "')"
             dbSAVE(mSql)
             addLog(sysName, id, "สร้างประเภทวันลา [ " & tName.Text & " ]")
-        End If
-        If actionMode = "EDIT" Then
+            actionMode = "EDIT"
+        ElseIf actionMode = "EDIT" Then
             mSql = "UPDATE c_leavetype"
             mSql &= " SET name = '" & Replace(tName.Text, "'", "''") & "',"
             mSql &= "     days=" & nDays.Value & ","
