@@ -358,6 +358,7 @@ Public Class payroll
     End Sub
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             ' Enter opens the same edit form as the View button.
             tsbView_Click(sender, e)
         End If
@@ -424,6 +425,10 @@ Public Class payroll
         Dim name_emp As String
 
         If DataGridView1.RowCount = 0 Then Exit Sub
+        If drarobex.isPeriodClose(tscPeriod.ComboBox.SelectedValue) = True Then
+            MsgBox("ทำไม่ได้ เพราะปิดงวด payroll ไปแล้ว!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         DataGridView1.Focus()
 
         id = DataGridView1.Item(colId, DataGridView1.CurrentCell.RowIndex).Value.ToString
@@ -435,6 +440,7 @@ Public Class payroll
             drarobex.dbSAVE("DELETE FROM c_payroll_deduct WHERE id='" & id & "'")
             drarobex.addLog(sysName, id, "ลบข้อมูลการจ่ายเงินงวดที่ [ " & tscPeriod.ComboBox.Text & " ] ของพนักงาน [ " & name_emp & " ]")
             MsgBox("เรียบร้อย", MsgBoxStyle.Information)
+            refreshList(whereText)
         End If
     End Sub
     ''' <summary>
@@ -541,6 +547,7 @@ Public Class payroll
 
             Dim file As System.IO.StreamWriter
             file = New System.IO.StreamWriter(dlg.FileName, False)
+            Try
             ' The period name is split at "-" into a Gregorian year and a month. The year is moved
             ' to the Buddhist Era by adding 543. Example: "2024-05" gives year "2567" and month
             ' "05". A name without "-" makes parts(1) throw.
@@ -632,7 +639,9 @@ Public Class payroll
                     file.WriteLine(line)
                 End If
             Next
+            Finally
             file.Close()
+            End Try
 
             MsgBox(drarobex.lg("Done", "เรียบร้อย"), MsgBoxStyle.Information)
         End If
@@ -761,6 +770,7 @@ Public Class payroll
         fm.targetModule = sysName
         fm.StartPosition = FormStartPosition.CenterScreen
         fm.ShowDialog()
+        fm.Dispose()
     End Sub
     '----------------------- Thread ----------------------------------
     Sub invokeMe(ByVal iaction As Action)
@@ -841,6 +851,7 @@ Public Class payroll
     ''' from 40 to 100.
     ''' </summary>
     Sub closePeriod2()
+        Dim mSql As String = ""
         Dim id_period As String
         invokeMe(Sub()
                      ProgressBar1.Visible = True
