@@ -15,9 +15,9 @@ Public Class payroll_detail_social
         End If
 
         tIncome.Text = Format(income, fn.drarobex.myNumericFormat)
-        ' Below 10000 the deduction is 5% rounded up, e.g. 8001 gives 400.05, shown as 401; 10000
-        ' and above is a flat 750.
-        If income < 10000 Then
+        ' For example, 8001 gives 400.05, shown as 401.
+        ' Below 15000 the deduction is 5% rounded up; 15000 and above is a flat 750.
+        If income < 15000 Then
             tAmt.Text = Format(Math.Ceiling(0.05 * income), fn.drarobex.myNumericFormat)
         Else
             tAmt.Text = "750"
