@@ -75,10 +75,11 @@ Public Class payroll_detail_wht
             ' from reaching existing rows.
             drarobex.mSql = drarobex.mSql & " AND name='" & drarobex.Encode("ภาษีหัก ณ ที่จ่าย") & "'"
             drarobex.dbSAVE(drarobex.mSql)
+            amt = CDbl(tAmt.Text)
         End If
     End Sub
     Private Sub MyBase_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
-        If e.KeyCode = Keys.Enter Then bInfo2_Click(sender, e)
+        If e.KeyCode = Keys.Enter AndAlso bInfo2.Visible Then bInfo2_Click(sender, e)
     End Sub
 End Class
