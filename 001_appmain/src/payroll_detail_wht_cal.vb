@@ -82,6 +82,10 @@ Public Class payroll_detail_wht_cal
             mSql &= " AND id_period='" & id_period.Replace("'", "''") & "'"
             mSql &= " AND name='" & Encode("ภาษีหัก ณ ที่จ่าย") & "'"
             dbSAVE(mSql)
+            ' A payroll made with zero tax has no tax row for the UPDATE to match, so it is inserted.
+            If CDbl(tAmtWht.Text) > 0 AndAlso dbSELECT("SELECT id FROM c_payroll_deduct WHERE id=@p0 AND id_period=@p1 AND name=@p2", id, id_period, Encode("ภาษีหัก ณ ที่จ่าย")).Rows.Count = 0 Then
+                dbSAVE("INSERT INTO c_payroll_deduct(id, id_period, name, amt) VALUES(@p0, @p1, @p2, @p3)", id, id_period, Encode("ภาษีหัก ณ ที่จ่าย"), Encode(CStr(CDbl(tAmtWht.Text))))
+            End If
         End If
     End Sub
 
@@ -156,7 +160,7 @@ Public Class payroll_detail_wht_cal
         If amtNet > 1 Then
             cb1.Checked = True
             If amtCal - 150000 < 0 Then
-                t1.Text = "0"
+                t1.Text = Format(amtCal, myNumericFormat)
             Else
                 t1.Text = "150,000"
                 amtCal -= 150000
@@ -263,6 +267,7 @@ Public Class payroll_detail_wht_cal
 
     Private Sub bTest_Click(sender As Object, e As EventArgs) Handles bTest.Click
         ' This replaces the loaded income for every later calculation on this form.
+        If Not IsNumeric(tTest.Text) Then Exit Sub
         income = CDbl(tTest.Text)
         tIncome.Text = Format(income, myNumericFormat)
 
