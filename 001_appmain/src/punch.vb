@@ -32,9 +32,9 @@ Public Class punch
     End Sub
 
     Sub refreshList()
-        ' tstMax is parsed even in period mode, so it must hold a number; CInt throws on empty
-        ' text. The name and rg columns are filler that is overwritten below.
-        mSql = "SELECT id_emp, " + mySpace + " AS name, 0 AS rg, punch FROM c_device_punch ORDER BY punch DESC LIMIT " & CInt(tstMax.Text)
+        ' tstMax is parsed even in period mode; an empty box leaves the query without a limit.
+        ' The name and rg columns are filler that is overwritten below.
+        mSql = "SELECT id_emp, " + mySpace + " AS name, 0 AS rg, punch FROM c_device_punch ORDER BY punch DESC" & If(tstMax.Text.Trim() = "", "", " LIMIT " & CInt(tstMax.Text))
         If Not cbShowAll.Checked Then
             Dim tb As DataTable = dbSELECT("SELECT * FROM c_payroll_period WHERE name='" & tslPeriod.Text.Replace("'", "''") & "'")
             ' If no period matches, the latest-N query is used instead.
@@ -59,7 +59,7 @@ Public Class punch
 
             Dim view As New DataView(t1)
             ' The name filter works on the rows already loaded; it does not requery.
-            view.RowFilter = "name LIKE '%" & txtFiltName.Text.Replace("'", "''") & "%'"
+            view.RowFilter = "name LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtFiltName.Text.Replace("'", "''"), "[\[\]*%]", "[$0]") & "%'"
             DataGridView1.DataSource = view
         Else
             DataGridView1.DataSource = Nothing
