@@ -125,6 +125,7 @@ Public Class rec
             tsbDoc.ComboBox.SelectedIndex = 0
         Else
             DataGridView1.DataSource = Nothing
+            tslUnpaid.Visible = False
         End If
 
         disEnb()
@@ -201,6 +202,7 @@ Public Class rec
 
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             tsbView_Click(sender, e)
         End If
     End Sub
@@ -384,6 +386,7 @@ Public Class rec
         frmLog.targetModule = sysName
         frmLog.StartPosition = FormStartPosition.CenterScreen
         frmLog.ShowDialog()
+        frmLog.Dispose()
     End Sub
 
     Sub invokeMe(iaction As Action) ' <-- used to access the form's THREAD from outside
