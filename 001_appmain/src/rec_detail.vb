@@ -61,8 +61,8 @@ Public Class rec_detail
                 ' vat is null, tVAT keeps its designer text.
                 If Not IsDBNull(dtH.Rows(0)!vat) Then
                     If CDbl(dtH.Rows(0)!vat) > 0 Then
-                        tVAT.Text = CDbl(dtH.Rows(0)!vat)
                         cbVAT.Checked = True
+                        tVAT.Text = CDbl(dtH.Rows(0)!vat)
                         tVAT.ReadOnly = False
                     Else
                         tVAT.Text = "0"
@@ -151,7 +151,7 @@ Public Class rec_detail
     End Sub
 
     Sub calMeter()
-        If tMeterElectFrom.Text = "" Or tMeterElectTo.Text = "" Or tMeterWaterFrom.Text = "" Or tMeterWaterTo.Text = "" Or tElectUnitPrice.Text = "" Or tWaterUnitPrice.Text = "" Then
+        If Not IsNumeric(tMeterElectFrom.Text) Or Not IsNumeric(tMeterElectTo.Text) Or Not IsNumeric(tMeterWaterFrom.Text) Or Not IsNumeric(tMeterWaterTo.Text) Or Not IsNumeric(tElectUnitPrice.Text) Or Not IsNumeric(tWaterUnitPrice.Text) Then
             MsgBox("ต้องใส่ข้อมูลให้ครบ!", vbExclamation, "")
             Exit Sub
         End If
@@ -205,12 +205,12 @@ Public Class rec_detail
             Exit Sub
         End If
 
-        If tAmtRoom.Text = "" Or tAmtCentral.Text = "" Or tAmtOther.Text = "" Then
+        If Not IsNumeric(tAmtRoom.Text) Or Not IsNumeric(tAmtCentral.Text) Or Not IsNumeric(tAmtOther.Text) Then
             MsgBox("ต้องใส่ข้อมูลให้ครบ!", vbExclamation, "")
             Exit Sub
         End If
 
-        If tMeterElectFrom.Text = "" Or tMeterElectTo.Text = "" Or tMeterWaterFrom.Text = "" Or tMeterWaterTo.Text = "" Or tElectUnitPrice.Text = "" Or tWaterUnitPrice.Text = "" Then
+        If Not IsNumeric(tMeterElectFrom.Text) Or Not IsNumeric(tMeterElectTo.Text) Or Not IsNumeric(tMeterWaterFrom.Text) Or Not IsNumeric(tMeterWaterTo.Text) Or Not IsNumeric(tElectUnitPrice.Text) Or Not IsNumeric(tWaterUnitPrice.Text) Then
             MsgBox("ต้องใส่ข้อมูลให้ครบ!", vbExclamation, "")
             Exit Sub
         End If
@@ -288,12 +288,12 @@ Public Class rec_detail
             Exit Sub
         End If
 
-        If tAmtRoom.Text = "" Or tAmtCentral.Text = "" Or tAmtOther.Text = "" Then
+        If Not IsNumeric(tAmtRoom.Text) Or Not IsNumeric(tAmtCentral.Text) Or Not IsNumeric(tAmtOther.Text) Then
             MsgBox("ต้องใส่ข้อมูลให้ครบ!", vbExclamation, "")
             Exit Sub
         End If
 
-        If tMeterElectFrom.Text = "" Or tMeterElectTo.Text = "" Or tMeterWaterFrom.Text = "" Or tMeterWaterTo.Text = "" Or tElectUnitPrice.Text = "" Or tWaterUnitPrice.Text = "" Then
+        If Not IsNumeric(tMeterElectFrom.Text) Or Not IsNumeric(tMeterElectTo.Text) Or Not IsNumeric(tMeterWaterFrom.Text) Or Not IsNumeric(tMeterWaterTo.Text) Or Not IsNumeric(tElectUnitPrice.Text) Or Not IsNumeric(tWaterUnitPrice.Text) Then
             MsgBox("ต้องใส่ข้อมูลให้ครบ!", vbExclamation, "")
             Exit Sub
         End If
@@ -311,15 +311,37 @@ Public Class rec_detail
 
         calMeter()
         If MsgBox("ต้องการออกใบแจ้งเก็บเงิน? (จะแก้ไขข้อมูลนี้ไม่ได้อีกต่อไป)", vbYesNo, "") = vbYes Then
-            ' The run number is only taken after the user confirms. This update writes only the
-            ' invoice number and date, not the recalculated amounts.
+            ' The run number is only taken after the user confirms. This update writes the
+            ' invoice number and date together with the recalculated amounts.
             Dim tRun As String = getRunNumber("IV")
             tInvoice.Text = tRun
 
             mSql = "UPDATE c_room_pay"
             mSql &= " SET invoice_id='" & tRun & "',"
+            mSql &= "     datefrom='" & Format(dtpFrom.Value, mySqlDate) & "',"
+            mSql &= "     dateto='" & Format(dtpTo.Value, mySqlDate) & "',"
+            mSql &= "     amt_room=" & CDbl(tAmtRoom.Text) & ","
+            mSql &= "     amt_central=" & CDbl(tAmtCentral.Text) & ","
+            mSql &= "     amt_other=" & CDbl(tAmtOther.Text) & ","
+            mSql &= "     amt_elect=" & CDbl(tAmtElect.Text) & ","
+            mSql &= "     amt_water=" & CDbl(tAmtWater.Text) & ","
+            mSql &= "     meterwater_from=" & CDbl(tMeterWaterFrom.Text) & ","
+            mSql &= "     meterwater_to=" & CDbl(tMeterWaterTo.Text) & ","
+            mSql &= "     meterelect_from=" & CDbl(tMeterElectFrom.Text) & ","
+            mSql &= "     meterelect_to=" & CDbl(tMeterElectTo.Text) & ","
+            mSql &= "     meterwater_date='" & Format(dtpMeterWater.Value, mySqlDate) & "',"
+            mSql &= "     meterelect_date='" & Format(dtpMeterElect.Value, mySqlDate) & "',"
+            mSql &= "     meterwater_unitprice=" & CDbl(tWaterUnitPrice.Text) & ","
+            mSql &= "     meterelect_unitprice=" & CDbl(tElectUnitPrice.Text) & ","
+            mSql &= "     vat=" & CDbl(tVAT.Text) & ","
             mSql &= "     invoice_date='" & Format(dtpInvoice.Value, mySqlDate) & "'"
             mSql &= " WHERE id='" & id & "'"
+            dbSAVE(mSql)
+
+            mSql = "UPDATE c_room"
+            mSql &= " SET lastmeter_elect=" & CDbl(tMeterElectTo.Text) & ","
+            mSql &= "     lastmeter_water=" & CDbl(tMeterWaterTo.Text)
+            mSql &= " WHERE id='" & id_room & "'"
             dbSAVE(mSql)
 
             addLog(sysName, id, "ออกใบแจ้งเก็บเงินเลขที่ [ " & tRun & " ]")
