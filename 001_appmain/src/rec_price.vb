@@ -28,6 +28,11 @@ Public Class rec_price
             Exit Sub
         End If
 
+        If Not IsNumeric(tElect.Text) Or Not IsNumeric(tWater.Text) Or Not IsNumeric(tCentral.Text) Or Not IsNumeric(tOther.Text) Then
+            MsgBox(lg("Invalid number!", "ตัวเลขไม่ถูกต้อง!"), 48, "")
+            Exit Sub
+        End If
+
         If MsgBox(lg("Save?", "บันทึกข้อมูล?"), 4, "") <> vbYes Then Exit Sub
 
         ' The UPDATE has no WHERE clause, so every row gets these prices; load reads only row 0.
@@ -55,5 +60,6 @@ Public Class rec_price
         f.targetModule = "STD_PRICE"
         f.StartPosition = FormStartPosition.CenterScreen
         f.ShowDialog()
+        f.Dispose()
     End Sub
 End Class

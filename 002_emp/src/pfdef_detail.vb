@@ -115,13 +115,13 @@ Public Class pfdef_detail
 
         End If
 
-        If tDeduct_corp.Text = "" Then
+        If Not IsNumeric(tDeduct_corp.Text) Then
             MsgBox("ต้องใส่ [ นายจ้างหักเงินสมทบ % ] หรือเป็น 0!", MsgBoxStyle.Exclamation)
             Exit Sub
 
         End If
 
-        If tDeduct_emp.Text = "" Then
+        If Not IsNumeric(tDeduct_emp.Text) Then
             MsgBox("ต้องใส่ [ พนักงานหักเงินสมทบ % ] หรือเป็น 0!", MsgBoxStyle.Exclamation)
             Exit Sub
 
