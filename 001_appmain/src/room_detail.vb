@@ -81,13 +81,13 @@ Public Class room_detail
             MsgBox("ต้องใส่ [ เลขห้องพัก ]!", vbExclamation, "")
             Exit Sub
         End If
-        ' Only empty text or the exact text 0 is rejected; a value such as 0.00 passes.
-        If tAmt.Text = "" Or tAmt.Text = "0" Then
+        ' Empty, non-numeric (e.g. ".") and zero values such as 0.00 are rejected.
+        If Not IsNumeric(tAmt.Text) OrElse CDbl(tAmt.Text) = 0 Then
             MsgBox("ต้องใส่ [ ราคา / เดือน ]!", vbExclamation, "")
             Exit Sub
         End If
 
-        If tCnt.Text = "" Or tCnt.Text = "0" Then
+        If Not IsNumeric(tCnt.Text) OrElse CDbl(tCnt.Text) = 0 Then
             MsgBox("ต้องใส่ [ จำนวนคนที่พักได้ ]!", vbExclamation, "")
             Exit Sub
         End If
@@ -113,7 +113,7 @@ Public Class room_detail
                 drarobex.mSql &= Convert.ToInt32(cbHotwater.Checked) & ","
                 drarobex.mSql &= Convert.ToInt32(cbWifi.Checked) & ","
                 drarobex.mSql &= Convert.ToInt32(cbCarpark.Checked) & ","
-                drarobex.mSql &= CInt(tWarrantee.Text) & ","
+                drarobex.mSql &= If(tWarrantee.Text = "", 0, CInt(tWarrantee.Text)) & ","
                 drarobex.mSql &= Convert.ToInt32(cbIsAvai.Checked) & ","
                 ' A new room always stores zero for both meter readings, both fixed flags and both
                 ' fixed charges, whatever was typed. Only an EDIT save writes those six fields
@@ -139,7 +139,7 @@ Public Class room_detail
                 drarobex.mSql &= "     hotwater=" & Convert.ToInt32(cbHotwater.Checked) & ","
                 drarobex.mSql &= "     wifi=" & Convert.ToInt32(cbWifi.Checked) & ","
                 drarobex.mSql &= "     carpark=" & Convert.ToInt32(cbCarpark.Checked) & ","
-                drarobex.mSql &= "     warrantee=" & CInt(tWarrantee.Text) & ","
+                drarobex.mSql &= "     warrantee=" & If(tWarrantee.Text = "", 0, CInt(tWarrantee.Text)) & ","
                 drarobex.mSql &= "     isAvai=" & Convert.ToInt32(cbIsAvai.Checked) & ","
                 drarobex.mSql &= "     lastmeter_elect=" & CDbl(tMeterElect.Text) & ","
                 drarobex.mSql &= "     lastmeter_water=" & CDbl(tMeterWater.Text) & ","
