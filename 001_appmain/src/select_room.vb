@@ -67,7 +67,7 @@ Public Class select_room
 
         DataGridView1.Columns(colName).HeaderText = fn.drarobex.lg("Name", "ชื่อ")
         DataGridView1.Columns(colName).Width = 120
-        DataGridView1.Columns(colAmt).HeaderText = fn.drarobex.lg("Days", "จำนวนวัน")
+        DataGridView1.Columns(colAmt).HeaderText = fn.drarobex.lg("Price", "ราคา")
         DataGridView1.Columns(colAmt).Width = 90
         DataGridView1.Columns(colAmt).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DataGridView1.Columns(colAmt).DefaultCellStyle.Format = fn.drarobex.myNumericFormat
