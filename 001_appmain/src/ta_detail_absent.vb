@@ -63,7 +63,7 @@ Public Class ta_detail_absent
     End Sub
 
     Private Sub bSave_Click(sender As Object, e As EventArgs) Handles bSave.Click
-        If tTot.Text = "" Then
+        If Not IsNumeric(tTot.Text) Then
             MsgBox("ต้องใส่ตัวเลข!", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
@@ -125,9 +125,9 @@ Public Class ta_detail_absent
             mSql &= "'" & Replace(f.tRemark.Text, "'", "''") & "')"
             dbSAVE(mSql)
 
-            updateAbsentCntTA()
-
             refreshList()
+
+            updateAbsentCntTA()
         End If
     End Sub
 
@@ -180,9 +180,9 @@ Public Class ta_detail_absent
             mSql += " AND ondate='" & Format(ondate, mySqlDate) & "'"
             dbSAVE(mSql)
 
-            updateAbsentCntTA()
-
             refreshList()
+
+            updateAbsentCntTA()
 
             If DataGridView1.Rows.Count = 0 Then
                 tTot.Text = "0"
