@@ -39,7 +39,7 @@ Public Class ta_detail_late
     End Sub
 
     Private Sub bSave_Click(sender As Object, e As EventArgs) Handles bSave.Click
-        If tTot.Text = "" Then
+        If tTot.Text = "" OrElse Not IsNumeric(tTot.Text) Then
             MsgBox("ต้องใส่ตัวเลข!", vbExclamation, "")
             Exit Sub
         End If

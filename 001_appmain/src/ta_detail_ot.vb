@@ -73,7 +73,7 @@ Public Class ta_detail_ot
     Private Sub bSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bSave.Click
 
         ' Both hours and amount are required, even when one of them is zero.
-        If tTot.Text = "" Or tTotHrs.Text = "" Then
+        If Not IsNumeric(tTot.Text) Or Not IsNumeric(tTotHrs.Text) Then
             MsgBox("ต้องใส่ตัวเลข!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
