@@ -91,6 +91,7 @@ Public Class ServerEditionTests
     Public Sub EmergencyContactIsAddedOnTheServer()
         FreshServer()
         connString_mySql = ServerDb
+        userName = "admin"
         dbSAVE("INSERT INTO HrEmp(ID, EmpID) VALUES('E1', @p0)", Encode("E001"))
         dbSAVE("INSERT INTO Relation(ID, Name) VALUES(1, 'Mother')")
         Using d As New Dialogs(), c As New emp.contact_emerg With {.targetID = "E1"}

@@ -8,9 +8,9 @@ Public NotInheritable Class Ref_PIM_Department
 
     Private Sub fmSaleQuotation_Load(sender As Object, e As EventArgs) Handles Me.Load
         app_fmSettingDept = fn.drarobex.GetRight_PIM("Ref_PIM_Department")
-        ' Rights value 1 is read only and 2 is full access. Any other value leaves the controls as
-        ' the designer created them.
-        If app_fmSettingDept = 1 Then
+        ' Rights value 0 is no access, 1 is read only and 2 is full access; 0 and 1 both lock the
+        ' entry controls. Any other value leaves the controls as the designer created them.
+        If app_fmSettingDept = 0 OrElse app_fmSettingDept = 1 Then
             pnScreenEntry.Enabled = False
             tbADD.Enabled = False
             tbDELETE.Enabled = False

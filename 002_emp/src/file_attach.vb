@@ -29,9 +29,9 @@ Public Class file_attach
         '*********************************************************
         '*    SET USER RIGHT
         '*********************************************************
-        If draroBex.GetRight_PIM("Info_FileAttach") = 1 Then
-            ' Right level 1 locks the attachment list; the name boxes are already read-only from
-            ' the designer.
+        If draroBex.GetRight_PIM("Info_FileAttach") <= 1 Then
+            ' Right level 0 or 1 locks the attachment list; the name boxes are already read-only
+            ' from the designer.
             myAttachFile.setReadOnly()
             tEmpID.ReadOnly = True
             tFirstNameTH.ReadOnly = True

@@ -19,7 +19,7 @@ Public Class license
             Next
         End If
         '-----------------------Lock-----------------------
-        If drarobex.GetRight_PIM("Info_License") = 1 Then
+        If drarobex.GetRight_PIM("Info_License") <= 1 Then
             bAddLicense.Enabled = False
             bRemoveLicense.Enabled = False
             tEmpID.ReadOnly = True
