@@ -34,11 +34,11 @@ Public NotInheritable Class Ref_PIM_PayGrade
             DataGridView1.Columns(colName).Width = 150
             DataGridView1.Columns(colMinMoney).HeaderText = "Minimun Amount"
             ' The "#" pattern drops unneeded digits; for example, 15000.5 shows as 15,000.5.
-            DataGridView1.Columns(colMinMoney).DefaultCellStyle.Format = "###,###,###.##"
+            DataGridView1.Columns(colMinMoney).DefaultCellStyle.Format = "###,###,##0.##"
             DataGridView1.Columns(colMinMoney).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             DataGridView1.Columns(colMinMoney).Width = 150
             DataGridView1.Columns(colMaxMoney).HeaderText = "Maximum Amount"
-            DataGridView1.Columns(colMaxMoney).DefaultCellStyle.Format = "###,###,###.##"
+            DataGridView1.Columns(colMaxMoney).DefaultCellStyle.Format = "###,###,##0.##"
             DataGridView1.Columns(colMaxMoney).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             DataGridView1.Columns(colMaxMoney).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         Else
