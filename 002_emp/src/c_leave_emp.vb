@@ -77,7 +77,7 @@ Public Class c_leave_emp
 
         Dim dv As DataView = New DataView(dtShow)
         If cbShowHas.Checked = True Then
-            dv.RowFilter = "isActive=1"
+            dv.RowFilter = "isActive=True"
         End If
         ' The grid is bound to a copy, so ticks live only in the grid until saved. Any refresh,
         ' including toggling cbShowHas, discards unsaved ticks.
@@ -124,6 +124,9 @@ Public Class c_leave_emp
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         ' The grid is ReadOnly, so the checkbox is toggled here by hand.
+        If e.RowIndex < 0 OrElse e.ColumnIndex <> Me.colIsActive Then
+            Exit Sub
+        End If
         Dim c As DataGridViewCheckBoxCell = DataGridView1.Rows(e.RowIndex).Cells(Me.colIsActive)
         If c.Value = True Then
             c.Value = False
