@@ -143,7 +143,6 @@ Public NotInheritable Class c_ref_dept
 
         ' A new record is inserted; otherwise the row with the locked ID is updated.
         If newRecordFlag Then
-            newRecordFlag = False
 
             'Check dup ID
             Dim dTi As DataTable = fn.drarobex.dbSELECT("SELECT deptID FROM HrDept WHERE deptID='" & sqlText(tID.Text) & "'")
@@ -152,6 +151,8 @@ Public NotInheritable Class c_ref_dept
                 tID.Focus()
                 Exit Sub
             End If
+
+            newRecordFlag = False
 
             mSql = "INSERT INTO HrDept(deptID, deptName, deptRemark)"
             mSql &= " VALUES('" & sqlText(tID.Text) & "',"
