@@ -43,9 +43,9 @@ Public Class contact_emerg
 
         End If
 
-        ' A right level of 1 gives view-only access. Any other value leaves the add and remove
-        ' buttons and the input fields as designed.
-        If drarobex.GetRight_PIM("Info_EmergencyContact") = 1 Then
+        ' A right level of 0 (no access) or 1 (view only) locks the form. Any other value leaves
+        ' the add and remove buttons and the input fields as designed.
+        If drarobex.GetRight_PIM("Info_EmergencyContact") <= 1 Then
             bAddEContact.Enabled = False
             bRemoveEContact.Enabled = False
 
@@ -250,11 +250,12 @@ Public Class contact_emerg
 
         If MsgBox("Delete [" + name & "] ?", MsgBoxStyle.OkCancel, "") = MsgBoxResult.Ok Then
 
-            ' Rows are matched by employee and encoded name only. Every contact of this employee
-            ' with the same name is deleted.
+            ' Rows are matched by employee, encoded name and relation. Every contact of this
+            ' employee with the same name and relation is deleted.
             drarobex.dbSAVE("DELETE FROM EmergencyContactPerEmp " &
                           "WHERE EmpID='" & SqlText(targetID) &
-                          "' AND EContactName='" & SqlText(drarobex.Encode(name)) & "'")
+                          "' AND EContactName='" & SqlText(drarobex.Encode(name)) &
+                          "' AND RelationID=" & relationID)
 
             drarobex.addLog(c_main.Name, targetID, "Modify employee info - Delete Emergency Contact [" &
                           tEmpID.Text & " : " & tFirstNameEN.Text & " " & tLastNameEN.Text &
