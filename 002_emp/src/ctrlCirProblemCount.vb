@@ -26,6 +26,7 @@ Public Class ctrlCirProblemCount
         ' RefreshValue.
         myCircle_PotentialProblem.Color = ColorCircle
         myCircle_PotentialProblem.Value = tbl.Rows.Count
+        myCircle_PotentialProblem.Invalidate()
         lTitle.Text = Title
 
     End Sub
