@@ -32,8 +32,9 @@ Public Class ctrlProgressCircle
             Dim point As New Point((rect.Left + rect.Width / 2) - strSize.Width / 2,
                                 (rect.Top + rect.Height / 2) - strSize.Height / 2)
 
-            Dim brush As New SolidBrush(ColorFont)
-            g.DrawString(str, f, brush, point)
+            Using brush As New SolidBrush(ColorFont)
+                g.DrawString(str, f, brush, point)
+            End Using
         End Using
     End Sub
 
