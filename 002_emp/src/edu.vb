@@ -37,9 +37,9 @@ Public Class edu
             Next
         End If
 
-        ' A right of 1 gives view-only access, so adding and removing education records is turned
+        ' A right of 0 (no access) or 1 (view only) turns adding and removing education records
         ' off.
-        If drarobex.GetRight_PIM("Info_Education") = 1 Then
+        If drarobex.GetRight_PIM("Info_Education") <= 1 Then
             bAddEdu.Enabled = False
             bRemoveEdu.Enabled = False
             tEmpID.ReadOnly = True
@@ -120,8 +120,9 @@ Public Class edu
             MsgBox("Invalid date range !", vbInformation)
             Exit Sub
         End If
-        ' An empty GPA becomes "0" so the range check and the CDbl below have a number to work on.
-        If tEduGPA.Text = "" Then
+        ' An empty or non-numeric GPA becomes "0" so the range check and the CDbl below have a
+        ' number to work on.
+        If Not IsNumeric(tEduGPA.Text) Then
             tEduGPA.Text = "0"
         End If
         ' A GPA above 4 is rejected.
@@ -171,18 +172,24 @@ Public Class edu
     Private Sub bRemoveEdu_Click(sender As Object, e As EventArgs) Handles bRemoveEdu.Click
         Dim ins As String
         Dim lvl As String
+        Dim pri As String
+        Dim sDate As String
+        Dim eDate As String
         If gridEducation.SelectedRows.Count = 0 Then
             Exit Sub
         End If
-        ' Institution and level, together with the employee, pick the records to delete. Every
-        ' stored row that matches all three is removed.
+        ' Institution, level, primary course and dates, together with the employee, pick the
+        ' records to delete. Every stored row that matches all of them is removed.
         ins = gridEducation.SelectedRows(0).Cells(colEduInstitue).Value
         lvl = gridEducation.SelectedRows(0).Cells(colEduLevel).Value
+        pri = gridEducation.SelectedRows(0).Cells(colEduPrimary).Value
+        sDate = Format(CDate(gridEducation.SelectedRows(0).Cells(colEduStart).Value), "yyyy-MM-dd")
+        eDate = Format(CDate(gridEducation.SelectedRows(0).Cells(colEduEnd).Value), "yyyy-MM-dd")
 
         Dim str As String = "[Education] ของ " & tFirstNameTH.Text & " " & tLastNameTH.Text
 
         If MsgBox("Delete " & str & " ?", MsgBoxStyle.OkCancel) = vbOK Then
-            drarobex.dbSAVE("DELETE FROM EduPerEmp WHERE EmpID='" & Replace(targetID, "'", "''") & "' AND Institute='" & Replace(drarobex.Encode(ins), "'", "''") & "' AND Level='" & Replace(drarobex.Encode(lvl), "'", "''") & "'")
+            drarobex.dbSAVE("DELETE FROM EduPerEmp WHERE EmpID='" & Replace(targetID, "'", "''") & "' AND Institute='" & Replace(drarobex.Encode(ins), "'", "''") & "' AND Level='" & Replace(drarobex.Encode(lvl), "'", "''") & "' AND PrimaryCourse='" & Replace(drarobex.Encode(pri), "'", "''") & "' AND StartDate='" & sDate & "' AND EndDate='" & eDate & "'")
             drarobex.addLog(c_main.Name, targetID, "Modify employee info - Remove Education Record [" & tEmpID.Text & " : " & tFirstNameEN.Text & " " & tLastNameEN.Text & "]")
             ' MultiSelect is False, so at most one row is removed here.
             For Each r As DataGridViewRow In gridEducation.SelectedRows
