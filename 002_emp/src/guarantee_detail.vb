@@ -117,6 +117,7 @@ Public Class guarantee_detail
         If actionMode = "ADD" Then
             tEmp.Tag = targetID
             tEmp.Text = targetName
+            dtpTo.Enabled = cbDateEnd.Checked
         End If
 
         myAttachFile.AddLogApp = sysName
@@ -156,9 +157,7 @@ Public Class guarantee_detail
             Exit Sub
         End If
 
-        ' This check still runs when there is no end date, comparing against the hidden picker
-        ' value.
-        If dtpFrom.Value > dtpTo.Value Then
+        If cbDateEnd.Checked AndAlso dtpFrom.Value > dtpTo.Value Then
             MsgBox("ช่วงวันที่ไม่ถูกต้อง!", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
@@ -168,8 +167,7 @@ Public Class guarantee_detail
             Exit Sub
         End If
 
-        ' Only an empty box or the literal text "0" is rejected here.
-        If tAmt.Text = "" Or tAmt.Text = "0" Then
+        If Not IsNumeric(tAmt.Text) OrElse CDbl(tAmt.Text) = 0 Then
             MsgBox("ต้องใส่ [ จำนวนเงินค้ำประกัน ]!", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
@@ -194,6 +192,8 @@ Public Class guarantee_detail
                 mSql &= "     datefrom='" & Format(dtpFrom.Value, mySqlDate) & "',"
                 If cbDateEnd.Checked Then
                     mSql &= "     dateto='" & Format(dtpTo.Value, mySqlDate) & "',"
+                Else
+                    mSql &= "     dateto=NULL,"
                 End If
                 mSql &= "     id_emp='" & sqlText(tEmp.Tag.ToString) & "',"
                 mSql &= "     name_emp='" & sqlText(tEmp.Text) & "',"
@@ -201,7 +201,7 @@ Public Class guarantee_detail
                 mSql &= "     person1='" & sqlText(tPerson1.Text) & "',"
                 mSql &= "     person2='" & sqlText(tPerson2.Text) & "',"
                 mSql &= "     remark='" & sqlText(tRemark.Text) & "'"
-                mSql &= " WHERE id_emp = '" & sqlText(tEmp.Tag.ToString) & "'"
+                mSql &= " WHERE id = '" & sqlText(tId.Text) & "'"
                 dbSAVE(mSql)
 
                 addLog(c_main.Name, tEmp.Tag.ToString, "แก้ไขข้อมูลสัญญาค้ำประกัน ของพนักงาน [ " & tEmp.Text & " ]")
@@ -211,7 +211,8 @@ Public Class guarantee_detail
 
             If actionMode = "ADD" Then
                 mSql = "INSERT INTO c_guarantee(id, ondate, inlocation, datefrom, dateto, id_emp, name_emp, person1, person2, amt, remark)"
-                mSql &= " VALUES('" & getRunNumber("HR") & "',"
+                tId.Text = getRunNumber("HR")
+                mSql &= " VALUES('" & sqlText(tId.Text) & "',"
                 mSql &= "'" & Format(dtpDate.Value, mySqlDate) & "',"
                 mSql &= "'" & sqlText(tInLocation.Text) & "',"
                 mSql &= "'" & Format(dtpFrom.Value, mySqlDate) & "',"

@@ -68,6 +68,7 @@ Public Class pf_detail
                     cbDateTo.Checked = False
                     cbDateTo.Enabled = True
                     disCtrl(False)
+                    dtpTo.Enabled = False
                 Else
                     ' A record that already has an end date opens locked, and the end-date
                     ' checkbox cannot be cleared.
@@ -114,10 +115,11 @@ Public Class pf_detail
             ' In ADD mode the employee comes in targetIdEmp. In EDIT mode targetID is the c_pf row id.
             tName.Tag = targetIdEmp
             tName.Text = targetName
+            dtpTo.Enabled = cbDateTo.Checked
         End If
         myAttachFile.AddLogApp = sysName
         ' Attachments are keyed by targetID, so in ADD mode they hang off the id the caller passed
-        ' rather than a new c_pf id.
+        ' until the first save sets the new c_pf id.
         myAttachFile.attachID = targetID
         myAttachFile.attachTable = "attachPF"
         myAttachFile.listAttchFile()
@@ -181,11 +183,11 @@ Public Class pf_detail
             MsgBox("ช่วงวันที่ไม่ถูกต้อง!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        If (tDeduct_corp.Text = "") Then
+        If (Not IsNumeric(tDeduct_corp.Text)) Then
             MsgBox("ต้องใส่ [ นายจ้างหักเงินสมทบ % ]!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        If (tDeduct_emp.Text = "") Then
+        If (Not IsNumeric(tDeduct_emp.Text)) Then
             MsgBox("ต้องใส่ [ พนักงานหักเงินสมทบ % ]!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -218,6 +220,7 @@ Public Class pf_detail
             If (actionMode = "ADD") Then
                 drarobex.mSql = "INSERT INTO c_pf(id, id_emp, name, id_pf, name_pf, datefrom, dateto, deduct_corp, deduct_emp, bank_acc, benefitto, remark)"
                 targetID = drarobex.getID()
+                myAttachFile.attachID = targetID
                 drarobex.mSql &= " VALUES('" & targetID & "',"
                 drarobex.mSql &= "'" & sqlText(tName.Tag.ToString) & "',"
                 drarobex.mSql &= "'" & sqlText(tName.Text) & "',"
