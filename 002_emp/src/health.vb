@@ -111,6 +111,7 @@ Public Class health
 
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             ' Enter opens the same edit dialog as a double-click.
             tsbEdit_Click(sender, e)
         End If
@@ -196,13 +197,13 @@ Public Class health
         ' This local targetID shadows the form field; the DELETE uses the record id.
         Dim targetID As String = DataGridView1.Item(colIdRecord, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim msg As String = DataGridView1.Item(colSubject, DataGridView1.CurrentCell.RowIndex).Value.ToString
+        Dim targetIdEmp As String = DataGridView1.Item(colIdEmp, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim targetName As String = DataGridView1.Item(colName, DataGridView1.CurrentCell.RowIndex).Value.ToString
 
         If MsgBox("ยกเลิกรายการ [ " & msg & " ]?", MsgBoxStyle.YesNo, "") = MsgBoxResult.Yes Then
             drarobex.dbSAVE("DELETE FROM c_health WHERE id='" & Replace(targetID, "'", "''") & "'")
-            ' Me.targetID is the form's employee, not the deleted record, so the log entry is
-            ' filed under that employee.
-            drarobex.addLog(c_main.Name, Me.targetID, "ลบข้อมูลประวัติสุขภาพ [ " & msg & " ] ของพนักงาน [ " & targetName & " ] ( DELETE )")
+            ' The log entry is filed under the employee who owns the deleted record.
+            drarobex.addLog(c_main.Name, targetIdEmp, "ลบข้อมูลประวัติสุขภาพ [ " & msg & " ] ของพนักงาน [ " & targetName & " ] ( DELETE )")
             MsgBox(drarobex.lg("Done", "เรียบร้อย"), MsgBoxStyle.Information, "")
         End If
         ' The list refreshes even when the deletion is declined.
