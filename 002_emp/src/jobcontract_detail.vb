@@ -43,8 +43,8 @@ Public Class jobcontract_detail
         'set data
         dtpDate.Value = Now()
         dtpFrom.Value = Now()
-        ' With no end date chosen, dtpTo still defaults to 50 years after today, so the From/To
-        ' check on save passes unless the start is moved past it.
+        ' dtpTo defaults to 50 years after today; the From/To check on save runs only when an
+        ' end date is chosen.
         dtpTo.Value = DateAdd(DateInterval.Year, 50, Now())
 
         If actionMode = "EDIT" Then
@@ -170,6 +170,7 @@ Public Class jobcontract_detail
         If actionMode = "ADD" Then
             tEmp.Tag = targetIdEmp
             tEmp.Text = targetName
+            dtpTo.Enabled = cbDateEnd.Checked
         End If
 
         'file attach
@@ -278,8 +279,8 @@ Public Class jobcontract_detail
             MsgBox("ต้องใส่ [ ทำสัญญาขึ้นที่ ]!", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
-        ' Runs whether or not cbDateEnd is checked, because dtpTo always holds a value.
-        If dtpFrom.Value > dtpTo.Value Then
+        ' Runs only when cbDateEnd is checked, since an unchecked end date is not saved.
+        If cbDateEnd.Checked = True AndAlso dtpFrom.Value > dtpTo.Value Then
             MsgBox("ช่วงวันที่ไม่ถูกต้อง!", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
@@ -307,9 +308,11 @@ Public Class jobcontract_detail
                 drarobex.mSql &= " SET ondate='" & Format(dtpDate.Value, drarobex.mySqlDate) & "',"
                 drarobex.mSql &= "     inlocation='" & sqlText(tInLocation.Text) & "',"
                 drarobex.mSql &= "     datefrom='" & Format(dtpFrom.Value, drarobex.mySqlDate) & "',"
-                ' The dateto clause is added only when an end date is chosen.
+                ' dateto is set to the chosen end date, or to NULL when none is chosen.
                 If cbDateEnd.Checked = True Then
                     drarobex.mSql &= "     dateto='" & Format(dtpTo.Value, drarobex.mySqlDate) & "',"
+                Else
+                    drarobex.mSql &= "     dateto=NULL,"
                 End If
                 drarobex.mSql &= "     id_emp='" & sqlText(tEmp.Tag.ToString) & "',"
                 drarobex.mSql &= "     name_emp='" & sqlText(tEmp.Text) & "',"
@@ -323,7 +326,7 @@ Public Class jobcontract_detail
                 drarobex.mSql &= "     name_section='" & sqlText(tSection.Text) & "',"
                 ' The wage is written unquoted as a number. tIncome_KeyPress limits typing to
                 ' numeric input.
-                drarobex.mSql &= "     income=" & CDbl(tIncome.Text) & ","
+                drarobex.mSql &= "     income=" & If(tIncome.Text = "", 0, CDbl(tIncome.Text)) & ","
                 drarobex.mSql &= "     remark='" & sqlText(tRemark.Text) & "'"
                 drarobex.mSql &= " WHERE id = '" & sqlText(targetID) & "'"
                 drarobex.dbSAVE(drarobex.mSql)
@@ -361,13 +364,15 @@ Public Class jobcontract_detail
                 drarobex.mSql &= "'" & sqlText(tDept.Text) & "',"
                 drarobex.mSql &= "'" & sqlText(tSection.Tag.ToString) & "',"
                 drarobex.mSql &= "'" & sqlText(tSection.Text) & "',"
-                drarobex.mSql &= CDbl(tIncome.Text) & ","
+                drarobex.mSql &= If(tIncome.Text = "", 0, CDbl(tIncome.Text)) & ","
                 drarobex.mSql &= "'" & sqlText(tRemark.Text) & "')"
                 drarobex.dbSAVE(drarobex.mSql)
 
                 'add log
                 drarobex.addLog(c_main.Name, targetIdEmp, "เพิ่มข้อมูลสัญญาจ้างงาน [ " & tPosition.Text & " ] ของพนักงาน [ " & tEmp.Text & " ]")
 
+                myAttachFile.attachID = targetID
+                myAttachFile.listAttchFile()
                 actionMode = "EDIT"
             End If
 
