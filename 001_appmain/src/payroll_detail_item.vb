@@ -22,7 +22,7 @@ Public Class payroll_detail_item
     Sub chk()
         If tName.Text = "" Then
             MsgBox("ต้องใส่ชื่อ!", MsgBoxStyle.Exclamation, "")
-        ElseIf tAmt.Text = "" Or tAmt.Text = "0" Then
+        ElseIf tAmt.Text = "" OrElse CDbl(tAmt.Text) = 0 Then
             MsgBox("ต้องใส่จำนวนเงิน!", MsgBoxStyle.Exclamation, "")
         Else
             ' Setting DialogResult closes a modal dialog; a failed check keeps it open.

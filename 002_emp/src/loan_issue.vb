@@ -71,7 +71,7 @@ Public Class loan_issue
             MsgBox("ต้องใส่ [เจ้าหน้าที่ผู้ที่จ่ายเงิน]!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        If tPaidAmt.Text = "" Or tPaidAmt.Text = "0" Then
+        If Not IsNumeric(tPaidAmt.Text) OrElse CDbl(tPaidAmt.Text) = 0 Then
             MsgBox("ต้องใส่ [จำนวนเงินที่จ่าย]!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -93,9 +93,9 @@ Public Class loan_issue
             mSql &= "'" & Format(dtpPaid.Value, mySqlTime) & "',"
             mSql &= "'" & "จ่ายเงินกู้ให้โดยตรง" & "',"
             mSql &= "'" & sqlText(tPaidBy.Text) & "',"
-            mSql &= "'" & sqlText(tName.Tag.ToString) & "',"
+            mSql &= "'" & sqlText(Convert.ToString(tName.Tag)) & "',"
             mSql &= "'" & sqlText(tName.Text) & "',"
-            mSql &= "'" & sqlText(tLoan.Tag.ToString) & "',"
+            mSql &= "'" & sqlText(Convert.ToString(tLoan.Tag)) & "',"
             mSql &= "'" & sqlText(tLoan.Text) & "',"
             mSql &= CDbl(tPaidAmt.Text) & ")"
             dbSAVE(mSql)
@@ -118,7 +118,7 @@ Public Class loan_issue
     End Sub
 
     Private Sub tsbPrint_Click(sender As Object, e As EventArgs) Handles tsbPrint.Click
-        If CDbl(tPaidAmt.Text) = 0 Then
+        If Not IsNumeric(tPaidAmt.Text) OrElse CDbl(tPaidAmt.Text) = 0 Then
             MsgBox("จำนวนเงินต้องมากกว่า 0!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
