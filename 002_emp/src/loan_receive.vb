@@ -65,7 +65,7 @@ Public Class loan_receive
             Exit Sub
         End If
 
-        If tReceiveAmt.Text = "" Or tReceiveAmt.Text = "0" Then
+        If Not IsNumeric(tReceiveAmt.Text) OrElse CDbl(tReceiveAmt.Text) = 0 Then
             MsgBox("ต้องใส่ [จำนวนเงินที่รับ]!", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
@@ -89,9 +89,9 @@ Public Class loan_receive
             drarobex.mSql &= "'ชำระคืนเงินกู้โดยตรง',"
             drarobex.mSql &= "'" & Replace(tReceiveBy.Text, "'", "''") & "',"
             ' The Tag values are set at load only when the matching name is not null.
-            drarobex.mSql &= "'" & Replace(tName.Tag.ToString, "'", "''") & "',"
+            drarobex.mSql &= "'" & Replace(Convert.ToString(tName.Tag), "'", "''") & "',"
             drarobex.mSql &= "'" & Replace(tName.Text, "'", "''") & "',"
-            drarobex.mSql &= "'" & Replace(tLoan.Tag.ToString, "'", "''") & "',"
+            drarobex.mSql &= "'" & Replace(Convert.ToString(tLoan.Tag), "'", "''") & "',"
             drarobex.mSql &= "'" & Replace(tLoan.Text, "'", "''") & "',"
             drarobex.mSql &= CDbl(tReceiveAmt.Text) & ")"
             drarobex.dbSAVE(drarobex.mSql)
@@ -115,7 +115,7 @@ Public Class loan_receive
     End Sub
 
     Private Sub tsbPrint_Click(sender As Object, e As EventArgs) Handles tsbPrint.Click
-        If CDbl(tReceiveAmt.Text) = 0 Then
+        If Not IsNumeric(tReceiveAmt.Text) OrElse CDbl(tReceiveAmt.Text) = 0 Then
             MsgBox("จำนวนเงินต้องมากกว่า 0!", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
