@@ -38,6 +38,12 @@ Partial Public Class drarobex
     ''' isDesktopVersion of the program's config; without the key it is the desktop edition.
     ''' </summary>
     Public Shared Sub startUp()
+        ' Formatting rules default to en-US whatever the Windows regional settings are. The
+        ' interface language is chosen separately from the Language table.
+        Dim enUS As Globalization.CultureInfo = Globalization.CultureInfo.GetCultureInfo("en-US")
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = enUS
+        Globalization.CultureInfo.DefaultThreadCurrentUICulture = enUS
+
         Dim edition As String = System.Configuration.ConfigurationManager.AppSettings("isDesktopVersion")
         isDesktopVerison = (edition Is Nothing OrElse CBool(edition))
 
