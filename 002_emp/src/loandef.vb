@@ -101,6 +101,7 @@ Public Class loandef
     ''' </summary>
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             tsbEdit_Click(sender, e)
         End If
 

@@ -160,6 +160,7 @@ Public Class pf
 
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             tsbEdit_Click(sender, e)
         End If
     End Sub
@@ -254,13 +255,14 @@ Public Class pf
         Dim mySelectedID As String = DataGridView1(colIdRecord, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim myPf As String = DataGridView1(colNamePf, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim myName As String = DataGridView1(colName, DataGridView1.CurrentCell.RowIndex).Value.ToString
+        Dim myIdEmp As String = DataGridView1(colIdEmp, DataGridView1.CurrentCell.RowIndex).Value.ToString
 
         ' The list is refreshed whether or not the user confirms.
         If MsgBox("ยกเลิกรายการ [ " & myPf & " ]?", vbYesNo) = vbYes Then
             dbSAVE("DELETE FROM c_pf WHERE id='" & Replace(mySelectedID, "'", "''") & "'")
-            ' The log entry is keyed to targetID, the screen's employee, even when show-all lets a
-            ' row from another employee be deleted.
-            addLog(c_main.Name, targetID, "ลบข้อมูลกองทุนสำรอง [ " & myPf & " ] ของพนักงาน [ " & myName & " ] ( DELETE )")
+            ' The log entry is keyed to the employee id of the deleted row, which may differ from
+            ' targetID when show-all is checked.
+            addLog(c_main.Name, myIdEmp, "ลบข้อมูลกองทุนสำรอง [ " & myPf & " ] ของพนักงาน [ " & myName & " ] ( DELETE )")
             MsgBox(lg("Done", "เรียบร้อย"), vbInformation)
         End If
         refreshList()

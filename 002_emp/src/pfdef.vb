@@ -103,6 +103,7 @@ Public Class pfdef
 
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             ' Enter opens the editor for the current row, the same as a double-click.
             tsbEdit_Click(sender, e)
         End If

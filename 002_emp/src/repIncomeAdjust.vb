@@ -128,6 +128,7 @@ Public Class repIncomeAdjust
     End Sub
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             ' Enter opens the selected entry, the same as a double-click or the edit button.
             tsbEdit_Click(sender, e)
         End If
