@@ -87,6 +87,7 @@ Public Class contract_rep
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
         retrievedImage.Save(myImg)
+        retrievedImage.Dispose()
 
         ' The file: prefix turns the local path into a URI that the report's external image can
         ' load.
@@ -147,6 +148,7 @@ Public Class contract_rep
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
         retrievedImage.Save(myImg)
+        retrievedImage.Dispose()
 
         Dim rptparam0 As New ReportParameter("YourLogo", "file:\\\" & myImg)
         Dim rptparam1 As New ReportParameter("Company", dta.Rows(0).Item("Name").ToString)
@@ -207,6 +209,7 @@ Public Class contract_rep
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
         retrievedImage.Save(myImg)
+        retrievedImage.Dispose()
 
         Dim rptparam0 As New ReportParameter("YourLogo", "file:\\\" & myImg)
         Dim rptparam1 As New ReportParameter("Company", dta.Rows(0).Item("Name").ToString)
@@ -258,6 +261,7 @@ Public Class contract_rep
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
         retrievedImage.Save(myImg)
+        retrievedImage.Dispose()
 
 
         Dim rptparam0 As New ReportParameter("YourLogo", "file:\\\" & myImg)
@@ -308,6 +312,7 @@ Public Class contract_rep
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
         retrievedImage.Save(myImg)
+        retrievedImage.Dispose()
 
         Dim rptparam0 As New ReportParameter("YourLogo", "file:\\\" & myImg)
         Dim rptparam1 As New ReportParameter("Company", dta.Rows(0).Item("Name").ToString)
@@ -361,6 +366,7 @@ Public Class contract_rep
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
         retrievedImage.Save(myImg)
+        retrievedImage.Dispose()
 
         Dim rptparam0 As New ReportParameter("YourLogo", "file:\\\" & myImg)
         Dim rptparam1 As New ReportParameter("Company", dta.Rows(0).Item("Name").ToString)
@@ -415,6 +421,7 @@ Public Class contract_rep
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
         retrievedImage.Save(myImg)
+        retrievedImage.Dispose()
 
         Dim rptparam0 As New ReportParameter("YourLogo", "file:\\\" & myImg)
         Dim rptparam1 As New ReportParameter("Company", dta.Rows(0).Item("Name").ToString)
@@ -465,6 +472,7 @@ Public Class contract_rep
         'write image from datset to local disk
         Dim retrievedImage As Image = viewFileSqlite("logo", "imagecompany")
         retrievedImage.Save(myImg)
+        retrievedImage.Dispose()
 
         Dim rptparam0 As New ReportParameter("YourLogo", "file:\\\" & myImg)
         Dim rptparam1 As New ReportParameter("Company", dta.Rows(0).Item("Name").ToString)

@@ -130,6 +130,7 @@ Public Class payroll_rep
         ' which needs EnableExternalImages set above.
         Dim abc As Image = viewFileSqlite("logo", "imagecompany")
         abc.Save(yourLogo)
+        abc.Dispose()
 
         '1.โลโก้
         Dim rp1 As New Microsoft.Reporting.WinForms.ReportParameter("YourLogo", "file:\\\" + yourLogo)
@@ -229,6 +230,7 @@ Public Class payroll_rep
         Dim yourLogo As String = Environment.CurrentDirectory + "/DB/YourLogo.png"
         Dim abc As Image = viewFileSqlite("logo", "imagecompany")
         abc.Save(yourLogo)
+        abc.Dispose()
 
         '1.โลโก้
         Dim rp1 As New Microsoft.Reporting.WinForms.ReportParameter("YourLogo", "file:\\\" + yourLogo)
@@ -462,6 +464,7 @@ Public Class payroll_rep
         invokeMe(Sub()
                      Dim abc As Image = viewFileSqlite("logo", "imagecompany")
                      abc.Save(yourLogo)
+                     abc.Dispose()
                  End Sub)
 
         '1.โลโก้

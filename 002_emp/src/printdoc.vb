@@ -49,8 +49,9 @@ Public Class printdoc
         Dim picname As String
         Dim tbl As DataTable = drarobex.dbSELECT("SELECT * FROM vCompany")
         picname = Environment.CurrentDirectory & "/DB/YourLogo.png"
-        Dim thefile As System.Drawing.Image = drarobex.viewFileSqlite("logo", "imagecompany")
-        thefile.Save(picname)
+        Using thefile As System.Drawing.Image = drarobex.viewFileSqlite("logo", "imagecompany")
+            thefile.Save(picname)
+        End Using
 
         ' The logo is saved to disk first so the report can load it as an external image through
         ' this file path.
