@@ -206,7 +206,7 @@ Public Class probation
                     mSql &= "     datefrom='" & Format(dtpFrom.Value, mySqlDate) & "',"
                     mSql &= "     dateto='" & Format(dtpTo.Value, mySqlDate) & "',"
                     mSql &= "     remark='" & sqlText(tRemark.Text) & "'"
-                    mSql &= " WHERE id_emp = '" & sqlText(tEmp.Tag.ToString) & "'"
+                    mSql &= " WHERE id_emp = '" & sqlText(targetID) & "'"
                     dbSAVE(mSql)
 
                     addLog(c_main.Name, tEmp.Tag.ToString, "แก้ไขข้อมูลพนักงานทดลองงาน ของพนักงาน [ " & tEmp.Text & " ]")
@@ -229,6 +229,7 @@ Public Class probation
                     actionMode = "EDIT"
                 End If
 
+                targetID = tEmp.Tag.ToString
                 MsgBox("เรียบร้อย", vbInformation, "")
             End If
         End If
@@ -251,8 +252,10 @@ Public Class probation
 
     Private Sub dtpFrom_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpFrom.ValueChanged, dtpTo.ValueChanged
         If Me.IsHandleCreated Then
-            If dtpFrom.Value < dtpTo.Value Then
+            If dtpFrom.Value <= dtpTo.Value Then
                 tDays.Text = Format(DateDiff(DateInterval.Day, dtpFrom.Value, dtpTo.Value, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), myNumericFormat)
+            Else
+                tDays.Text = ""
             End If
         End If
     End Sub
@@ -278,7 +281,7 @@ Public Class probation
                 mSql &= "     name_approver='" & sqlText(tApprover.Text) & "',"
                 mSql &= "     approve_detail='" & sqlText(tApproveResult.Text) & "',"
                 mSql &= "     is_approve=" & approveInt
-                mSql &= " WHERE id_emp = '" & sqlText(tEmp.Tag.ToString) & "'"
+                mSql &= " WHERE id_emp = '" & sqlText(targetID) & "'"
                 dbSAVE(mSql)
 
                 addLog(c_main.Name, tEmp.Tag.ToString, "ตัดสินใจการทดลองงาน ของพนักงาน [ " & tEmp.Text & " ] ว่าให้ [ " & approveTXT & " ]")
