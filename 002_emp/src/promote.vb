@@ -118,6 +118,7 @@ Public Class promote
 
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             tsbEdit_Click(sender, e)
         End If
     End Sub
@@ -211,9 +212,9 @@ Public Class promote
 
         If MsgBox("ยกเลิกรายการ [ " & targetReason & " ]?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             dbSAVE("DELETE FROM c_promote WHERE id='" & Replace(targetID, "'", "''") & "'")
-            ' The delete uses the record id, but the log entry is keyed by Me.targetID, the
+            ' The delete uses the record id, but the log entry is keyed by the row's
             ' employee id.
-            addLog(c_main.Name, Me.targetID, "ลบข้อมูลการปรับตำแหน่งและเงินเดือน [ " & targetReason & " ] ของพนักงาน [ " & targetName & " ] ( DELETE )")
+            addLog(c_main.Name, DataGridView1.Item(colIdEmp, DataGridView1.CurrentCell.RowIndex).Value.ToString, "ลบข้อมูลการปรับตำแหน่งและเงินเดือน [ " & targetReason & " ] ของพนักงาน [ " & targetName & " ] ( DELETE )")
             MsgBox(lg("Done", "เรียบร้อย"), MsgBoxStyle.Information)
         End If
         ' Runs whether or not the delete was confirmed.
