@@ -97,6 +97,7 @@ Public Class punish
 
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             tsbEdit_Click(sender, e)
         End If
     End Sub
@@ -184,7 +185,7 @@ Public Class punish
             ' Cancelling only marks the status. The row stays in the table and still appears when
             ' all names are shown.
             dbSAVE("UPDATE c_punish SET status='ยกเลิก' WHERE id='" & Replace(punishID, "'", "''") & "'")
-            addLog(c_main.Name, targetID, "ยกเลิกข้อมูลการลงโทษ [ " & punishType & " ] ของพนักงาน [ " & targetName & " ] ( DELETE )")
+            addLog(c_main.Name, DataGridView1.Item(colIdEmp, DataGridView1.CurrentCell.RowIndex).Value.ToString, "ยกเลิกข้อมูลการลงโทษ [ " & punishType & " ] ของพนักงาน [ " & targetName & " ] ( DELETE )")
             MsgBox(lg("Done", "เรียบร้อย"), vbOKOnly + vbInformation, "")
         End If
         refreshList()
