@@ -153,7 +153,7 @@ Public Class promote_detail
             MsgBox("ต้องใส่ [ หน่วยงานใหม่ ]!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        If tIncomeNew.Text = "" Then
+        If Not IsNumeric(tIncomeNew.Text) Then
             MsgBox("ต้องใส่ [ รายได้ใหม่ ]!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -189,6 +189,7 @@ Public Class promote_detail
                 drarobex.mSql &= "position_old, dept_old, section_old, income_old)"
                 ' Each INSERT takes a fresh id from getID.
                 targetID = drarobex.getID()
+                myAttachFile.attachID = targetID
                 drarobex.mSql &= " VALUES('" & targetID & "',"
                 drarobex.mSql &= "'" & sqlText(tName.Tag.ToString) & "',"
                 drarobex.mSql &= "'" & sqlText(tName.Text) & "',"

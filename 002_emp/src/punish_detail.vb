@@ -359,7 +359,7 @@ Public Class punish_detail
         If (MsgBox("บันทึก? (จะแก้ไขรายละเอียดบทลงโทษอีกไม่ได้)", vbOKCancel, "") = vbOK) Then
 
             'Update New Income on IncomPerEmp
-            If cbPunish_DePosition.Checked = True Then
+            If cbPunish_DePosition.Checked = True AndAlso actionMode <> "EDIT" Then
                 ' Only a lower new income triggers the IncomePerEmp update. An equal or higher
                 ' value is stored in c_punish only.
                 If CDbl(tIncomeNew.Text) < CDbl(tIncomeOld.Text) Then
@@ -389,12 +389,12 @@ Public Class punish_detail
             End If
 
             'Update Position HrEmp
-            If cbPunish_DePosition.Checked = True Then
+            If cbPunish_DePosition.Checked = True AndAlso actionMode <> "EDIT" Then
                 ' Positions are compared by display name. Picking a position with the same name
                 ' skips the HrEmp update.
-                If tPositionOld.Text <> tPositionNew.Text Then
+                If tPositionNew.Text <> "" AndAlso tPositionOld.Text <> tPositionNew.Text Then
                     If MsgBox("มีการลงโทษ [ลดตำแหน่ง] จะให้ระบบจะอัพเดทตำแหน่งใหม่หรือไม่?", vbYesNo, "") = vbNo Then
-                        Exit Sub
+                        ' Only the HrEmp update is skipped; the punishment record is still saved.
                     Else
                         ' tPositionNew.Tag holds the id and .Text the name; both come from
                         ' bMorePosition_Click. Tag is read with .ToString.
@@ -437,6 +437,7 @@ Public Class punish_detail
                 ' with the fixed status text.
                 targetID = drarobex.getRunNumber("HR")
                 tId.Text = targetID
+                myAttachFile.attachID = targetID
 
                 drarobex.mSql = "INSERT INTO c_punish(id, status, id_emp, name_emp, subject, ondate, punish_date, remark, p_verbal, p_letter, p_cutmoney, p_stayhome, p_deposition, p_fire)"
                 drarobex.mSql &= " VALUES('" & sqlText(targetID) & "',"  'id
@@ -490,7 +491,7 @@ Public Class punish_detail
                 drarobex.mSql = "UPDATE c_punish"
                 drarobex.mSql &= " SET p_deposition_oldincome=" & CDbl(tIncomeOld.Text) & ","
                 drarobex.mSql &= "     p_deposition_newincome=" & CDbl(tIncomeNew.Text) & ","
-                drarobex.mSql &= "     p_deposition_newpositionid='" & sqlText(tPositionNew.Tag.ToString) & "',"
+                drarobex.mSql &= "     p_deposition_newpositionid='" & sqlText(Convert.ToString(tPositionNew.Tag)) & "',"
                 drarobex.mSql &= "     p_deposition_newpositionname='" & sqlText(tPositionNew.Text) & "',"
                 drarobex.mSql &= "     p_deposition_oldpositionid='" & sqlText(tPositionOld.Tag.ToString) & "',"
                 drarobex.mSql &= "     p_deposition_oldpositionname='" & sqlText(tPositionOld.Text) & "'"
