@@ -76,6 +76,7 @@ Public Class repSalaryConfirm
         Dim logoImage As Image
         logoImage = viewFileSqlite("logo", "imagecompany")
         logoImage.Save(newfilePath)
+        logoImage.Dispose()
         Dim p01 As New ReportParameter("YourLogo", "file:\\\" + newfilePath)
 
         Dim dt02 As DataTable = dbSELECT("SELECT * FROM vCompany")
@@ -96,7 +97,7 @@ Public Class repSalaryConfirm
 
         Dim p5 = New ReportParameter("salary", CStr(empSalary))
 
-        Dim p6 = New ReportParameter("Tel_Other", "Tel: " & dt02.Rows(0)("Phone").ToString & "Fax: " & dt02.Rows(0)("Fax").ToString _
+        Dim p6 = New ReportParameter("Tel_Other", "Tel: " & dt02.Rows(0)("Phone").ToString & "   Fax: " & dt02.Rows(0)("Fax").ToString _
                                  & "   Mail: " & dt02.Rows(0)("MailPrimary").ToString & "   Web: " & dt02.Rows(0)("WebSite").ToString)
 
 
