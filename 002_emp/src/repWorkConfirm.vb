@@ -100,6 +100,7 @@ Public Class repWorkConfirm
         Dim bm As Image = viewFileSqlite("logo", "imagecompany")
         ' The logo is written to disk on each load, replacing the previous file.
         bm.Save(YourLogo)
+        bm.Dispose()
 
 
         Dim parameter1 As New ReportParameter("YourLogo", "file:\\\" & YourLogo)
@@ -122,7 +123,7 @@ Public Class repWorkConfirm
         Dim parameterQ As New ReportParameter("endDate", CDate(dt.Rows(0)("ResignDate")).ToString("dd MMMM yyyy", DateTimeEN))
         Dim parameter2 As New ReportParameter("createDate", Now.ToString("dd MMMM yyyy", DateTimeEN))
         Dim p9 As New ReportParameter("docID", documentID)
-        Dim rp7 As New ReportParameter("Tel_Other", "Tel: " + dtComp.Rows(0)("Phone").ToString + "Fax: " + dtComp.Rows(0)("Fax").ToString + "   Mail: " + dtComp.Rows(0)("MailPrimary").ToString + "   Web: " + dtComp.Rows(0)("WebSite").ToString)
+        Dim rp7 As New ReportParameter("Tel_Other", "Tel: " + dtComp.Rows(0)("Phone").ToString + "   Fax: " + dtComp.Rows(0)("Fax").ToString + "   Mail: " + dtComp.Rows(0)("MailPrimary").ToString + "   Web: " + dtComp.Rows(0)("WebSite").ToString)
 
         ' The upper bound is 9, so this holds ten parameters; adding one means raising the bound.
         ' Every name must exist in the report definition.
