@@ -49,9 +49,9 @@ Public Class report_to
 
         End If
 
-        ' A right level of 1 disables every button that changes links or reporting methods. The
-        ' grids stay viewable.
-        If GetRight_PIM("Info_ReportTo") = 1 Then
+        ' A right level of 0 or 1 disables every button that changes links or reporting methods.
+        ' The grids stay viewable.
+        If GetRight_PIM("Info_ReportTo") <= 1 Then
             bMoreReportMethod.Enabled = False   'เพิ่มเติม วิธีการรายงาน
             bAddChairman.Enabled = False       'เพิ่มผู้บังคับบัญชา
             bRemoveChairman.Enabled = False    'เอาออก ผู้บังคับบัญชา
@@ -209,6 +209,7 @@ Public Class report_to
         Next
 
         If dt.Rows.Count <> 0 Then
+            dt.DefaultView.Sort = "FullName"
             cbbChairman.DisplayMember = "FullName"
             cbbChairman.ValueMember = "ID"
             cbbChairman.DataSource = dt
@@ -226,6 +227,7 @@ Public Class report_to
         Next
 
         If dt.Rows.Count <> 0 Then
+            dt.DefaultView.Sort = "FullName"
             cbbSubordinate.DisplayMember = "FullName"
             cbbSubordinate.ValueMember = "ID"
             cbbSubordinate.DataSource = dt
@@ -251,9 +253,9 @@ Public Class report_to
         Dim f As New Ref_PIM_ReportMethod
         f.StartPosition = FormStartPosition.CenterParent
         f.ShowDialog()
-        ' Only the chairman-side method list is reloaded here. cbbReportMethodSubordinate keeps
-        ' the list it loaded at form load.
+        ' Both reporting method lists are reloaded here.
         refreshReportMethod()
+        refreshReportMethodSubordinate()
     End Sub
 
     Private Sub bAddChairman_Click(sender As Object, e As EventArgs) Handles bAddChairman.Click
@@ -307,16 +309,19 @@ Public Class report_to
 
     Private Sub bRemoveChairman_Click(sender As Object, e As EventArgs) Handles bRemoveChairman.Click
 
+        If gridChairman.SelectedRows.Count = 0 Then Exit Sub
+
         Dim oChairmanName As String = gridChairman.SelectedRows(0).Cells(colReportChairmanName).Value
         Dim oChairmanID As String = gridChairman.SelectedRows(0).Cells(colReportChairmanID).Value
+        Dim oMethodID As String = gridChairman.SelectedRows(0).Cells(colReportMethodID).Value
         Dim oEmpID As String = gridChairman.SelectedRows(0).Cells(colReportEmpID).Value
 
         Dim logMsg As String = "[ReportTo - Chairman " & oChairmanName & "] for " & tFirstNameTH.Text & " " & tLastNameTH.Text
         If MsgBox("Delete " & logMsg & " ?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
 
-            ' The delete matches on employee and chairman only. It removes every reporting method
-            ' stored for that pair, while the grid drops only the selected row.
-            dbSAVE("DELETE FROM ChairManPerEmp WHERE EmpID='" & sqlValue(targetID) & "' AND ChairmanID='" & sqlValue(oChairmanID) & "'")
+            ' The delete matches on employee, chairman and reporting method, so only the link of
+            ' the selected row goes.
+            dbSAVE("DELETE FROM ChairManPerEmp WHERE EmpID='" & sqlValue(targetID) & "' AND ChairmanID='" & sqlValue(oChairmanID) & "' AND ReportMethodID=" & sqlValue(oMethodID))
 
             addLog(c_main.Name, targetID, "Modify employee info - Remove Boss ReportTo [" & tEmpID.Text & " : " & tFirstNameEN.Text & " " & tLastNameEN.Text & "]")
 
@@ -387,6 +392,8 @@ Public Class report_to
     End Sub
 
     Private Sub bRemoveSubordinate_Click(sender As Object, e As EventArgs) Handles bRemoveSubordinate.Click
+
+        If gridSubordinate.SelectedRows.Count = 0 Then Exit Sub
 
         Dim oSubordinateName As String = gridSubordinate.SelectedRows(0).Cells(colSubReportSubordinateName).Value
         Dim oSubordinateID As String = gridSubordinate.SelectedRows(0).Cells(colSubReportSubordinateID).Value
