@@ -116,6 +116,7 @@ Public Class reward
 
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.Handled = True
             tsbEdit_Click(sender, e)
         End If
     End Sub
@@ -202,10 +203,11 @@ Public Class reward
         Dim targetID As String = DataGridView1(colId, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim subject As String = DataGridView1(colSubject, DataGridView1.CurrentCell.RowIndex).Value.ToString
         Dim name As String = DataGridView1(colName, DataGridView1.CurrentCell.RowIndex).Value.ToString
+        Dim empID As String = DataGridView1(colIdEmp, DataGridView1.CurrentCell.RowIndex).Value.ToString
         ' This prompt is always in Thai, whatever the current language.
         If MsgBox("ยกเลิกรายการ [ " & subject & " ]?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             dbSAVE("DELETE FROM c_reward WHERE id='" & Replace(targetID, "'", "''") & "'")
-            addLog(My.Forms.c_main.Name, Me.targetID, "ลบข้อมูลผลงานดีเด่น [ " & subject & " ] ของพนักงาน [ " & name & " ] ( DELETE )")
+            addLog(My.Forms.c_main.Name, empID, "ลบข้อมูลผลงานดีเด่น [ " & subject & " ] ของพนักงาน [ " & name & " ] ( DELETE )")
             MsgBox(lg("Done", "เรียบร้อย"), MsgBoxStyle.Information)
         End If
         ' The list is refreshed even when the delete is declined.
