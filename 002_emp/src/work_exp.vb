@@ -31,8 +31,8 @@ Public Class work_exp
 
 
         '------------------------- Check Right ------------------------
-        If drarobex.GetRight_PIM("Info_WorkExp") = 1 Then
-            ' Only right level 1 is held to read-only; any other value leaves the buttons as
+        If drarobex.GetRight_PIM("Info_WorkExp") <= 1 Then
+            ' Right levels 0 and 1 are held to read-only; any other value leaves the buttons as
             ' designed.
             bAddWorkExp.Enabled = False
             bRemoveWorkExp.Enabled = False
@@ -222,12 +222,13 @@ Public Class work_exp
         ' Read before the confirmation and removal, while the selected row still exists.
         Dim WorkExpCompany As String = CStr(gridWorkExp.SelectedRows(0).Cells(colWorkExpCompany).Value)
         Dim WorkExpPosition As String = CStr(gridWorkExp.SelectedRows(0).Cells(colWorkExpPosition).Value)
+        Dim WorkExpStart As String = Format(CDate(gridWorkExp.SelectedRows(0).Cells(colWorkExpStart).Value), "yyyy-MM-dd")
+        Dim WorkExpEnd As String = Format(CDate(gridWorkExp.SelectedRows(0).Cells(colWorkExpEnd).Value), "yyyy-MM-dd")
         Dim ConfirmMsgBox As MsgBoxResult = MsgBox("ลบรายการ " & "[Work Experience] of " & tFirstNameTH.Text & " " & tLastNameTH.Text & " ?", MsgBoxStyle.OkCancel, "")
         If ConfirmMsgBox = MsgBoxResult.Ok Then
-            ' The delete matches only EmpID, Company and Position, so every stored entry with the
-            ' same company and position for this employee goes, whatever its dates, while the grid
-            ' drops only the selected row.
-            drarobex.dbSAVE("DELETE FROM WorkExpPerEmp WHERE EmpID='" & Replace(targetID, "'", "''") & "' AND Company='" & Replace(drarobex.Encode(WorkExpCompany), "'", "''") & "' AND Position='" & Replace(drarobex.Encode(WorkExpPosition), "'", "''") & "'")
+            ' The delete matches EmpID, Company, Position and both dates of the selected row, so
+            ' entries with the same company and position but other dates are kept.
+            drarobex.dbSAVE("DELETE FROM WorkExpPerEmp WHERE EmpID='" & Replace(targetID, "'", "''") & "' AND Company='" & Replace(drarobex.Encode(WorkExpCompany), "'", "''") & "' AND Position='" & Replace(drarobex.Encode(WorkExpPosition), "'", "''") & "' AND StartDate='" & WorkExpStart & "' AND EndDate='" & WorkExpEnd & "'")
             drarobex.addLog(c_main.Name, targetID, "Modify employee info - Remove Work Experience [" & tEmpID.Text & " : " & tFirstNameEN.Text & " " & tLastNameEN.Text & "]")
             '------------------ Remove Data
             For Each row As DataGridViewRow In gridWorkExp.SelectedRows
