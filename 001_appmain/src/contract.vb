@@ -140,6 +140,7 @@ Public Class contract
         frm.targetModule = sysName
         frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub tsbExcel_Click(sender As Object, e As EventArgs) Handles tsbExcel.Click
         Call drarobex.ExportToCSV(DataGridView1, "myData.csv")

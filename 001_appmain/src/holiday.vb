@@ -99,6 +99,7 @@ Public Class holiday
         frm.targetModule = sysName
         frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub tsbExcel_Click(sender As Object, e As EventArgs) Handles tsbExcel.Click

@@ -142,6 +142,7 @@ Public Class leave
         log.targetModule = sysName
         log.StartPosition = FormStartPosition.CenterScreen
         log.ShowDialog()
+        log.Dispose()
     End Sub
 
     Private Sub tsbExcel_Click(sender As Object, e As EventArgs) Handles tsbExcel.Click

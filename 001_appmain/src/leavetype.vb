@@ -78,6 +78,7 @@ Public Class leavetype
         fLog.targetModule = sysName
         fLog.StartPosition = FormStartPosition.CenterScreen
         fLog.ShowDialog()
+        fLog.Dispose()
     End Sub
 
     Private Sub tsbExcel_Click(sender As Object, e As EventArgs) Handles tsbExcel.Click

@@ -135,6 +135,7 @@ Public Class room
         CType(newForm, tool.log).targetModule = sysName
         newForm.StartPosition = FormStartPosition.CenterScreen
         newForm.ShowDialog()
+        newForm.Dispose()
 
     End Sub
 

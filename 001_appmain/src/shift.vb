@@ -64,6 +64,7 @@ Public Class shift
         sh.targetModule = sysName
         sh.StartPosition = FormStartPosition.CenterScreen
         sh.ShowDialog()
+        sh.Dispose()
     End Sub
 
     Private Sub tsbExcel_Click(sender As Object, e As EventArgs) Handles tsbExcel.Click

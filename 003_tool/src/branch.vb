@@ -146,6 +146,7 @@ Public NotInheritable Class branch
         Dim form As New log With {.targetModule = Me.Name, .targetName = Me.Text & " " & tName.Text, .targetID = tID.Text}
         form.StartPosition = FormStartPosition.CenterParent
         form.ShowDialog()
+        form.Dispose()
 
     End Sub
 

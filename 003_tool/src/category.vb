@@ -54,5 +54,6 @@ Public Class category
         Dim f As New log With {.targetModule = Me.Name, .targetName = Me.Text, .targetID = ""}
         f.StartPosition = FormStartPosition.CenterParent
         f.ShowDialog()
+        f.Dispose()
     End Sub
 End Class

@@ -89,5 +89,6 @@ Public NotInheritable Class company
         Dim form As New log With {.targetModule = Me.Name, .targetName = Me.Text, .targetID = "Company"}
         form.StartPosition = FormStartPosition.CenterParent
         form.ShowDialog()
+        form.Dispose()
     End Sub
 End Class

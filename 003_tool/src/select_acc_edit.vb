@@ -50,6 +50,7 @@ Public Class select_acc_edit
         frm.targetModule = Me.sysName
         frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub tsbSAVE_Click(sender As Object, e As EventArgs) Handles tsbSAVE.Click

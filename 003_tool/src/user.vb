@@ -183,6 +183,7 @@ Public NotInheritable Class user
             .targetID = tUsername.Text
             .StartPosition = FormStartPosition.CenterParent
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 
