@@ -70,5 +70,6 @@ Public NotInheritable Class change_pwd
         fm.targetID = drarobex.userName
         fm.StartPosition = FormStartPosition.CenterParent
         fm.ShowDialog()
+        fm.Dispose()
     End Sub
 End Class
