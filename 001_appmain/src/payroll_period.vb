@@ -110,6 +110,7 @@ Public Class payroll_period
         f.targetModule = sysName
         f.StartPosition = FormStartPosition.CenterScreen
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub tsbExcel_Click(sender As Object, e As EventArgs) Handles tsbExcel.Click
@@ -440,6 +441,7 @@ Public Class payroll_period
     ''' on the worker thread started by tsbADD_Click.
     ''' </summary>
     Sub addPeriod2(ByVal periodName As String, ByVal ondate As Date)
+        Dim mSql As String = ""
         '...progressbar
         invokeMe(DirectCast(Sub()
                                 ProgressBar1.Visible = True

@@ -93,6 +93,7 @@ Public Class rec_period
         myLog.targetModule = sysName 'ให้แสดงเฉพาะ module นี้
         myLog.StartPosition = FormStartPosition.CenterScreen
         myLog.ShowDialog()
+        myLog.Dispose()
     End Sub
     Private Sub tsbExcel_Click(sender As Object, e As EventArgs) Handles tsbExcel.Click
         Dim dt = drarobex.dbSELECT("SELECT * FROM c_room_period ORDER BY name DESC")
@@ -165,6 +166,7 @@ Public Class rec_period
     ''' goes through invokeMe; the database calls run on that thread.
     ''' </summary>
     Sub addPeriod(ByVal periodName As String, ByVal ondate As Date)
+        Dim mSql As String = ""
         invokeMe(Sub() Me.ProgressBar1.Visible = True)
         invokeMe(Sub() Me.ProgressBar1.Value = 5)
 
@@ -191,13 +193,13 @@ Public Class rec_period
             dateTo = dx.AddDays(-1)
         End If
 
-        drarobex.mSql = "INSERT INTO c_room_period(id, name, dayFrom, dayTo, status)"
-        drarobex.mSql += " VALUES('" & idPeriod & "',"
-        drarobex.mSql += "'" & periodName & "',"
-        drarobex.mSql += "'" & Format(dateFrom, drarobex.mySqlDate) & "',"
-        drarobex.mSql += "'" & Format(dateTo, drarobex.mySqlDate) & "',"
-        drarobex.mSql += "'รอ')"
-        drarobex.dbSAVE(drarobex.mSql)
+        mSql = "INSERT INTO c_room_period(id, name, dayFrom, dayTo, status)"
+        mSql += " VALUES('" & idPeriod & "',"
+        mSql += "'" & periodName & "',"
+        mSql += "'" & Format(dateFrom, drarobex.mySqlDate) & "',"
+        mSql += "'" & Format(dateTo, drarobex.mySqlDate) & "',"
+        mSql += "'รอ')"
+        drarobex.dbSAVE(mSql)
 
         drarobex.addLog(sysName, "", "สร้างงวดการจ่ายเงินเดือน [ " & periodName & " ]")
 
@@ -238,48 +240,48 @@ Public Class rec_period
             meterElect = getLastElect(row("id_room"))
             meterWater = getLastWater(row("id_room"))
 
-            drarobex.mSql = "INSERT INTO c_room_pay(id, id_period, datefrom, dateto, id_room, guest_name, id_contract, pay_every, amt_room, amt_water, amt_elect, amt_central, amt_other,"
-            drarobex.mSql += "meterwater_from, meterwater_to, meterelect_from, meterelect_to,"
-            drarobex.mSql += "meterwater_unitprice, meterelect_unitprice,"
-            drarobex.mSql += "vat)"
+            mSql = "INSERT INTO c_room_pay(id, id_period, datefrom, dateto, id_room, guest_name, id_contract, pay_every, amt_room, amt_water, amt_elect, amt_central, amt_other,"
+            mSql += "meterwater_from, meterwater_to, meterelect_from, meterelect_to,"
+            mSql += "meterwater_unitprice, meterelect_unitprice,"
+            mSql += "vat)"
 
-            drarobex.mSql += " VALUES('" & indx & count & "',"
-            drarobex.mSql += "'" & idPeriod & "',"
-            drarobex.mSql += "'" & Format(dateFrom, drarobex.mySqlDate) & "',"
-            drarobex.mSql += "'" & Format(dateTo, drarobex.mySqlDate) & "',"
-            drarobex.mSql += "'" & row("id_room") & "',"
-            drarobex.mSql += "'" & row("guest_name").ToString().Replace("'", "''") & "',"
-            drarobex.mSql += "'" & row("id") & "',"
-            drarobex.mSql += "'" & row("pay_every") & "',"
-            drarobex.mSql += "" & row("price") & ","
+            mSql += " VALUES('" & indx & count & "',"
+            mSql += "'" & idPeriod & "',"
+            mSql += "'" & Format(dateFrom, drarobex.mySqlDate) & "',"
+            mSql += "'" & Format(dateTo, drarobex.mySqlDate) & "',"
+            mSql += "'" & row("id_room") & "',"
+            mSql += "'" & row("guest_name").ToString().Replace("'", "''") & "',"
+            mSql += "'" & row("id") & "',"
+            mSql += "'" & row("pay_every") & "',"
+            mSql += "" & row("price") & ","
 
             fixWater = amtFixWater(row("id_room"))
             ' A zero from amtFixWater means the room has no fixed charge. The water value goes
             ' before the electricity value to match the column order.
             If 0.0 = fixWater Then
-                drarobex.mSql += "0,"
+                mSql += "0,"
             Else
-                drarobex.mSql += "" & fixWater & ","
+                mSql += "" & fixWater & ","
             End If
             fixElect = amtFixElect(row("id_room"))
             If 0.0 = fixElect Then
-                drarobex.mSql += "0,"
+                mSql += "0,"
             Else
-                drarobex.mSql += "" & fixElect & ","
+                mSql += "" & fixElect & ","
             End If
 
-            drarobex.mSql += "" & priceCentral & ","
-            drarobex.mSql += "" & priceOther & ","
+            mSql += "" & priceCentral & ","
+            mSql += "" & priceOther & ","
             ' The from and to readings both take the room's last reading, so a new bill starts
             ' with zero metered usage.
-            drarobex.mSql += "" & meterWater & ","
-            drarobex.mSql += "" & meterWater & ","
-            drarobex.mSql += "" & meterElect & ","
-            drarobex.mSql += "" & meterElect & ","
-            drarobex.mSql += "" & priceWater & ","
-            drarobex.mSql += "" & priceElect & ","
-            drarobex.mSql += "" & vat & ")"
-            drarobex.dbSAVE(drarobex.mSql)
+            mSql += "" & meterWater & ","
+            mSql += "" & meterWater & ","
+            mSql += "" & meterElect & ","
+            mSql += "" & meterElect & ","
+            mSql += "" & priceWater & ","
+            mSql += "" & priceElect & ","
+            mSql += "" & vat & ")"
+            drarobex.dbSAVE(mSql)
         Next
 
         invokeMe(Sub() refreshList(whereText))

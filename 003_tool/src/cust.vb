@@ -191,6 +191,7 @@ Public NotInheritable Class cust
         dialog_log.targetModule = Me.Name
         dialog_log.StartPosition = FormStartPosition.CenterParent
         dialog_log.ShowDialog()
+        dialog_log.Dispose()
     End Sub
 
 
@@ -232,7 +233,7 @@ Public NotInheritable Class cust
             mSql &= "" & Convert.ToInt32(cbSameAddr.Checked) & ","
             mSql &= "'" & sqlEsc(tCustAddrShipTo.Text) & "',"
             mSql &= "" & tCustCreditDay.Value & ","
-            If tCreditAmount.Text = "" Then
+            If Not IsNumeric(tCreditAmount.Text) Then
                 tCreditAmount.Text = "0"
             End If
             mSql &= "" & CDbl(tCreditAmount.Text) & ","
@@ -268,7 +269,7 @@ Public NotInheritable Class cust
             mSql &= " isShipSameAddr=" & Convert.ToInt32(cbSameAddr.Checked) & ","
             mSql &= " AddrShipTo='" & sqlEsc(tCustAddrShipTo.Text) & "',"
             mSql &= " CreditDay=" & tCustCreditDay.Value & ","
-            If tCreditAmount.Text = "" Then
+            If Not IsNumeric(tCreditAmount.Text) Then
                 tCreditAmount.Text = "0"
             End If
             mSql &= " CreditAmount=" & CDbl(tCreditAmount.Text) & ","
@@ -411,6 +412,7 @@ Public NotInheritable Class cust
         dbSAVE("DELETE FROM ref_customer")
         Dim appendFlag As Boolean = True
         Dim maxNum As Integer = Format(Now, "yymmdd")
+        Dim mSql As String = ""
 
         For Each dr As DataRow In dt.Rows
             barValue += 1
