@@ -61,7 +61,7 @@ Public NotInheritable Class dbconfig
             mSql = mSql & "    database='" & Replace(AES_Encrypt(tDatabase.Text, EncryptKey), "'", "''") & "',"
             mSql = mSql & "    user='" & Replace(AES_Encrypt(tUser.Text, EncryptKey), "'", "''") & "',"
             mSql = mSql & "    password='" & Replace(AES_Encrypt(tPassword.Text, EncryptKey), "'", "''") & "'"
-            mSave(mSql)
+            If Not mSave(mSql) Then Exit Sub
             ' The live connection string uses the plain text fields, not the stored encrypted
             ' values.
             connString_mySql = "Server=" & tServer.Text & "; User Id=" & tUser.Text & "; Password=" & tPassword.Text & "; Database=" & tDatabase.Text & "; Pooling=True; Convert Zero Datetime=True;"
