@@ -207,10 +207,10 @@ Public NotInheritable Class product
 
             mSql = "UPDATE Ref_Product"
             mSql &= " SET PartName = '" & Replace(Trim(tPartName.Text), "'", "''") & "',"
-            mSql &= "     Qty = " & tQty.Text & ","
-            mSql &= "     PricePerUnit = " & tPricePerUnit.Text & ","
-            mSql &= "     MinStock = " & tMinQty.Text & ","
-            mSql &= "     EOQ = " & tEOQ.Text & ","
+            mSql &= "     Qty = " & CDec(tQty.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            mSql &= "     PricePerUnit = " & CDec(tPricePerUnit.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            mSql &= "     MinStock = " & CDec(tMinQty.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            mSql &= "     EOQ = " & CDec(tEOQ.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             mSql &= "     Category = " & ComboCategory.SelectedValue & ","
             mSql &= "     CategoryName = '" & Replace(ComboCategory.Text, "'", "''") & "',"
             mSql &= "     UnitID = '" & Replace(ComboUnit.SelectedValue, "'", "''") & "',"
@@ -266,6 +266,7 @@ Public NotInheritable Class product
         f.targetModule = Me.Name
         f.StartPosition = FormStartPosition.CenterParent
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub ToolStripButtonNEW_Click(sender As Object, e As EventArgs) Handles tsbAdd.Click
