@@ -28,6 +28,7 @@ Public NotInheritable Class product_alter
         log.targetModule = Me.Name
         log.StartPosition = FormStartPosition.CenterParent
         log.ShowDialog()
+        log.Dispose()
 
     End Sub
 
@@ -62,7 +63,7 @@ Public NotInheritable Class product_alter
                 ' CDbl raises an error on a non-numeric price before anything is saved.
                 ' Apostrophes in the remark become spaces, while the other text fields keep them
                 ' doubled.
-                drarobex.dbSAVE("INSERT INTO " & refTableName & "(ID, Name, vendorID, vendorName, mainPartID, mainPartName, Price, Remark) VALUES(" & serial & ", '" & Replace(frm.tName.Text, "'", "''") & "', '" & frm.comboVendor.SelectedValue & "', '" & Replace(frm.comboVendor.Text, "'", "''") & "', '" & Replace(partID, "'", "''") & "', '" & Replace(partName, "'", "''") & "', " & CDbl(frm.tPrice.Text) & ", '" & frm.tRemark.Text.Replace("'", " ") & "')")
+                drarobex.dbSAVE("INSERT INTO " & refTableName & "(ID, Name, vendorID, vendorName, mainPartID, mainPartName, Price, Remark) VALUES(" & serial & ", '" & Replace(Trim(frm.tName.Text), "'", "''") & "', '" & frm.comboVendor.SelectedValue & "', '" & Replace(frm.comboVendor.Text, "'", "''") & "', '" & Replace(partID, "'", "''") & "', '" & Replace(partName, "'", "''") & "', " & CDbl(frm.tPrice.Text) & ", '" & frm.tRemark.Text.Replace("'", " ") & "')")
                 MsgBox("Add completed", MsgBoxStyle.Information)
                 drarobex.addLog(Me.Name, partID, "Add [" & frm.tName.Text & "]")
                 refreshList()
