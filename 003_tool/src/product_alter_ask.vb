@@ -47,9 +47,12 @@ Public Class product_alter_ask
 
     Private Sub bMoreVendor_Click(sender As Object, e As EventArgs) Handles bMoreVendor.Click
 
-        Dim frm = New vendor
-        frm.StartPosition = FormStartPosition.CenterScreen
-        frm.ShowDialog()
+        Using frm = New vendor
+            frm.StartPosition = FormStartPosition.CenterScreen
+            frm.ShowDialog()
+        End Using
+        comboVendor.DataSource = drarobex.dbSELECT("SELECT * FROM MntRefVendor ORDER BY Name")
+        bSave.Enabled = comboVendor.Items.Count > 0
 
     End Sub
 End Class
