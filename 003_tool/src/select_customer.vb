@@ -18,8 +18,8 @@ Public Class select_customer
     'return value
     Public custId As String = ""
     ''' <summary>
-    ''' These fields are set only when a customer row loads and otherwise keep earlier values. Read
-    ''' them after an OK result.
+    ''' These fields are set only when a customer row loads and otherwise keep earlier values (a
+    ''' filter that matches nothing clears custId and custName). Read them after an OK result.
     ''' </summary>
     Public custName As String = ""
     Public custAddr As String = ""
@@ -48,13 +48,16 @@ Public Class select_customer
         mSql = mSql + " AND contactName LIKE '%" & tFilterCreateBy.Text.Replace("'", "''") & "%'"
         mSql = mSql + " ORDER BY custName "
         dtList = fn.drarobex.dbSELECT(mSql)
-        ' With no matches, the list keeps its previous rows.
         If dtList.Rows.Count <> 0 Then
             ' Set these before DataSource, because binding raises SelectedIndexChanged, which
             ' needs SelectedValue to be custID.
             lbCustomer.DisplayMember = "custName"
             lbCustomer.ValueMember = "custID"
             lbCustomer.DataSource = dtList
+        Else
+            lbCustomer.DataSource = dtList
+            custId = ""
+            custName = ""
         End If
     End Sub
 
@@ -118,12 +121,14 @@ Public Class select_customer
         tCustPhone.Text = ""
         tCustFax.Text = ""
         tCustAddr.Text = ""
+        tCustAddrShipTo.Text = ""
         RadioButtonA.Checked = True
         tCustWebSite.Text = ""
         tCustContact.Text = ""
         tContactInfo.Text = ""
         tCustRemark.Text = ""
         tCustContactPosition.Text = ""
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = Nothing
     End Sub
 End Class
