@@ -50,6 +50,10 @@ Public Class select_emp
             ' ValueMember is set before DataSource because binding fires SelectedIndexChanged, and
             ' that handler needs SelectedValue to be the id, not the row object.
             lbItem.DataSource = dtList
+        Else
+            lbItem.DataSource = dtList
+            id_emp = ""
+            name_emp = ""
         End If
     End Sub
 
