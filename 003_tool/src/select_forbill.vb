@@ -50,14 +50,14 @@ Public NotInheritable Class select_forbill
 
         ' Notes select 0.0 for wht and deposit so all three result sets have the same nine columns
         ' in the same order.
-        drarobex.mSql = "SELECT id, doc_date, due_date, 'invoice' AS types, amt, vat, 0.0 AS wht, netamt, 0.0 AS deposit"
+        drarobex.mSql = "SELECT id, doc_date, due_date, 'creditnote' AS types, amt, vat, 0.0 AS wht, netamt, 0.0 AS deposit"
         drarobex.mSql += " FROM c_cn"
         drarobex.mSql += " WHERE status = 'เสร็จเรียบร้อย'"
         drarobex.mSql += " AND id_cust='" & Replace(id_cust, "'", "''") & "'"
         drarobex.mSql += " ORDER BY id DESC"
         Dim dt2 As DataTable = drarobex.dbSELECT(drarobex.mSql)
 
-        drarobex.mSql = "SELECT id, doc_date, due_date, 'invoice' AS types, amt, vat, 0.0 AS wht, netamt, 0.0 AS deposit"
+        drarobex.mSql = "SELECT id, doc_date, due_date, 'debitnote' AS types, amt, vat, 0.0 AS wht, netamt, 0.0 AS deposit"
         drarobex.mSql += " FROM c_dn"
         drarobex.mSql += " WHERE status = 'เสร็จเรียบร้อย'"
         drarobex.mSql += " AND id_cust='" & Replace(id_cust, "'", "''") & "'"
