@@ -48,6 +48,7 @@ Public Class tax_discount
             ' so without this row nothing would be stored.
             drarobex.dbSAVE("INSERT iNTO c_taxdiscount(id_emp, amt) VALUES('" & Replace(id_emp, "'", "''") & "', 60000)")
         End If
+        calSum()
 
 
         CtrlPicture1.AllowChange = False
