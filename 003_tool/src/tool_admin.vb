@@ -13,9 +13,11 @@ Public Class tool_admin
     End Sub
     Private Sub tCmt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tCmt.KeyPress
         Select Case e.KeyChar
-            ' Enter runs the query, but e.Handled stays False, so the multiline box still adds the
+            ' Enter runs the query, and e.Handled is set so the multiline box does not add the
             ' newline to the text.
-            Case ChrW(Keys.Return) : tsbSubmit_Click(sender, e)
+            Case ChrW(Keys.Return)
+                e.Handled = True
+                tsbSubmit_Click(sender, e)
         End Select
     End Sub
 
