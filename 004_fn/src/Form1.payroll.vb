@@ -44,10 +44,10 @@ Partial Public Class drarobex
             'ถ้าพบ payroll รายการนี้
             'ให้ update ยอดค้าง
             mSql = "UPDATE c_payroll_income"
-            mSql &= " SET amt='" & Encode(CDbl(v("amt_loan")) - CDbl(v("total_paid"))) & "'"
+            mSql &= " SET amt='" & Encode(CDbl(v("total_loan")) - CDbl(v("total_paid"))) & "'"
             mSql &= " WHERE id='" & vv("id") & "'"
             mSql &= " AND id_period='" & id_period & "'"
-            mSql &= " AND name='" & vName & "'"
+            mSql &= " AND name='" & Encode(vName) & "'"
             dbSAVE(mSql)
 
           End If
@@ -142,7 +142,7 @@ Partial Public Class drarobex
             mSql &= " SET amt='" & Encode(iAmt) & "'"
             mSql &= " WHERE id='" & vv("id") & "'"
             mSql &= " AND id_period='" & id_period & "'"
-            mSql &= " AND name='" & vName & "'"
+            mSql &= " AND name='" & Encode(vName) & "'"
             dbSAVE(mSql)
 
           End If
@@ -193,10 +193,10 @@ Partial Public Class drarobex
             mSql &= "'" & Format(Now, mySqlTime) & "',"
             mSql &= "'" & "จ่ายเงินกู้ให้พนักงานผ่าน payroll" & "',"
             mSql &= "'" & "ระบบ payroll" & "',"
-            mSql &= "'" & va("id_emp") & "',"
-            mSql &= "'" & va("name_emp") & "',"
-            mSql &= "'" & va("id_loan") & "',"
-            mSql &= "'" & va("name_loan") & "',"
+            mSql &= "'" & va("id_emp").ToString.Replace("'", "''") & "',"
+            mSql &= "'" & va("name_emp").ToString.Replace("'", "''") & "',"
+            mSql &= "'" & va("id_loan").ToString.Replace("'", "''") & "',"
+            mSql &= "'" & va("name_loan").ToString.Replace("'", "''") & "',"
             mSql &= CDbl(Decode(vb("amt"))) & ")"
             dbSAVE(mSql)
             'บันทึก LOG จบ
@@ -249,10 +249,10 @@ Partial Public Class drarobex
             mSql &= "'" & Format(Now, mySqlTime) & "',"
             mSql &= "'" & "พนักงานชำระคืนเงินกู้ผ่าน payroll" & "',"
             mSql &= "'" & "ระบบ payroll" & "',"
-            mSql &= "'" & va("id_emp") & "',"
-            mSql &= "'" & va("name_emp") & "',"
-            mSql &= "'" & va("id_loan") & "',"
-            mSql &= "'" & va("name_loan") & "',"
+            mSql &= "'" & va("id_emp").ToString.Replace("'", "''") & "',"
+            mSql &= "'" & va("name_emp").ToString.Replace("'", "''") & "',"
+            mSql &= "'" & va("id_loan").ToString.Replace("'", "''") & "',"
+            mSql &= "'" & va("name_loan").ToString.Replace("'", "''") & "',"
             mSql &= (-1 * CDbl(Decode(vb("amt")))) & ")"
             dbSAVE(mSql)
             'บันทึก LOG จบ
@@ -275,15 +275,16 @@ Partial Public Class drarobex
     'เคสฝ่าฝืนต่างๆในครั้งแรก ลงมีการโทษเป็นตัดค่าจ้าง
     If dPunish.Rows.Count Then
       Dim idEmp As String = dPunish.Rows(0)("id_emp").ToString
-      Dim pId As String = periodId(dPunish.Rows(0)("p_cutmoney_date"))
+      Dim pId As String = ""
       Dim cName As String = ""
-      Dim cAmt As Double = dPunish.Rows(0)("p_cutmoney_amt")
-      If pId = id_period Then
+      Dim cAmt As Double = 0.0R
         dPayroll = dbSELECT("SELECT id_emp, id, name_period FROM vc_payroll WHERE id_period='" & id_period & "'")
         For Each rP As DataRow In dPayroll.Rows
           For Each rR As DataRow In dPunish.Rows
             cName = rR("p_cutmoney_name") & "-" & rR("id")
-            If rR("id_emp") = rP("id_emp") Then
+            pId = periodId(rR("p_cutmoney_date"))
+            cAmt = rR("p_cutmoney_amt")
+            If rR("id_emp") = rP("id_emp") AndAlso pId = id_period Then
               mSql = "SELECT name FROM c_payroll_deduct"
               mSql &= " WHERE id='" & rP("id") & "'"
               mSql &= " AND name='" & Encode(cName) & "'"
@@ -308,7 +309,6 @@ Partial Public Class drarobex
 
           Next
         Next
-      End If
     End If
 
     dPayrollDeduct = dbSELECT("SELECT * FROM c_payroll_deduct WHERE id_period='" & id_period & "'")
