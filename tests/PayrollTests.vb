@@ -526,7 +526,7 @@ Public Class PayrollTests
 
     <Fact>
     Public Sub SocialSecurityAndWithholdingTaxOnKnownSalaries()
-        Assert.Equal({401.0, 500.0, 750.0, 750.0}, {calSSO(8001), calSSO(9999), calSSO(10000), calSSO(80000)})
+        Assert.Equal({401.0, 500.0, 500.0, 750.0}, {calSSO(8001), calSSO(9999), calSSO(10000), calSSO(80000)})
         ' Yearly: 12 x income, less half (at most 100,000), less the discount, through the rate table.
         Assert.Equal(0.0, calWHT(25000, 60000))
         Assert.Equal(209.0, calWHT(30000, 60000))

@@ -44,7 +44,7 @@ Partial Public Class drarobex
             If (Position = "" And pin = "1" And pLen > pPos And pinback > "0") Then pNumText = "เอ็ด" 'หนึ่ง จะอ่านว่า เอ็ด เช่น ยี่สิบเอ็ด
 
             If pNumText = "ศูนย์" Or (Position = "ล้าน") Then
-                pBahtText = pBahtText & (IIf(pin = "0", "", pNumText & Position))
+                pBahtText = pBahtText & (IIf(pin = "0", IIf(Position = "ล้าน", Position, ""), pNumText & Position))
             Else
                 pBahtText = pBahtText & pNumText & Position
             End If
@@ -187,7 +187,7 @@ Partial Public Class drarobex
 
     Shared Function calSSO(income As Double) As Double
         Dim sso As Double = 0
-        If (income < 10000) Then
+        If (income < 15000) Then
             sso = Math.Ceiling(0.05 * income)
         Else
             sso = 750
