@@ -126,8 +126,8 @@ Partial Public Class drarobex
                 mSql &= " VALUES('" & sqlEsc(id_rec) & "',"
                 mSql &= "'" & sqlEsc(id_period) & "',"
                 ' This literal, encoded, is the key that refreshWHT and updateWHT_SSC look up to
-                ' find the tax row again. Any change to the text or to Encode must be made in all
-                ' three places.
+                ' find the tax row again. Any change to the text or to Encode must be made in every
+                ' place.
                 mSql &= "'" & Encode("ภาษีหัก ณ ที่จ่าย") & "',"
                 mSql &= "'" & Encode(wht) & "')"
                 dbSAVE(mSql)
@@ -202,8 +202,8 @@ Partial Public Class drarobex
             Next
 
             wht = calWHT(totIncome, taxDis)
-            ' When tax is zero, no deduction row is touched. Only the header's wht below is set to
-            ' zero.
+            ' When tax is zero, no tax row is inserted, and an existing tax row is set to zero along
+            ' with the header's wht below.
             If wht > 0 Then
                 mSql = "SELECT * FROM c_payroll_deduct"
                 mSql &= " WHERE id='" & sqlEsc(id_rec) & "'"
@@ -227,10 +227,17 @@ Partial Public Class drarobex
                     mSql &= "'" & Encode(wht) & "')"
                     dbSAVE(mSql)
                 End If
+            Else
+                mSql = "UPDATE c_payroll_deduct"
+                mSql &= " SET amt='" & Encode(wht) & "'"
+                mSql &= " WHERE id='" & sqlEsc(id_rec) & "'"
+                mSql &= " AND name='" & Encode("ภาษีหัก ณ ที่จ่าย") & "'"
+                dbSAVE(mSql)
             End If
 
             mSql = "UPDATE c_payroll"
-            mSql &= " SET wht='" & Encode(wht) & "'"
+            mSql &= " SET wht='" & Encode(wht) & "',"
+            mSql &= "     total_deduct='" & Encode(totalDeduct(id_record)) & "'"
             mSql &= " WHERE id='" & sqlEsc(id_record) & "'"
             dbSAVE(mSql)
         End If
@@ -252,6 +259,21 @@ Partial Public Class drarobex
         mSql &= " AND name='" & Encode("ภาษีหัก ณ ที่จ่าย") & "'"
         dbSAVE(mSql)
 
+        mSql = "SELECT * FROM c_payroll_deduct"
+        mSql &= " WHERE id='" & sqlEsc(id) & "'"
+        mSql &= " AND name='" & Encode("ภาษีหัก ณ ที่จ่าย") & "'"
+        If wht > 0 AndAlso dbSELECT(mSql).Rows.Count = 0 Then
+            Dim tblP As DataTable = dbSELECT("SELECT id_period FROM c_payroll WHERE id='" & sqlEsc(id) & "'")
+            If tblP.Rows.Count <> 0 Then
+                mSql = "INSERT INTO c_payroll_deduct(id, id_period, name, amt)"
+                mSql &= " VALUES('" & sqlEsc(id) & "',"
+                mSql &= "'" & sqlEsc(tblP.Rows(0).Item("id_period")) & "',"
+                mSql &= "'" & Encode("ภาษีหัก ณ ที่จ่าย") & "',"
+                mSql &= "'" & Encode(wht) & "')"
+                dbSAVE(mSql)
+            End If
+        End If
+
         mSql = "UPDATE c_payroll_deduct"
         mSql &= " SET amt='" & Encode(sso) & "'"
         mSql &= " WHERE id='" & sqlEsc(id) & "'"
@@ -259,8 +281,8 @@ Partial Public Class drarobex
         dbSAVE(mSql)
 
         ' The deduction amounts are rewritten first so that totalDeduct reads the new tax and
-        ' social security figures. Only existing rows are updated: if a named row is missing,
-        ' nothing is inserted.
+        ' social security figures. A missing tax row is inserted when tax is positive; a missing
+        ' social security row is not inserted.
         tded = totalDeduct(id)
 
         mSql = "UPDATE c_payroll"
