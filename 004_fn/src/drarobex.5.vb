@@ -108,14 +108,14 @@ Partial Public Class drarobex
                     If r0.Item("id") = r.Item("id_emp") Then
                         mSql = "UPDATE c_payroll"
                         mSql += " SET plant='" & Encode(r0.Item("branch_name")) & "',"
-                        mSql += "     dept='" & r0.Item("departmentName") & "',"
-                        mSql += "     section='" & r0.Item("sectionName") & "',"
+                        mSql += "     dept='" & r0.Item("departmentName").ToString.Replace("'", "''") & "',"
+                        mSql += "     section='" & r0.Item("sectionName").ToString.Replace("'", "''") & "',"
                         mSql += "     shift='" & Encode(r0.Item("workshift_name")) & "',"
                         mSql += "     employ_status='" & Encode(r0.Item("EmploymentStatus_Name")) & "',"
-                        mSql += "     position='" & r0.Item("positionName") & "',"
+                        mSql += "     position='" & r0.Item("positionName").ToString.Replace("'", "''") & "',"
                         mSql += "     id_empcorp='" & r0.Item("empID") & "',"
-                        mSql += "     prefix='" & r0.Item("namePrefixName") & "',"
-                        mSql += "     name_emp='" & r0.Item("name") & "'"
+                        mSql += "     prefix='" & r0.Item("namePrefixName").ToString.Replace("'", "''") & "',"
+                        mSql += "     name_emp='" & r0.Item("name").ToString.Replace("'", "''") & "'"
                         mSql += " WHERE id='" & r.Item("id") & "'"
                         Call dbSAVE(mSql)
                     End If
@@ -202,6 +202,11 @@ Partial Public Class drarobex
                     End If
                 Next
             Next
+
+            For Each r2 As DataRow In e2.Select("id IS NULL")
+                r2.Delete()
+            Next
+            e2.AcceptChanges()
 
             e0 = dbSELECT("SELECT wk, id_emp AS id_empcorp" & _
                           " FROM c_ta_detail WHERE id_period='" & id_period & "'")
