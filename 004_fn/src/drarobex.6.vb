@@ -81,11 +81,12 @@ Partial Public Class drarobex
 
         newRow("root_id") = id_fg
         newRow("level") = 0
-        ' Rows(0) is read without a check, so a c_demand row matching both id_demand and id_item
-        ' is required.
-        newRow("item_id_user") = dt_fg.Rows(0)("id_item_user").ToString
-        newRow("item_name") = dt_fg.Rows(0)("name_item").ToString
-        newRow("item_qty") = CDbl(dt_fg.Rows(0)("qty"))
+        ' These fields come from the matching c_demand row. They stay empty when no row matches.
+        If dt_fg.Rows.Count <> 0 Then
+            newRow("item_id_user") = dt_fg.Rows(0)("id_item_user").ToString
+            newRow("item_name") = dt_fg.Rows(0)("name_item").ToString
+            newRow("item_qty") = CDbl(dt_fg.Rows(0)("qty"))
+        End If
         newRow("item_type") = "ชิ้นส่วน"
 
         newRow("leadtime") = leadtime_fg
@@ -114,9 +115,8 @@ Partial Public Class drarobex
         Dim dt9 As DataTable = Nothing
 
 
-        ' Level 1 is selected by parent id alone. Deeper levels also require c_bom_detail.id to
-        ' equal the root, through getChildNode.
-        dt1 = dbSELECT("SELECT * FROM c_bom_detail WHERE item_id_parent='" & sqlText(id_item) & "'")
+        ' Every level requires c_bom_detail.id to equal the root, through getChildNode.
+        dt1 = getChildNode(id_item, id_item)
         If dt1 IsNot Nothing Then
             For i = 0 To dt1.Rows.Count - 1
                 If dt1.Rows(i)("item_id_parent").ToString = id_item Then
@@ -490,9 +490,11 @@ Partial Public Class drarobex
 
         If nic.Count <> 0 Then
             Dim nic_mac As String = nic(0).GetPhysicalAddress.ToString
-            ' Takes the last three characters of the first interface's address. Substring throws
-            ' if that address is shorter than three characters.
-            prefix = nic_mac.Substring(nic_mac.Length - 3, 3)
+            ' Takes the last three characters of the first interface's address. An address shorter
+            ' than three characters gives "".
+            If nic_mac.Length >= 3 Then
+                prefix = nic_mac.Substring(nic_mac.Length - 3, 3)
+            End If
         End If
 
         Return prefix
