@@ -350,9 +350,12 @@ Partial Public Class drarobex
             Dim dt As DataTable = dbSELECT("SELECT fData FROM " & tableName & " WHERE ID=@p0 AND Name=@p1", ID, fName)
             If dt.Rows.Count = 0 Then Return
             Dim tem As String = Path.Combine(Environment.CurrentDirectory, "DB", "TEM4", "8", "3", "TEMP")
-            File.WriteAllBytes(Path.Combine(tem, "_" & fName), DirectCast(dt.Rows(0)("fData"), Byte()))
-            DecryptFile(pwdEncryptFile, Path.Combine(tem, "_" & fName), Path.Combine(tem, fName))
-            File.Delete(Path.Combine(tem, "_" & fName))
+            Try
+                File.WriteAllBytes(Path.Combine(tem, "_" & fName), DirectCast(dt.Rows(0)("fData"), Byte()))
+                DecryptFile(pwdEncryptFile, Path.Combine(tem, "_" & fName), Path.Combine(tem, fName))
+            Finally
+                File.Delete(Path.Combine(tem, "_" & fName))
+            End Try
             Process.Start(Path.Combine(tem, fName))
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -35,13 +35,16 @@ Partial Public Class drarobex
                     Dim raw As Byte() = DirectCast(myReader("fData"), Byte())
 
                     Dim stream1 As New MemoryStream(raw)
-                    Dim fs As New FileStream(fTem, FileMode.Create, FileAccess.Write)
-                    stream1.WriteTo(fs)
-                    fs.Close()
-                    stream1.Close()
+                    Try
+                        Using fs As New FileStream(fTem, FileMode.Create, FileAccess.Write)
+                            stream1.WriteTo(fs)
+                        End Using
+                        stream1.Close()
 
-                    DecryptFile(pwdEncryptFile, fTem, f)
-                    My.Computer.FileSystem.DeleteFile(fTem)
+                        DecryptFile(pwdEncryptFile, fTem, f)
+                    Finally
+                        If My.Computer.FileSystem.FileExists(fTem) Then My.Computer.FileSystem.DeleteFile(fTem)
+                    End Try
 
                     If My.Computer.FileSystem.FileExists(f) Then
                         Process.Start(f)
@@ -76,20 +79,29 @@ Partial Public Class drarobex
 
 
         Try
-            If isOverwrite = True Then
-                deleteByIdMySql(ID, tableName)
-            End If
+            Using sqlCon As New MySqlConnection(connString_mySql)
+                sqlCon.Open()
+                Using tran As MySqlTransaction = sqlCon.BeginTransaction()
+                    If isOverwrite = True Then
+                        Using delCmd As New MySqlCommand("DELETE FROM " & tableName & " WHERE ID=@ID", sqlCon, tran)
+                            delCmd.Parameters.AddWithValue("@ID", ID)
+                            delCmd.ExecuteNonQuery()
+                        End Using
+                    End If
 
-            Dim sqlCon As New MySqlConnection(connString_mySql)
-            Dim sqlQuery As String = "INSERT INTO " & tableName & " (ID, Name, fData) VALUES(@ID, @Name, @fData)"
-            Dim cmd As MySqlCommand = New MySqlCommand(sqlQuery, sqlCon)
-            cmd.Parameters.AddWithValue("@ID", ID)
-            cmd.Parameters.AddWithValue("@Name", Path.GetFileName(fname))
-            cmd.Parameters.AddWithValue("@fData", imgArr)
-            sqlCon.Open()
-            ' Executing 'Insert SQL statement.
-            cnt = cmd.ExecuteNonQuery()
+                    Dim sqlQuery As String = "INSERT INTO " & tableName & " (ID, Name, fData) VALUES(@ID, @Name, @fData)"
+                    Using cmd As MySqlCommand = New MySqlCommand(sqlQuery, sqlCon, tran)
+                        cmd.Parameters.AddWithValue("@ID", ID)
+                        cmd.Parameters.AddWithValue("@Name", Path.GetFileName(fname))
+                        cmd.Parameters.AddWithValue("@fData", imgArr)
+                        ' Executing 'Insert SQL statement.
+                        cnt = cmd.ExecuteNonQuery()
+                    End Using
+                    tran.Commit()
+                End Using
+            End Using
         Catch excpt As Exception
+            cnt = 0
             MsgBox(excpt.Message, vbInformation + vbOKOnly, "")
         End Try
 
@@ -113,20 +125,29 @@ Partial Public Class drarobex
 
 
         Try
-            If isOverwrite = True Then
-                deleteByIdSqlite(ID, tableName)
-            End If
+            Using sqlCon As New SQLiteConnection(connString)
+                sqlCon.Open()
+                Using tran As SQLiteTransaction = sqlCon.BeginTransaction()
+                    If isOverwrite = True Then
+                        Using delCmd As New SQLiteCommand("DELETE FROM " & tableName & " WHERE ID=@ID", sqlCon, tran)
+                            delCmd.Parameters.AddWithValue("@ID", ID)
+                            delCmd.ExecuteNonQuery()
+                        End Using
+                    End If
 
-            Dim sqlCon As New SQLiteConnection(connString)
-            Dim sqlQuery As String = "INSERT INTO " & tableName & " (ID, Name, fData) VALUES(@ID, @Name, @fData)"
-            Dim cmd As SQLiteCommand = New SQLiteCommand(sqlQuery, sqlCon)
-            cmd.Parameters.AddWithValue("@ID", ID)
-            cmd.Parameters.AddWithValue("@Name", Path.GetFileName(fname))
-            cmd.Parameters.AddWithValue("@fData", imgArr)
-            sqlCon.Open()
-            ' Executing 'Insert SQL statement.
-            cnt = cmd.ExecuteNonQuery()
+                    Dim sqlQuery As String = "INSERT INTO " & tableName & " (ID, Name, fData) VALUES(@ID, @Name, @fData)"
+                    Using cmd As SQLiteCommand = New SQLiteCommand(sqlQuery, sqlCon, tran)
+                        cmd.Parameters.AddWithValue("@ID", ID)
+                        cmd.Parameters.AddWithValue("@Name", Path.GetFileName(fname))
+                        cmd.Parameters.AddWithValue("@fData", imgArr)
+                        ' Executing 'Insert SQL statement.
+                        cnt = cmd.ExecuteNonQuery()
+                    End Using
+                    tran.Commit()
+                End Using
+            End Using
         Catch excpt As Exception
+            cnt = 0
             MsgBox(excpt.Message, vbInformation + vbOKOnly, "")
         End Try
 
@@ -156,15 +177,17 @@ Partial Public Class drarobex
                 deleteByIdMySql(ID, tableName)
             End If
 
-            Dim sqlCon As New MySqlConnection(connString_mySql)
-            Dim sqlQuery As String = "INSERT INTO " & tableName & " (ID, Name, fData) VALUES(@ID, @Name, @fData)"
-            Dim cmd As MySqlCommand = New MySqlCommand(sqlQuery, sqlCon)
-            cmd.Parameters.AddWithValue("@ID", ID)
-            cmd.Parameters.AddWithValue("@Name", Path.GetFileName(fname))
-            cmd.Parameters.AddWithValue("@fData", imgArr)
-            sqlCon.Open()
-            ' Executing 'Insert SQL statement.
-            cnt = cmd.ExecuteNonQuery()
+            Using sqlCon As New MySqlConnection(connString_mySql)
+                Dim sqlQuery As String = "INSERT INTO " & tableName & " (ID, Name, fData) VALUES(@ID, @Name, @fData)"
+                Using cmd As MySqlCommand = New MySqlCommand(sqlQuery, sqlCon)
+                    cmd.Parameters.AddWithValue("@ID", ID)
+                    cmd.Parameters.AddWithValue("@Name", Path.GetFileName(fname))
+                    cmd.Parameters.AddWithValue("@fData", imgArr)
+                    sqlCon.Open()
+                    ' Executing 'Insert SQL statement.
+                    cnt = cmd.ExecuteNonQuery()
+                End Using
+            End Using
 
             If My.Computer.FileSystem.FileExists(fname) Then
                 My.Computer.FileSystem.DeleteFile(fname)
@@ -199,15 +222,17 @@ Partial Public Class drarobex
                 deleteByIdSqlite(ID, tableName)
             End If
 
-            Dim sqlCon As New SQLiteConnection(connString)
-            Dim sqlQuery As String = "INSERT INTO " & tableName & " (ID, Name, fData) VALUES(@ID, @Name, @fData)"
-            Dim cmd As SQLiteCommand = New SQLiteCommand(sqlQuery, sqlCon)
-            cmd.Parameters.AddWithValue("@ID", ID)
-            cmd.Parameters.AddWithValue("@Name", Path.GetFileName(fname))
-            cmd.Parameters.AddWithValue("@fData", imgArr)
-            sqlCon.Open()
-            ' Executing 'Insert SQL statement.
-            cnt = cmd.ExecuteNonQuery()
+            Using sqlCon As New SQLiteConnection(connString)
+                Dim sqlQuery As String = "INSERT INTO " & tableName & " (ID, Name, fData) VALUES(@ID, @Name, @fData)"
+                Using cmd As SQLiteCommand = New SQLiteCommand(sqlQuery, sqlCon)
+                    cmd.Parameters.AddWithValue("@ID", ID)
+                    cmd.Parameters.AddWithValue("@Name", Path.GetFileName(fname))
+                    cmd.Parameters.AddWithValue("@fData", imgArr)
+                    sqlCon.Open()
+                    ' Executing 'Insert SQL statement.
+                    cnt = cmd.ExecuteNonQuery()
+                End Using
+            End Using
 
             If My.Computer.FileSystem.FileExists(fname) Then
                 My.Computer.FileSystem.DeleteFile(fname)
@@ -290,6 +315,7 @@ Partial Public Class drarobex
 
 
     Public Shared Function openFileMySql(ID As String, ByVal tableName As String) As Boolean
+        Dim isOpened As Boolean = False
         Try
             Using connection As New MySqlConnection(connString_mySql)
                 connection.Open()
@@ -311,6 +337,7 @@ Partial Public Class drarobex
 
                     If My.Computer.FileSystem.FileExists(f) Then
                         Call Process.Start(f)
+                        isOpened = True
                     End If
 
                 End If
@@ -320,14 +347,16 @@ Partial Public Class drarobex
                 connection.Close()
             End Using
         Catch ex As Exception
+            isOpened = False
             MessageBox.Show(ex.Message)
         End Try
 
-        Return True
+        Return isOpened
 
     End Function
 
     Public Shared Function openFileSqlite(ID As String, ByVal tableName As String) As Boolean
+        Dim isOpened As Boolean = False
         Try
             Using connection As New SQLiteConnection(connString)
                 connection.Open()
@@ -349,6 +378,7 @@ Partial Public Class drarobex
 
                     If My.Computer.FileSystem.FileExists(f) Then
                         Call Process.Start(f)
+                        isOpened = True
                     End If
 
                 End If
@@ -358,10 +388,11 @@ Partial Public Class drarobex
                 connection.Close()
             End Using
         Catch ex As Exception
+            isOpened = False
             MessageBox.Show(ex.Message)
         End Try
 
-        Return True
+        Return isOpened
 
     End Function
 
@@ -549,6 +580,7 @@ Partial Public Class drarobex
 
         dblYear = (InitValue - ScrapValue) / TotalYear
 
+        If currentYear > TotalYear Then currentYear = TotalYear
         dblTotal = dblYear * currentYear
 
         Return dblTotal
