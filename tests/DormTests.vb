@@ -235,6 +235,19 @@ Public Class DormTests
         Assert.Equal(0, ct.DataGridView1.RowCount)
     End Sub
 
+    <Fact>
+    Public Sub ContractEditKeepsItsOwnPriceAndTheDepositsCents()
+        Dim r As rec = OpenDorm(False, Rooms, "INSERT INTO c_room_contract(id, id_room, price, contract_name, contract_ssn, guest_name, isdone_contract) VALUES ('CT1', 'R1', 3000, 'Somchai', '1101700000001', 'Somchai', 0)")
+        r.tsbContract.PerformClick()
+        Using New Dialogs(Work(Sub(f)
+                                   CType(f, contract_detail).tDeposit.Text = "1500.5"
+                                   CType(f, contract_detail).tsbSave.PerformClick()
+                               End Sub), DialogResult.Yes, DialogResult.OK)
+            Child(Of contract)(r).tsbView.PerformClick()
+        End Using
+        Assert.Equal("3000|1500.5", Values("SELECT price, deposit FROM c_room_contract"))
+    End Sub
+
     Private Shared periodsShown As Integer
 
     ''' <summary>rec_period creates the period on a worker thread; the wait ends at its closing message (periodsShown: the rows then listed).</summary>
@@ -336,6 +349,18 @@ Public Class DormTests
             r.tsbView.PerformClick()
         End Using
         Assert.True(locked)
+    End Sub
+
+    <Fact>
+    Public Sub BillStoredWithItsOwnVatKeepsItOnSave()
+        Dim r As rec = OpenDorm(False, Prices, Rooms,
+            "INSERT INTO c_room_period(id, name, dayFrom, dayTo, status) VALUES ('P1', '2026-11', '2026-11-01', '2026-11-30', 'รอ')",
+            "INSERT INTO c_room_pay(id, id_period, id_contract, id_room, guest_name, pay_every, datefrom, dateto, amt_room, amt_central, amt_other, amt_elect, amt_water, meterelect_from, meterelect_to, meterelect_unitprice, meterwater_from, meterwater_to, meterwater_unitprice, vat) VALUES " &
+            "('B1', 'P1', 'CT1', 'R1', 'Somchai', 5, '2026-11-01', '2026-11-30', 3500, 300, 50, 0, 0, 1200, 1200, 7, 300, 300, 18, 5)")
+        Using New Dialogs(Work(Sub(f) CType(f, rec_detail).tsbSave.PerformClick()), DialogResult.Yes, DialogResult.OK)
+            r.tsbView.PerformClick()
+        End Using
+        Assert.Equal("5", Values("SELECT vat FROM c_room_pay WHERE id='B1'"))
     End Sub
 
     <Fact>

@@ -97,10 +97,15 @@ Public Class PayrollTests
                                                        x.tName.Text = "Sick"
                                                        x.nDays.Value = 30
                                                        x.bSave.PerformClick()
-                                                   End Sub, DialogResult.OK, DialogResult.Yes, DialogResult.OK))
+                                                       x.nDays.Value = 20
+                                                       x.bSave.PerformClick()
+                                                   End Sub, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK))
             list.tsbADD.PerformClick()
         End Using
         Assert.Equal("ต้องใส่ [ ชื่อประเภทวันลา ]!", said(0))
+        ' A second Save on the open form updates the new type instead of inserting it again.
+        Assert.Equal(1, dbSELECT("SELECT id FROM c_leavetype").Rows.Count)
+        Assert.Equal(20, CInt(one("SELECT days FROM c_leavetype")))
         Using New Dialogs(use(Of leavetype_detail)(Sub(x)
                                                        x.nDays.Value = 15
                                                        x.bSave.PerformClick()
@@ -251,6 +256,16 @@ Public Class PayrollTests
             list.tsbAdd_SatSunSat.PerformClick()
         End Using
         Assert.Equal(26 + 52 + 1, list.DataGridView1.RowCount)
+        ' Editing the special day's date moves that row.
+        list.cbSpecialOnly.Checked = True
+        Using New Dialogs(use(Of holiday_detail)(Sub(x)
+                                                     x.dtpDate.Value = New Date(2030, 4, 16)
+                                                     x.bSave.PerformClick()
+                                                 End Sub, DialogResult.Yes, DialogResult.OK))
+            list.tsbView.PerformClick()
+        End Using
+        Assert.Equal("2030-04-16", Format(CDate(one("SELECT ondate FROM c_holiday WHERE remark='Songkran'")), mySqlDate))
+        Assert.Equal(0, dbSELECT("SELECT ondate FROM c_holiday WHERE ondate='2030-04-15'").Rows.Count)
     End Sub
 
     <Fact>
@@ -265,6 +280,9 @@ Public Class PayrollTests
         dbSAVE("INSERT INTO " & archive & " VALUES(@p0, @p1), (@p2, @p1)", day & " 07:58:00", EmpCode, day & " 17:02:00")
 
         Dim list As punch = open(Of punch)(home.m_punch)
+        Assert.Equal(2, list.DataGridView1.RowCount)
+        list.tstMax.Text = ""
+        list.tsbFilter.PerformClick()
         Assert.Equal(2, list.DataGridView1.RowCount)
         Using New Dialogs(use(Of punch_pair_add)(Sub(x)
                                                      Assert.Equal(EmpCode, x.tId.Text)
@@ -398,6 +416,45 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
+    Public Sub ARaiseOverTheTaxFreeIncomeAddsTheTaxLine()
+        addEmployee()
+        dbSAVE("UPDATE IncomePerEmp SET Amount=@p0", Encode(25000))
+        addPayroll(PeriodId, EmpCode, "R1")
+        Dim list As payroll = open(Of payroll)(home.m_payroll)
+        list.tsbRefresh.PerformClick()
+        Using New Dialogs(use(Of payroll_detail)(Sub(x) x.bAddIncome.PerformClick(),
+                                                 use(Of payroll_detail_item)(Sub(x)
+                                                                                 x.tName.Text = "Bonus"
+                                                                                 x.tAmt.Text = "5000"
+                                                                                 x.bSave.PerformClick()
+                                                                             End Sub, DialogResult.OK)))
+            list.tsbView.PerformClick()
+        End Using
+        Assert.Contains("ภาษีหัก ณ ที่จ่าย=209", lines("c_payroll_deduct"))
+        Assert.Equal({"209", "959"}, {Decode(one("SELECT wht FROM c_payroll")), Decode(one("SELECT total_deduct FROM c_payroll"))})
+    End Sub
+
+    <Fact>
+    Public Sub AStoredDiscountBelowItsCapReopensWithItsOwnTotal()
+        addEmployee()
+        addPayroll(PeriodId, EmpCode, "R1")
+        dbSAVE("INSERT INTO c_taxdiscount(id_emp, amt, cb3, cb3_amt) VALUES(@p0, 80000, 1, 20000)", EmpId)
+        Dim list As payroll = open(Of payroll)(home.m_payroll)
+        list.tsbRefresh.PerformClick()
+        Dim shown As String = ""
+        Dim discount As Action(Of Form) = use(Of tool.tax_discount)(Sub(t)
+                                                                        shown = t.tAmtDiscount.Text
+                                                                        t.bSave.PerformClick()
+                                                                    End Sub, DialogResult.Yes, DialogResult.OK)
+        Using New Dialogs(use(Of payroll_detail)(Sub(x) x.bWht.PerformClick(),
+                                                 use(Of payroll_detail_wht)(Sub(x) x.bInfo2.PerformClick(), use(Of payroll_detail_wht_cal)(Sub(x) x.bInfo.PerformClick(), discount))))
+            list.tsbView.PerformClick()
+        End Using
+        Assert.Equal("80,000", shown)
+        Assert.Equal(80000.0, CDbl(one("SELECT amt FROM c_taxdiscount WHERE id_emp=@p0", EmpId)))
+    End Sub
+
+    <Fact>
     Public Sub TimeAttendanceOfAnEmployeeInAPeriodFeedsThePayroll()
         addEmployee()
         addPayroll(PeriodId, EmpCode, "R1")
@@ -419,6 +476,7 @@ Public Class PayrollTests
                                                      x.bTaForgot.PerformClick()
                                                      x.bLate.PerformClick()
                                                      x.bOT15.PerformClick()
+                                                     x.bAbsent.PerformClick()
                                                  End Sub, count, count, count,
                                                           use(Of ta_detail_late)(Sub(t)
                                                                                      t.tTot.Text = "300"
@@ -428,13 +486,20 @@ Public Class PayrollTests
                                                                                    t.tTotHrs.Text = "10"
                                                                                    t.tTot.Text = "2000"
                                                                                    t.bSave.PerformClick()
-                                                                               End Sub, DialogResult.Yes, DialogResult.OK)))
+                                                                               End Sub, DialogResult.Yes, DialogResult.OK),
+                                                          use(Of ta_detail_absent)(Sub(t) t.bAdd.PerformClick(),
+                                                                                   New Action(Of Form)(Sub(w)
+                                                                                                           CType(w, ta_detail_absent_ask).dtpDate.Value = month.AddDays(1)
+                                                                                                           CType(w, ta_detail_absent_ask).bSave.PerformClick()
+                                                                                                       End Sub))))
             list.tsbView.PerformClick()
         End Using
         Assert.Equal({1, 1, 1}, rows)
         Assert.Equal({"เงินเดือน=50000", "เงินโอที=2000"}, lines("c_payroll_income"))
         Assert.Contains("หักมาสาย-ออกก่อน=300", lines("c_payroll_deduct"))
         Assert.Equal(10.0, CDbl(one("SELECT ot15 FROM c_ta WHERE id_emp=@p0", EmpCode)))
+        ' The seeded absent day and the one added.
+        Assert.Equal(2, CInt(one("SELECT cnt_absent FROM c_ta WHERE id_emp=@p0", EmpCode)))
         Assert.Equal("52000", Decode(one("SELECT total_income FROM c_payroll")))
     End Sub
 
@@ -462,6 +527,11 @@ Public Class PayrollTests
             list.tsbView.PerformClick()
         End Using
         Assert.False(canEdit)
+        Using d As New Dialogs(DialogResult.Yes, DialogResult.OK)
+            list.tsbDelete.PerformClick()
+            Assert.Equal("ทำไม่ได้ เพราะปิดงวด payroll ไปแล้ว!", d.Messages(0))
+        End Using
+        Assert.Equal(1, dbSELECT("SELECT id FROM c_payroll").Rows.Count)
     End Sub
 
     <Fact>
