@@ -175,6 +175,23 @@ Public Class EmpTests
     End Sub
 
     <Fact>
+    Public Sub PersonalDataSavedUnderTheThaiCultureKeepsGregorianDates()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("th-TH")
+        Try
+            menu("Personal data", use(Of personal)(Sub(p)
+                                                       p.dtpBirthday.Value = New Date(1990, 5, 17)
+                                                       p.tsbSAVE.PerformClick()
+                                                   End Sub))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal("1990-05-17", Format(one("SELECT BirthDate FROM HrEmp WHERE ID=@p0", id)(0), mySqlDate))
+    End Sub
+
+    <Fact>
     Public Sub EmergencyContactsNeedARelationWhichThenCannotBeDeleted()
         start()
         Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
@@ -198,6 +215,23 @@ Public Class EmpTests
     End Sub
 
     <Fact>
+    Public Sub RemovingAnEmergencyContactKeepsItsNamesakeOfAnotherRelation()
+        start()
+        Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        dbSAVE("INSERT INTO Relation(ID, Name) VALUES(1, 'Mother'), (2, 'Sister')")
+        menu("Emergency contacts", use(Of contact_emerg)(Sub(c)
+                                                             For Each i As Integer In {0, 1}
+                                                                 c.cbbRelationEmergency.SelectedIndex = i
+                                                                 c.tEmergencyName.Text = "Malee"
+                                                                 c.bAddEContact.PerformClick()
+                                                             Next
+                                                             c.gridEmergencyContact.CurrentCell = c.gridEmergencyContact.Rows(0).Cells(0)
+                                                             c.bRemoveEContact.PerformClick()
+                                                         End Sub))
+        Assert.Equal("2", one("SELECT RelationID FROM EmergencyContactPerEmp WHERE EmpID=@p0", id)(0).ToString)
+    End Sub
+
+    <Fact>
     Public Sub EducationNeedsInstituteAndLevelAndIsStoredEncoded()
         start()
         Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
@@ -207,6 +241,11 @@ Public Class EmpTests
                                           e.tEduLevel.Text = "Bachelor"
                                           e.tEduGPA.Text = "3.25"
                                           e.bAddEdu.PerformClick()
+                                          ' Another course at the same institute and level, added and removed, leaves the first.
+                                          e.tEduInstitute.Text = "Chulalongkorn" : e.tEduLevel.Text = "Bachelor" : e.tEduPrimary.Text = "Law"
+                                          e.bAddEdu.PerformClick()
+                                          e.gridEducation.CurrentCell = e.gridEducation.Rows(1).Cells(0)
+                                          e.bRemoveEdu.PerformClick()
                                       End Sub))
         Assert.Equal("Require [Level] !", msgs(0))
         Dim r As DataRow = one("SELECT * FROM EduPerEmp WHERE EmpID=@p0", id)
@@ -223,6 +262,12 @@ Public Class EmpTests
                                                      w.tWorkExpPosition.Text = "Welder"
                                                      w.tWorkExpSalary.Text = "15000"
                                                      w.bAddWorkExp.PerformClick()
+                                                     ' An earlier spell at the same company and position, added and removed, leaves the first.
+                                                     w.tWorkExpCompany.Text = "Siam Steel" : w.tWorkExpPosition.Text = "Welder"
+                                                     w.dtpWorkExpStart.Value = New Date(2010, 1, 4) : w.dtpWorkExpEnd.Value = New Date(2012, 6, 29)
+                                                     w.bAddWorkExp.PerformClick()
+                                                     w.gridWorkExp.CurrentCell = w.gridWorkExp.Rows(1).Cells(0)
+                                                     w.bRemoveWorkExp.PerformClick()
                                                  End Sub))
         Assert.Equal("Require [Position] !", msgs(0))
         Dim r As DataRow = one("SELECT * FROM WorkExpPerEmp WHERE EmpID=@p0", id)
@@ -264,6 +309,11 @@ Public Class EmpTests
                                                       r.bAddChairman.PerformClick()
                                                       r.cbbChairman.SelectedValue = boss
                                                       r.bAddChairman.PerformClick()
+                                                      ' The same chairman by another method, added and removed, leaves the first link.
+                                                      r.cbbChairman.SelectedValue = boss : r.cbbReportMethod.SelectedIndex = 1
+                                                      r.bAddChairman.PerformClick()
+                                                      r.gridChairman.CurrentCell = r.gridChairman.Rows(1).Cells(0)
+                                                      r.bRemoveChairman.PerformClick()
                                                   End Sub))
         Assert.Equal("Not allow to add yourselve !", msgs(0))
         Assert.Equal(boss, one("SELECT ChairmanID FROM ChairManPerEmp WHERE EmpID=@p0", id)(0))
@@ -330,6 +380,15 @@ Public Class EmpTests
         Assert.Equal({"3", "Clerk"}, {Decode(e(0)), Decode(e(1))})
         Dim r As DataRow = one("SELECT status, p_deposition_oldincome, p_deposition_oldpositionname FROM c_punish WHERE id_emp=@p0", id)
         Assert.Equal({"มีผล", "30000", "Supervisor"}, {r(0).ToString, r(1).ToString, r(2).ToString})
+        ' Opened again and saved with a new remark, the record leaves the salary as it now stands.
+        dbSAVE("UPDATE IncomePerEmp SET Amount=@p0 WHERE EmpID=@p1", Encode(28000), id)
+        menu("Penalties", use(Of punish)(Sub(p) p.tsbEdit.PerformClick(),
+                                         use(Of punish_detail)(Sub(d)
+                                                                   d.tRemark.Text = "Second notice"
+                                                                   d.tsbSAVE.PerformClick()
+                                                               End Sub)))
+        Assert.Equal("28000", Decode(one("SELECT Amount FROM IncomePerEmp WHERE EmpID=@p0", id)(0)))
+        Assert.Equal("Second notice", one("SELECT remark FROM c_punish WHERE id_emp=@p0", id)(0))
     End Sub
 
     <Fact>
@@ -384,6 +443,7 @@ Public Class EmpTests
                                                        g.tPerson1.Text = "Malee"
                                                        g.tsbSAVE.PerformClick()
                                                        g.tPerson2.Text = "Mana"
+                                                       g.cbDateEnd.Checked = True
                                                        g.tsbSAVE.PerformClick()
                                                        ' Escape closes it so that the main form behind takes input again.
                                                        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Escape)})
@@ -391,6 +451,12 @@ Public Class EmpTests
         Assert.True(hub.Enabled)
         Assert.Equal("ต้องใส่ [ ผู้ค้ำประกันลำดับ 2 ]!", msgs(0))
         Assert.Equal({"HR000001", "Malee", "Mana", "50000"}, one("SELECT id, person1, person2, amt FROM c_guarantee WHERE id_emp=@p0", id).ItemArray.Select(Function(v) v.ToString))
+        ' Reopened, its end date unticked and saved: the guarantee has no end date.
+        menu("Guarantee", use(Of guarantee_detail)(Sub(g)
+                                                       g.cbDateEnd.Checked = False
+                                                       g.tsbSAVE.PerformClick()
+                                                   End Sub))
+        Assert.True(IsDBNull(one("SELECT dateto FROM c_guarantee WHERE id_emp=@p0", id)(0)))
     End Sub
 
     <Fact>
@@ -399,6 +465,7 @@ Public Class EmpTests
         Dim id As String = addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
         menu("Employment contract", use(Of jobcontract_detail)(Sub(c)
                                                                    c.tInLocation.Text = "Bangkok"
+                                                                   c.cbDateEnd.Checked = True
                                                                    c.tsbSAVE.PerformClick()
                                                                    c.tEmploy.Tag = "1" : c.tEmploy.Text = "Permanent"
                                                                    c.tPosition.Tag = "3" : c.tPosition.Text = "Clerk"
@@ -411,8 +478,30 @@ Public Class EmpTests
         Assert.Equal("ต้องใส่ [ รูปแบบการจ้างงาน ]!", msgs(0))
         Assert.Equal({"HR000001", id, "Signed"}, one("SELECT id, id_emp, remark FROM c_contract").ItemArray.Select(Function(v) v.ToString))
         Dim shown As String = ""
-        menu("Employment contract", use(Of jobcontract_detail)(Sub(c) shown = c.tId.Text & " " & c.tRemark.Text))
+        ' Reopened, its end date unticked and saved: the contract has no end date.
+        menu("Employment contract", use(Of jobcontract_detail)(Sub(c)
+                                                                   shown = c.tId.Text & " " & c.tRemark.Text
+                                                                   c.cbDateEnd.Checked = False
+                                                                   c.tsbSAVE.PerformClick()
+                                                               End Sub))
         Assert.Equal("HR000001 Signed", shown)
+        Assert.True(IsDBNull(one("SELECT dateto FROM c_contract")(0)))
+    End Sub
+
+    <Fact>
+    Public Sub EmploymentContractWithoutAWageStoresNoWage()
+        start()
+        addEmp("สมชาย ใจดี", "Somchai Jaidee", "E001")
+        menu("Employment contract", use(Of jobcontract_detail)(Sub(c)
+                                                                   c.tInLocation.Text = "Bangkok"
+                                                                   c.tEmploy.Tag = "1" : c.tEmploy.Text = "Permanent"
+                                                                   c.tPosition.Tag = "3" : c.tPosition.Text = "Clerk"
+                                                                   c.tDept.Tag = "D1" : c.tDept.Text = "Sales"
+                                                                   c.tSection.Tag = ""
+                                                                   c.tsbSAVE.PerformClick()
+                                                               End Sub))
+        Assert.Equal({"บันทึก?", "เรียบร้อย"}, msgs)
+        Assert.Equal("0", one("SELECT income FROM c_contract")(0).ToString)
     End Sub
 
     ''' <summary>The rows of a grid the report stand-in shows: "Parameters" or a data set.</summary>
@@ -484,6 +573,13 @@ Public Class EmpTests
                                                                     End Sub)))
         hub.tLoanAmt.Text = "10000"
         hub.bLoanAdd.PerformClick()
+        ' A payout of nothing is refused.
+        menu("Payout", use(Of loan_issue)(Sub(i)
+                                              i.tPaidAmt.Text = "0.00"
+                                              i.tsbSAVE.PerformClick()
+                                          End Sub))
+        Assert.Equal("ต้องใส่ [จำนวนเงินที่จ่าย]!", msgs.Last())
+        Assert.Equal(0, dbSELECT("SELECT * FROM c_loan_detail").Rows.Count)
         Dim receipt As DataGridViewRow() = Nothing
         menu("Payout", use(Of loan_issue)(Sub(i)
                                               i.tPaidAmt.Text = "12000"
@@ -541,6 +637,20 @@ Public Class EmpTests
         menu("Incomes", use(Of Ref_PIM_Income)(Sub(p) p.bRemove.PerformClick()))
         Assert.Equal("Can't delete ! Employee [E001 : สมชาย ใจดี] refer to it.", msgs.Last())
         Assert.Equal(2, dbSELECT("SELECT * FROM Position UNION ALL SELECT ID, Name FROM Income").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ADepartmentIdInUseIsRefusedOnEverySave()
+        start()
+        menu("Departments and sections", use(Of c_ref_dept)(Sub(d)
+                                                                d.tbADD.PerformClick()
+                                                                d.tID.Text = "D01"
+                                                                d.tbSAVE.PerformClick()
+                                                                d.tName.Text = "Warehouse"
+                                                                d.tbSAVE.PerformClick()
+                                                            End Sub))
+        Assert.Equal({"Save ?", "Duplicate ID !", "Save ?", "Duplicate ID !"}, msgs)
+        Assert.Equal("สำนักงาน", one("SELECT deptName FROM HrDept WHERE deptID='D01'")(0))
     End Sub
 
     <Fact>
