@@ -1,7 +1,7 @@
 Imports fn.drarobex
 
 Public Class holiday
-    Public isCalFromOther As String = ""
+    Public callerQuery As String = ""
 
     Private sysName As String = "HOLIDAY"
     Private applicationName As String = "Holiday Calendar"
@@ -30,9 +30,9 @@ Public Class holiday
 
 
     Public Sub refreshList()
-        ' An empty isCalFromOther means the form runs on its own; otherwise the string is run as
+        ' An empty callerQuery means the form runs on its own; otherwise the string is run as
         ' the whole SELECT, and the toolbar and checkbox are hidden.
-        If isCalFromOther = "" Then
+        If callerQuery = "" Then
             'ถีาไม่ได้มาจากฟอร์มอื่น ก็ให้แสดงฟอร์มเองได้เลย
             If txtFiltYear.Text = "" Then
                 txtFiltYear.Text = Now.Year.ToString()
@@ -58,7 +58,7 @@ Public Class holiday
             'ถีาได้มาจากFormอื่น ก็ให้แสดงตามโค้ดFormนั้นได้เลย
             ToolStrip1.Visible = False
             cbSpecialOnly.Visible = False
-            Dim tb As DataTable = dbSELECT(isCalFromOther)
+            Dim tb As DataTable = dbSELECT(callerQuery)
             If tb.Rows.Count <> 0 Then
                 DataGridView1.DataSource = tb
             Else
@@ -138,20 +138,20 @@ Public Class holiday
     Private Sub tsbAdd_SatSun_Click(sender As Object, e As EventArgs) Handles tsbAdd_SatSun.Click
         Dim frm As New holiday_detail_ask
         If frm.ShowDialog() = DialogResult.OK Then
-            Dim nextya As Integer = frm.dtpYr.Value.Year
-            Dim th As DataTable = yearSaturday(nextya) : Dim thSun As DataTable = yearSunday(nextya)
-            th.Merge(thSun)
+            Dim yr As Integer = frm.dtpYr.Value.Year
+            Dim weekends As DataTable = yearSaturday(yr) : Dim sundays As DataTable = yearSunday(yr)
+            weekends.Merge(sundays)
             ' Sorting the view and copying it back makes the merged Saturdays and Sundays insert
             ' in date order.
-            th.DefaultView.Sort = "ondate"
-            th = th.DefaultView.ToTable
+            weekends.DefaultView.Sort = "ondate"
+            weekends = weekends.DefaultView.ToTable
 
             ' Only types=0 rows for the year are removed, so special days survive and running this
             ' again replaces the weekend pattern instead of doubling it.
-            dbSAVE("DELETE FROM c_holiday WHERE types=0 AND yr=" & nextya)
-            For Each dr As DataRow In th.Rows
+            dbSAVE("DELETE FROM c_holiday WHERE types=0 AND yr=" & yr)
+            For Each dr As DataRow In weekends.Rows
                 mSql = "INSERT INTO c_holiday(yr, ondate, types, remark)"
-                mSql += " VALUES(" & nextya & ","
+                mSql += " VALUES(" & yr & ","
                 mSql += "'" + Format(CDate(dr("ondate")), mySqlDate) + "',"
                 mSql += "0,"
                 mSql += "'')"
@@ -168,17 +168,17 @@ Public Class holiday
     Private Sub tsbAdd_SatSunSat_Click(sender As Object, e As EventArgs) Handles tsbAdd_SatSunSat.Click
         Dim frm As New holiday_detail_ask
         If frm.ShowDialog() = DialogResult.OK Then
-            Dim nextya As Integer = frm.dtpYr.Value.Year
+            Dim yr As Integer = frm.dtpYr.Value.Year
             ' Same steps as the Saturday-Sunday handler; only the Saturday source differs.
-            Dim th As DataTable = yearSaturday14(nextya) : Dim thSun As DataTable = yearSunday(nextya)
-            th.Merge(thSun)
-            th.DefaultView.Sort = "ondate"
-            th = th.DefaultView.ToTable
+            Dim weekends As DataTable = yearSaturday14(yr) : Dim sundays As DataTable = yearSunday(yr)
+            weekends.Merge(sundays)
+            weekends.DefaultView.Sort = "ondate"
+            weekends = weekends.DefaultView.ToTable
 
-            dbSAVE("DELETE FROM c_holiday WHERE types=0 AND yr=" & nextya)
-            For Each dr As DataRow In th.Rows
+            dbSAVE("DELETE FROM c_holiday WHERE types=0 AND yr=" & yr)
+            For Each dr As DataRow In weekends.Rows
                 mSql = "INSERT INTO c_holiday(yr, ondate, types, remark)"
-                mSql += " VALUES(" & nextya & ","
+                mSql += " VALUES(" & yr & ","
                 mSql += "'" + Format(CDate(dr("ondate")), mySqlDate) + "',"
                 mSql += "0,"
                 mSql += "'')"

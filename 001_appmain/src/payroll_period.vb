@@ -257,7 +257,7 @@ Public Class payroll_period
         Dim total_deduct As Double = 0
         Dim wht As Double = 0
         Dim sso As Double = 0
-        Dim ssoMax As Double = 60000
+        Dim taxDis As Double = 60000
         ' One id is taken per period and suffixed with the row index, so employee 3 gets id2 &
         ' "3"; that same id ties the employee's c_payroll, income and deduct rows together.
         Dim id2 = getID() 'as main
@@ -351,14 +351,14 @@ Public Class payroll_period
             End If
 
             '...incomeTax deduct WHT
-            ssoMax = 60000
+            taxDis = 60000
             For Each rw As DataRow In dtTaxDiscount.Rows
                 If rw("id_emp") = dt1.Rows(j)("id") Then
-                    ssoMax = rw("amt")
+                    taxDis = rw("amt")
                     Exit For
                 End If
             Next
-            wht = calWHT(total_income, ssoMax)
+            wht = calWHT(total_income, taxDis)
             ' A withholding row is written only when the tax is positive; the social security row
             ' below is always written, even for zero.
             If wht > 0 Then

@@ -177,17 +177,17 @@ Public Class rec_detail
         End If
 
 
-        Dim tAA As Double = 0, tAB As Double = 0
+        Dim amtElect As Double = 0, amtWater As Double = 0
 
         ' For example, an electricity meter going from 1200 to 1350 at a unit price of 7 gives 150
         ' * 7 = 1050.
-        tAA = (CDbl(tMeterElectTo.Text) - CDbl(tMeterElectFrom.Text)) * CDbl(tElectUnitPrice.Text)
-        tAB = (CDbl(tMeterWaterTo.Text) - CDbl(tMeterWaterFrom.Text)) * CDbl(tWaterUnitPrice.Text)
+        amtElect = (CDbl(tMeterElectTo.Text) - CDbl(tMeterElectFrom.Text)) * CDbl(tElectUnitPrice.Text)
+        amtWater = (CDbl(tMeterWaterTo.Text) - CDbl(tMeterWaterFrom.Text)) * CDbl(tWaterUnitPrice.Text)
 
         ' The fixed-month labels act as flags, so a fixed monthly charge keeps its amount whatever
         ' the meters say.
-        If Not lFixMonthElect.Visible Then tAmtElect.Text = Format(CDbl(tAA), myNumericFormat)
-        If Not lFixMonthWater.Visible Then tAmtWater.Text = Format(CDbl(tAB), myNumericFormat)
+        If Not lFixMonthElect.Visible Then tAmtElect.Text = Format(CDbl(amtElect), myNumericFormat)
+        If Not lFixMonthWater.Visible Then tAmtWater.Text = Format(CDbl(amtWater), myNumericFormat)
         calTotal()
 
     End Sub

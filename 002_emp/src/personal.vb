@@ -32,10 +32,10 @@ Public Class personal
         End If
 
         '//-----ตรวจสอบสิทธิ์ของ User ก่อน INITIAL หน้าจอ
-        Dim SupperUser As Integer = GetRight_PIM("Info_Personel")
+        Dim personalRight As Integer = GetRight_PIM("Info_Personel")
         ' A value of 0 or 1 locks every input and disables saving. Any other value leaves the
         ' form editable. The picture controls below follow the same check.
-        If SupperUser <= 1 Then
+        If personalRight <= 1 Then
             tsbSAVE.Enabled = False
             tEmpID.ReadOnly = True
             tFirstNameTH.ReadOnly = True
@@ -297,7 +297,7 @@ Public Class personal
 
         myPic1.picName = _Name
         myPic1.AddLogApp = c_main.Name
-        myPic1.AllowChange = (SupperUser > 1)
+        myPic1.AllowChange = (personalRight > 1)
         myPic1.picTable = "imageEmp"
         ' Picture IDs are the employee ID plus a slot suffix. For example, ID "E7" gives "E7_1" to
         ' "E7_5". The signature uses the bare ID in a separate table.
@@ -307,7 +307,7 @@ Public Class personal
 
         myPic2.picName = _Name
         myPic2.AddLogApp = c_main.Name
-        myPic2.AllowChange = (SupperUser > 1)
+        myPic2.AllowChange = (personalRight > 1)
         myPic2.picTable = "imageEmp"
         myPic2.picID = _ID & "_2"
         myPic2.AddLogPicID = _ID
@@ -315,7 +315,7 @@ Public Class personal
 
         myPic3.picName = _Name
         myPic3.AddLogApp = c_main.Name
-        myPic3.AllowChange = (SupperUser > 1)
+        myPic3.AllowChange = (personalRight > 1)
         myPic3.picTable = "imageEmp"
         myPic3.picID = _ID & "_3"
         myPic3.AddLogPicID = _ID
@@ -323,7 +323,7 @@ Public Class personal
 
         myPic4.picName = _Name
         myPic4.AddLogApp = c_main.Name
-        myPic4.AllowChange = (SupperUser > 1)
+        myPic4.AllowChange = (personalRight > 1)
         myPic4.picTable = "imageEmp"
         myPic4.picID = _ID & "_4"
         myPic4.AddLogPicID = _ID
@@ -331,7 +331,7 @@ Public Class personal
 
         myPic5.picName = _Name
         myPic5.AddLogApp = c_main.Name
-        myPic5.AllowChange = (SupperUser > 1)
+        myPic5.AllowChange = (personalRight > 1)
         myPic5.picTable = "imageEmp"
         myPic5.picID = _ID & "_5"
         myPic5.AddLogPicID = _ID
@@ -339,7 +339,7 @@ Public Class personal
 
         mySign.picName = _Name
         mySign.AddLogApp = c_main.Name
-        mySign.AllowChange = (SupperUser > 1)
+        mySign.AllowChange = (personalRight > 1)
         mySign.picTable = "imageEmpSign"
         mySign.picID = _ID
         mySign.AddLogPicID = _ID

@@ -2,7 +2,7 @@ Partial Public Class drarobex
 
   Public Shared Sub syncPayroll_LoanPaid(ByVal id_period As String)
     Dim dPayroll As DataTable = dbSELECT("SELECT DISTINCT id_period, id_emp, id FROM c_payroll WHERE id_period='" & id_period & "'")
-    Dim dContail As DataTable = dbSELECT("SELECT DISTINCT id, id_period, name FROM c_payroll_income WHERE id_period='" & id_period & "'")
+    Dim dLines As DataTable = dbSELECT("SELECT DISTINCT id, id_period, name FROM c_payroll_income WHERE id_period='" & id_period & "'")
     Dim dLoan, dUpdate As DataTable
     Dim v, vv As DataRow
     Dim dv As DataView
@@ -24,7 +24,7 @@ Partial Public Class drarobex
         If vv("id_emp") = v("id_emp") Then
 
           isFound = False
-          For Each vl As DataRow In dContail.Rows
+          For Each vl As DataRow In dLines.Rows
             If vName = Decode(vl("name")) And id_period = vl("id_period") Then
               isFound = True
               Exit For
@@ -58,11 +58,11 @@ Partial Public Class drarobex
 
     Next
 
-    For Each v In dContail.Rows
+    For Each v In dLines.Rows
       v("name") = Decode(v("name"))
     Next
 
-    dv = New DataView(dContail)
+    dv = New DataView(dLines)
     dv.RowFilter = "name LIKE '%จ่ายเงินกู้-%'"
     dUpdate = dv.ToTable
 
@@ -98,7 +98,7 @@ Partial Public Class drarobex
 
   Public Shared Sub syncPayroll_LoanReturn(ByVal id_period As String)
     Dim dPayroll As DataTable = dbSELECT("SELECT DISTINCT id_period, id_emp, id FROM c_payroll WHERE id_period='" & id_period & "'")
-    Dim dContail As DataTable = dbSELECT("SELECT DISTINCT id, id_period, name FROM c_payroll_deduct WHERE id_period='" & id_period & "'")
+    Dim dLines As DataTable = dbSELECT("SELECT DISTINCT id, id_period, name FROM c_payroll_deduct WHERE id_period='" & id_period & "'")
     Dim dLoan As DataTable
     Dim v, vv As DataRow
     Dim vName As String = ""
@@ -116,7 +116,7 @@ Partial Public Class drarobex
         If vv("id_emp") = v("id_emp") Then
 
           isFound = False
-          For Each vl As DataRow In dContail.Rows
+          For Each vl As DataRow In dLines.Rows
             If vName = Decode(vl("name")) And id_period = vl("id_period") Then
               isFound = True
               Exit For
@@ -269,7 +269,7 @@ Partial Public Class drarobex
 
   Public Shared Sub syncPayroll_PunishMoneyCut(ByVal id_period As String)
     Dim dPunish As DataTable = dbSELECT("SELECT p_cutmoney_amt, p_cutmoney_date, p_cutmoney_name, id, id_emp FROM c_punish WHERE p_cutmoney=1")
-    Dim dPayroll, dContail, dPayrollDeduct, dUpdate As DataTable
+    Dim dPayroll, dLines, dPayrollDeduct, dUpdate As DataTable
     Dim dv As DataView
 
     'เคสฝ่าฝืนต่างๆในครั้งแรก ลงมีการโทษเป็นตัดค่าจ้าง
@@ -289,9 +289,9 @@ Partial Public Class drarobex
               mSql &= " WHERE id='" & rP("id") & "'"
               mSql &= " AND name='" & Encode(cName) & "'"
 
-              dContail = dbSELECT(mSql)
+              dLines = dbSELECT(mSql)
 
-              If dContail.Rows.Count = 0 Then
+              If dLines.Rows.Count = 0 Then
                 'ข้อมูล payroll ยังไม่มี ให้ insert
 
                 mSql = "INSERT INTO c_payroll_deduct(id, id_period, name, amt)"
