@@ -21,7 +21,7 @@ Public Class contract
     Dim colIsDoneOut As Integer = 9
     Dim colIdRoom As Integer = 10
 
-    Private Sub shift_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub contract_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Thai resources are applied only for "th". Otherwise the designer texts stay.
         If drarobex.currentLanguage = "th" Then
             Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(Me.[GetType]())

@@ -32,7 +32,7 @@ Public Class contract_detail
         Return Replace(value, "'", "''")
     End Function
 
-    Private Sub shift_detail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub contract_detail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Resources for the chosen culture are applied to the form's direct child controls. "en"
         ' keeps the designer resources.
         If drarobex.currentLanguage <> "en" Then

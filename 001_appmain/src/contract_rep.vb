@@ -9,7 +9,7 @@ Imports fn.drarobex
 ''' </summary>
 Public Class contract_rep
     ''' <summary>
-    ''' Must be one of the eight names in Form1_Load. It also serves as the .rdl file name, so
+    ''' Must be one of the eight names in contract_rep_Load. It also serves as the .rdl file name, so
     ''' renaming a case means renaming the report file too.
     ''' </summary>
     Public reportFileName As String = ""
@@ -22,7 +22,7 @@ Public Class contract_rep
     ''' A percentage, not a fraction. With 7, an amount of 1000 is spelled out as 1070.
     ''' </summary>
     Public vatValue As Double = 7
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub contract_rep_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Lets the form see Escape before the ReportViewer, which otherwise keeps keyboard focus.
         Me.KeyPreview = True
         ' Any other name loads nothing, and the viewer keeps the report set in the designer.

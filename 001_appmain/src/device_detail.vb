@@ -17,7 +17,7 @@ Public Class device_detail
 
 	Dim dtDeviceUsr As DataTable
 
-	Private Sub shift_detail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub device_detail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 		If drarobex.currentLanguage <> "en" Then
 			Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(Me.GetType)

@@ -3,7 +3,7 @@ Imports fn
 
 Public Class device_detail_list
 
-    Private Sub shift_detail_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub device_detail_list_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Resources are reapplied by control name only for non-English languages. ToolStrip labels
         ' are items, not controls, so they need their own loop.

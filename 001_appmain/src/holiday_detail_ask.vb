@@ -5,7 +5,7 @@ Imports fn
 ''' Returns OK or Cancel; the chosen year remains in dtpYr.
 ''' </summary>
 Public Class holiday_detail_ask
-    Private Sub shift_detail_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub holiday_detail_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage <> "en" Then
             Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(Me.GetType())
             ' Only the form's direct controls get the current language's resources.

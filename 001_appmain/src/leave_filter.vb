@@ -14,7 +14,7 @@ Public Class leave_filter
     ''' </summary>
     Public whereText As String = ""
 
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub leave_filter_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         If currentLanguage = "th" Then
             Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(Me.GetType())

@@ -6,7 +6,7 @@ Public Class login
     Dim EncryptKey As String = "123456"
     '------------ add from call other program ----------
 
-    Private Sub fmLogin_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub login_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim myTb As DataTable = dbSELECT("SELECT DISTINCT * FROM DB")
         If myTb.Rows.Count <> 0 Then
             Dim dbName As String

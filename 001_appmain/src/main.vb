@@ -231,7 +231,7 @@ Public Class main
         End If
     End Sub
 
-    Private Sub mainForm_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub main_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.Control AndAlso e.KeyCode = Keys.L Then
             LockScreen()
         End If

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.Globalization
 Imports fn
 Public Class payroll_bank_ask
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub payroll_bank_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage = "th" Then
             Dim resources As ComponentResourceManager = New ComponentResourceManager(Me.GetType())
 

@@ -1,7 +1,7 @@
 Public Class payroll_detail_item
     Public nm As String = ""
     Public amt As Double = 0
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub payroll_detail_item_Load(sender As Object, e As EventArgs) Handles Me.Load
         If fn.drarobex.currentLanguage = "th" Then
             Dim rm As New System.ComponentModel.ComponentResourceManager(Me.GetType())
             Dim ct As Control

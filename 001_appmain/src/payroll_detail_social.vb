@@ -5,7 +5,7 @@ Public Class payroll_detail_social
     Public income As Double = 0
     Public amt As Double = 0
 
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub payroll_detail_social_Load(sender As Object, e As EventArgs) Handles Me.Load
         If fn.drarobex.currentLanguage = "th" Then
             Dim rm As New System.ComponentModel.ComponentResourceManager(Me.GetType())
             Dim ct As Control

@@ -6,7 +6,7 @@ Public Class payroll_detail_wht
     Public id_emp As String = ""
     Public income As Double = 0
     Public amt As Double = 0
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub payroll_detail_wht_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If drarobex.currentLanguage = "th" Then
             Dim res As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(Me.GetType)
             For Each c As Control In Me.Controls

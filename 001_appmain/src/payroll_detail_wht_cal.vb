@@ -13,7 +13,7 @@ Public Class payroll_detail_wht_cal
     ''' Only top-level controls get the Thai resources; controls nested inside them keep their
     ''' default text.
     ''' </summary>
-    Private Sub payroll_detail_social_inf2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub payroll_detail_wht_cal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage = "th" Then
             Dim resource As New System.ComponentModel.ComponentResourceManager(Me.GetType())
             For Each ctl As Control In Me.Controls

@@ -22,7 +22,7 @@ Public Class payroll_period
     ''' Only the form's direct child controls are re-localized for Thai; controls nested inside them
     ''' keep the resources already applied.
     ''' </summary>
-    Private Sub shift_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub payroll_period_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage = "th" Then '.............................. lg
             Dim resources As ComponentModel.ComponentResourceManager =
                 New ComponentModel.ComponentResourceManager(Me.GetType())

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports fn
 
 Public Class payroll_period_ask
-    Private Sub shift_detail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub payroll_period_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If drarobex.currentLanguage <> "en" Then
             Dim resources As ComponentResourceManager = New ComponentResourceManager(Me.GetType)
             For Each con As Control In Me.Controls

@@ -16,7 +16,7 @@ Public Class payroll_rep
     Public id_doc As String = " "
 
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub payroll_rep_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Lets the form see Escape even while the ReportViewer has focus.
         Me.KeyPreview = True
 

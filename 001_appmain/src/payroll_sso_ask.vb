@@ -2,7 +2,7 @@ Imports fn
 Public Class payroll_sso_ask
     Public whereText As String = ""
 
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub payroll_sso_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only Thai reloads localized resources; any other language keeps the text set by
         ' InitializeComponent.
         If currentLanguage = "th" Then

@@ -12,7 +12,7 @@ Public Class punch
     Dim colRg As Integer = 2
     Dim colPunch As Integer = 3
 
-    Private Sub shift_detail_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub punch_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage <> "en" Then
             Dim resources = New ComponentModel.ComponentResourceManager(Me.[GetType]())
             For Each ctl As Control In Controls

@@ -4,7 +4,7 @@ Imports System.Resources
 Imports fn.drarobex
 
 Public Class punch_pair_add
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub punch_pair_add_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only Thai reapplies resources; any other language keeps the designer defaults. Only
         ' top-level controls are walked, so nested controls are not retranslated.
         If (currentLanguage = "th") Then

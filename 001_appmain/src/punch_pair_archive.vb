@@ -10,7 +10,7 @@ Public Class punch_pair_archive
     Public id As String = ""
     Dim colPunch As Integer = 0, colId As Integer = 1
 
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub punch_pair_archive_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If (currentLanguage = "th") Then
             Dim nsResources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(Me.GetType())
             For Each ctl As Control In Me.Controls

@@ -15,7 +15,7 @@ Public Class rec_detail
 
 
 
-    Private Sub shift_detail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub rec_detail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Only the form's direct child controls are re-localized, so ToolStrip items and nested
         ' controls keep the designer text.

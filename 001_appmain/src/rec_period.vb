@@ -20,7 +20,7 @@ Public Class rec_period
     ''' </summary>
     Dim dtRoom As DataTable = drarobex.dbSELECT("SELECT * FROM c_room")
 
-    Private Sub shift_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub rec_period_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If drarobex.currentLanguage = "th" Then
             Dim resources As ComponentResourceManager = New ComponentResourceManager(Me.GetType())
             For Each ctrl As Control In Controls

@@ -1,7 +1,7 @@
 Imports fn
 
 Public Class rec_price
-    Private Sub n_po_filter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub rec_price_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Thai resources are reapplied only to top-level controls.
         If currentLanguage = "th" Then
             Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType)

@@ -27,7 +27,7 @@ Public Class room
     Dim colId As Integer = 9
     Dim colIsAvai As Integer = 10
 
-    Private Sub shift_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub room_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If currentLanguage = "th" Then
             ' ชื่อปุ่มที่ Label

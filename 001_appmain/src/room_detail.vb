@@ -10,7 +10,7 @@ Public Class room_detail
     Dim sysName As String = "DORM"
     Dim applicationName As String = "Dorm"
 
-    Private Sub shift_detail_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub room_detail_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' English uses the designer defaults. Other languages re-apply resources only to top-level
         ' controls, not to controls nested inside them.
         If drarobex.currentLanguage <> "en" Then

@@ -14,7 +14,7 @@ Public Class ta_absent
     Dim colRemark As Integer = 3
 
 
-    Private Sub shift_detail_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ta_absent_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Not fn.drarobex.currentLanguage = "en" Then
             Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType())
             For Each ctrl As Control In Me.Controls

@@ -1,5 +1,5 @@
 Public Class ta_detail_absent_ask
-    Private Sub shift_detail_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ta_detail_absent_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' For any language other than English, each top-level control is re-read from resources
         ' for that culture.
         If Not fn.drarobex.currentLanguage = "en" Then

@@ -14,7 +14,7 @@ Public Class ta_double
     Dim colName As Integer = 1
     Dim colPunch As Integer = 2
 
-    Private Sub shift_detail_ask_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ta_double_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         'change language
         If Not drarobex.currentLanguage = "en" Then

@@ -18,7 +18,7 @@ Public Class ta_forgot
     Private colBy As Integer = 3
     Private colOnDate As Integer = 4
     Private colRemark As Integer = 5
-    Private Sub shift_detail_ask_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub ta_forgot_Load(sender As Object, e As EventArgs) Handles Me.Load
         If drarobex.currentLanguage <> "en" Then
             Dim resources As New System.ComponentModel.ComponentResourceManager(Me.[GetType]())
             For Each ctl As Control In Me.Controls

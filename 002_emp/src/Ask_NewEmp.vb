@@ -4,7 +4,7 @@ Imports fn
 
 Public Class Ask_NewEmp
 
-    Private Sub Ask_DateRange_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Ask_NewEmp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If fn.drarobex.currentLanguage <> "en" Then
 
@@ -21,7 +21,7 @@ Public Class Ask_NewEmp
         Me.KeyPreview = True
     End Sub
 
-    Private Sub Ask_DateRange_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub Ask_NewEmp_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         ' Escape closes without setting OK, so the caller never sees an OK result.
         If e.KeyCode = Keys.Escape Then

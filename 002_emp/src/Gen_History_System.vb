@@ -10,7 +10,7 @@ Public NotInheritable Class Gen_History_System
     Public targetID As String = ""
     Public targetDeletedObj As String = ""
 
-    Private Sub fmShowLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Gen_History_System_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'Preload Language
         If currentLanguage <> "en" Then

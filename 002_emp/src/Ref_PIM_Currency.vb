@@ -5,7 +5,7 @@ Public NotInheritable Class Ref_PIM_Currency
     Dim colID As Integer = 0
     Dim colName As Integer = 1
 
-    Private Sub fmHrEmpCurrency_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Ref_PIM_Currency_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim iRight As Integer = fn.drarobex.GetRight_PIM("Ref_PIM_Currency")
         ' A right of 0 closes the form, 1 is read-only, and any other value allows adding and
         ' deleting.

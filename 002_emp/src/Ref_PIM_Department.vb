@@ -6,7 +6,7 @@ Public NotInheritable Class Ref_PIM_Department
     Dim newRecordFlag As Boolean = False
     Dim app_fmSettingDept As Integer
 
-    Private Sub fmSaleQuotation_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Ref_PIM_Department_Load(sender As Object, e As EventArgs) Handles Me.Load
         app_fmSettingDept = fn.drarobex.GetRight_PIM("Ref_PIM_Department")
         ' Rights value 0 is no access, 1 is read only and 2 is full access; 0 and 1 both lock the
         ' entry controls. Any other value leaves the controls as the designer created them.

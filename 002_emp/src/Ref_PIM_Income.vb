@@ -6,7 +6,7 @@ Public NotInheritable Class Ref_PIM_Income
     Private colName As Integer = 0
     Private colID As Integer = 1
 
-    Private Sub fmHrEmpNationality_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Ref_PIM_Income_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim r As Integer = drarobex.GetRight_PIM("Ref_PIM_Income")
         If 0 = r Then
             MsgBox("You have no right on [Income]", MsgBoxStyle.Information, "")

@@ -6,7 +6,7 @@ Public NotInheritable Class Ref_PIM_MilitaryStatus
     ''' </summary>
     Private colID As Integer = 0, colName As Integer = 1, colRemark As Integer = 2
 
-    Private Sub fmHrEmpMilitaryStatus_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Ref_PIM_MilitaryStatus_Load(sender As Object, e As EventArgs) Handles Me.Load
         If currentLanguage <> "en" Then
             Me.Text = "สถานะทางทหาร"
             Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType)

@@ -8,7 +8,7 @@ Public NotInheritable Class Ref_PIM_Nationality
     Private colID As Integer = 0
     Private colName As Integer = 1
 
-    Private Sub fmHrEmpNationality_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Ref_PIM_Nationality_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' A right of 0 blocks the screen, 1 is read-only, and any other value leaves adding and
         ' removing enabled.
         Dim right As Integer = drarobex.GetRight_PIM("Ref_PIM_Nationality")

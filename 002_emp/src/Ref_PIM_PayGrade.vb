@@ -9,7 +9,7 @@ Public NotInheritable Class Ref_PIM_PayGrade
     Dim colMinMoney As Integer = 2
     Dim colMaxMoney As Integer = 3
 
-    Private Sub fmHrEmpMilitaryStatus_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Ref_PIM_PayGrade_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim iRight As Integer = fn.drarobex.GetRight_PIM("Ref_PIM_PayGrade")
         ' Right 0 closes the form and right 1 disables add and remove. Any other value leaves both
         ' buttons enabled.

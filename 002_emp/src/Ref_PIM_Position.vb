@@ -7,7 +7,7 @@ Public NotInheritable Class Ref_PIM_Position
     ''' </summary>
     Private colID As Integer = 0
     Private colName As Integer = 1
-    Private Sub fmHrEmpPositions_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Ref_PIM_Position_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim permiss As Integer = drarobex.GetRight_PIM("Ref_PIM_Position")
         ' Any right other than 0 or 1 leaves both buttons enabled.
         If 0 = permiss Then 'NO permission

@@ -6,7 +6,7 @@ Public NotInheritable Class Ref_PIM_Race
     ''' </summary>
     Dim colID As Integer = 0
     Dim colName As Integer = 1
-    Private Sub fmHrEmpNationality_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Ref_PIM_Race_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim rt_int As Integer = GetRight_PIM("Ref_PIM_Race")
         ' 0 means no access and 1 read-only; any other value keeps Add and Remove enabled.
         If 0 = rt_int Then

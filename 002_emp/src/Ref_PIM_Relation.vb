@@ -9,7 +9,7 @@ Public NotInheritable Class Ref_PIM_Relation
     Private colID As Integer = 0
     Private colName As Integer = 1
 
-    Private Sub fmHrEmpNationality_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Ref_PIM_Relation_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' A right of 0 closes the form, and 1 disables Add and Remove. Any other value leaves both
         ' buttons enabled.
         Dim rt As Integer = drarobex.GetRight_PIM("Ref_PIM_Relation")

@@ -9,7 +9,7 @@ Public NotInheritable Class c_ref_branch
     Dim mSql As String = ""
     Private newRecordFlag As Boolean = False
 
-    Private Sub fmSaleQuotation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub c_ref_branch_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Only controls inside Panel1 are re-localised; the list and toolbar keep the resources
         ' applied at design time.

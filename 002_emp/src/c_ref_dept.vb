@@ -2,7 +2,7 @@ Public NotInheritable Class c_ref_dept
     Dim mSql As String = ""
     Dim newRecordFlag As Boolean = False
 
-    Private Sub fmSaleQuotation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub c_ref_dept_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'Check right
         Dim rights As Integer = fn.drarobex.GetRight("ref_dept")

@@ -24,7 +24,7 @@ Public Class contact_emerg
         Return Replace(value, "'", "''")
     End Function
 
-    Private Sub App_EmpInfo_Personal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub contact_emerg_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' For any language other than "en", the localized resources are reapplied to the direct
         ' children of both panels. Panel2 itself is covered by the first loop as a child of
         ' Panel1.

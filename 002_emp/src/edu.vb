@@ -19,7 +19,7 @@ Public Class edu
     Private colEduEmpID As Integer = 6
     Private dtEducation As DataTable
 
-    Private Sub App_EmpInfo_Personal_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub edu_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim dt As DataTable
 
         ' Labels are translated only when the language is not "en". Panel2's controls are not in

@@ -12,7 +12,7 @@ Public Class file_attach
     Dim colWorkExpEmpID As Integer = 5
     Dim dtWorkExp As DataTable
 
-    Private Sub App_EmpInfo_Personal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub file_attach_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Multi Language
         If Not draroBex.currentLanguage = "en" Then
             ' The title is set in code because resources are applied below only to the controls

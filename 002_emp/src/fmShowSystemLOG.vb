@@ -4,7 +4,7 @@ Public NotInheritable Class fmShowSystemLOG
     Public targetID As String = ""
     Public targetDeletedObj As String = ""
 
-    Private Sub fmShowLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub fmShowSystemLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Text &= " - " & targetName
         refreshLog()
 

@@ -10,7 +10,7 @@ Public NotInheritable Class Gen_History
 
     Public fromHistLogTable As String = "HistLog"          ' @20240822
 
-    Private Sub fmShowLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Gen_History_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage <> "en" Then
             Me.Text = "ประวัติการทำรายการ"
 

@@ -4,7 +4,7 @@ Public Class license
 
     Public targetID As String = ""
 
-    Private Sub App_EmpInfo_Personal_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub license_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' For any language other than English, labels are reloaded from the form's resources in
         ' that culture. Panel2 needs its own loop because looping over Panel1.Controls does not
         ' reach controls nested inside Panel2.

@@ -20,7 +20,7 @@ Public Class personal
     ''' Order matters here: apply the language first, then the rights check, then bind the lookup
     ''' lists, then fill from the row, then load the pictures.
     ''' </summary>
-    Private Sub App_EmpInfo_Personal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub personal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only the direct children of Panel1 get the other culture's resources again. The tool
         ' strip and the form's other resource text keep what InitializeComponent applied.
         If currentLanguage <> "en" Then

@@ -14,7 +14,7 @@ Public Class printdoc
     Public reportFileName As String = ""
     Public param As String = " "
     Public isPortrait As Boolean = False
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub printdoc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dataSource1 As New ReportDataSource()
         Dim dataSource2 As New ReportDataSource()
         Dim dataSource3 As New ReportDataSource()

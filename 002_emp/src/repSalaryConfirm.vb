@@ -18,7 +18,7 @@ Public Class repSalaryConfirm
     Public documentID As String = ""
     Public reportName As String = ""
     Public empSalary As Double = 0
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub repSalaryConfirm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim rds As New ReportDataSource
         Dim dta As DataTable
 

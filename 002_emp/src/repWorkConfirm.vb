@@ -14,7 +14,7 @@ Public Class repWorkConfirm
     Public documentID As String = ""
     Public reportName As String = ""
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub repWorkConfirm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim DataSource As New ReportDataSource()
         ' Doubling single quotes keeps the ID inside the quoted SQL literal.
         mSql = "SELECT * FROM vHrEmp WHERE ID='" & Replace(ID, "'", "''") & "'"

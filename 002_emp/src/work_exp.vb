@@ -16,7 +16,7 @@ Public Class work_exp
     Private dtWorkExp As DataTable
 
 
-    Private Sub App_EmpInfo_Personal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub work_exp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Multi language
         If Not (drarobex.currentLanguage = "en") Then
             Me.Text = "ระบบข้อมูลบุคคล : ประสบการณ์การทํางาน"

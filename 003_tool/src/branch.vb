@@ -6,7 +6,7 @@ Public NotInheritable Class branch
     Dim mSql As String = ""
     Dim newRecordFlag As Boolean = False
 
-    Private Sub fmSaleQuotation_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub branch_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         ' For languages other than "en", only the controls inside Panel1 take the localized
         ' resources; the toolbar and the form keep the default ones.

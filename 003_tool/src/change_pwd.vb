@@ -14,7 +14,7 @@ Public NotInheritable Class change_pwd
     Private addNewFlag As Boolean = False
     Private appRight As Integer = 0
 
-    Private Sub fm_SettingEditUsername_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub change_pwd_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If drarobex.currentLanguage <> "en" Then
             Me.Text = "เปลี่ยนรหัสผ่าน"
 

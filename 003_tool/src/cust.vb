@@ -19,7 +19,7 @@ Public NotInheritable Class cust
     Dim targetID As String = ""
     Dim targetName As String = ""
 
-    Private Sub fmSaleQuotation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub cust_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only direct children of the form and of Panel2 are re-localised. ApplyResources does not
         ' walk into child controls.
         If drarobex.currentLanguage <> "en" Then

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.Globalization
 Imports fn.drarobex
 Public Class cust_filter
-    Private Sub Ask_Filter_Emp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub cust_filter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If currentLanguage <> "en" Then
             Me.Text = "กรองข้อมูลลูกค้า"

@@ -5,7 +5,7 @@ Imports fn
 Public NotInheritable Class dbconfig
     Dim EncryptKey As String = "123456"
 
-    Private Sub fm_SettingEditUsername_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dbconfig_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage <> "en" Then
             Dim resources1 As ComponentResourceManager = New ComponentResourceManager(Me.[GetType])
 

@@ -9,7 +9,7 @@ Public NotInheritable Class log
     Public whatDelete As String
     Public fromHistLogTable As String = "HistLog"
 
-    Private Sub fmShowLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub log_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage <> "en" Then
             Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType)
             For Each ctl As Control In SplitContainer1.Panel1.Controls

@@ -5,7 +5,7 @@ Public NotInheritable Class product
     Const THUMBNAIL_DATA As Int32 = &H501B
 
     Dim mSqlCondition$ = ""
-    Private Sub fmShowLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub product_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If currentLanguage <> "en" Then
             Me.Text = "สินค้าและบริการ"

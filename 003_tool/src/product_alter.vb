@@ -4,7 +4,7 @@ Public NotInheritable Class product_alter
     Dim colID As Integer = 0
     Dim colName As Integer = 1
     Dim refTableName As String = "MntAssetPartAlter"
-    Private Sub Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub product_alter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = Me.Text & " [ " & partName & " ]"
         refreshList()
     End Sub

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms, fn
 Public Class product_alter_ask
 
-    Private Sub fmMntAskAlterPart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub product_alter_ask_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Set Value Vendor'
         comboVendor.ValueMember = "ID"
         comboVendor.DisplayMember = "Name"

@@ -15,7 +15,7 @@ Public NotInheritable Class select_acc
     Public selectedName As String = ""
     Public selectedType As String = ""
 
-    Private Sub Maintenance_Vendor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub select_acc_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If currentLanguage = "th" Then
             Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType)
             For Each ctrl As Control In Me.Controls

@@ -34,7 +34,7 @@ Public Class select_customer
     Public province As String = ""
     Public zipCode As String = ""
 
-    Private Sub fmSaleQuotation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub select_customer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         refreshList()
     End Sub
 

@@ -19,7 +19,7 @@ Public Class select_emp
     Public name_emp As String = ""
 
 
-    Private Sub fmSaleQuotation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub select_emp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If drarobex.currentLanguage = "th" Then
             Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(Me.GetType)

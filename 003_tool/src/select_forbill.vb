@@ -25,7 +25,7 @@ Public NotInheritable Class select_forbill
     Public id_cust As String = ""
 
 
-    Private Sub Maintenance_Vendor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub select_forbill_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only the "th" culture reapplies resources, and only to controls directly on the form;
         ' any other language keeps the designer texts.
         If drarobex.currentLanguage = "th" Then

@@ -17,7 +17,7 @@ Public NotInheritable Class select_iv
     Dim colStatus As Integer = 5
     Dim colRemark As Integer = 6
 
-    Private Sub Maintenance_Vendor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub select_iv_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If drarobex.currentLanguage = "th" Then
             Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType())
             For Each ctl As Control In Me.Controls

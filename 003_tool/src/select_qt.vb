@@ -20,7 +20,7 @@ Public NotInheritable Class select_qt
     Public selectedID As String = ""
     Public selectedRev As String = ""
 
-    Private Sub Maintenance_Vendor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub select_qt_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If drarobex.currentLanguage = "th" Then
             Dim componentResourceManager As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(Me.[GetType]())
             For Each ctl As Control In Controls

@@ -36,7 +36,7 @@ Public NotInheritable Class select_receipt
     Public selectedNetAmt As Double = 0.0
     Public selectedDeposit As Double = 0.0
 
-    Private Sub Maintenance_Vendor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub select_receipt_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If drarobex.currentLanguage = "th" Then
             Dim componentResourceManager As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(Me.[GetType]())
             For Each ctl As Control In Controls

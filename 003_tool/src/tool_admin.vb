@@ -1,7 +1,7 @@
 Imports fn.drarobex
 
 Public Class tool_admin
-    Private Sub sqltool_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub tool_admin_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.KeyPreview = True
     End Sub
     Private Sub tsbExcel_Click(sender As Object, e As EventArgs) Handles tsbExcel.Click

@@ -8,7 +8,7 @@ Public NotInheritable Class user
     Dim mSql As String = ""
     Dim userIdOnEditCell As String = ""
     Dim addNewFlag As Boolean = False
-    Private Sub fm_SettingEditUsername_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub user_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If drarobex.currentLanguage <> "en" Then
             Me.Text = "ผู้ใช้ระบบ"
             Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType)
