@@ -109,7 +109,7 @@ Public NotInheritable Class c_ref_branch
 
     End Sub
 
-    Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbBranch.SelectedIndexChanged
+    Private Sub lbBranch_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbBranch.SelectedIndexChanged
         Dim dt As DataTable
 
         ' While a new record is being added, changing the selection asks first; on Cancel the list

@@ -112,7 +112,7 @@ Public NotInheritable Class branch
     ''' While a new entry is pending, the user is asked before the form is cleared and reloaded from
     ''' the selected branch. Rebinding the list in refreshList also raises this event.
     ''' </summary>
-    Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbBranch.SelectedIndexChanged
+    Private Sub lbBranch_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbBranch.SelectedIndexChanged
         If newRecordFlag Then
             If MsgBox("ยกเลิกการเพิ่มรายการ?", MsgBoxStyle.OkCancel, "") = MsgBoxResult.Ok Then
                 newRecordFlag = False

@@ -98,7 +98,7 @@ Public NotInheritable Class cust
         myPicSupplierContact.clearPic()
     End Sub
 
-    Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbCustomer.SelectedIndexChanged
+    Private Sub lbCustomer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbCustomer.SelectedIndexChanged
         targetID = lbCustomer.SelectedValue
         targetName = lbCustomer.Text
 

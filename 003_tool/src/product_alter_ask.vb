@@ -13,7 +13,7 @@ Public Class product_alter_ask
         End If
     End Sub
 
-    Private Sub bFilter_Click(sender As Object, e As EventArgs) Handles bSave.Click
+    Private Sub bSave_Click(sender As Object, e As EventArgs) Handles bSave.Click
 
         If tName.Text = "" Then
             MsgBox("Require [ Part Name ] !", MsgBoxStyle.Information, "")

@@ -61,7 +61,7 @@ Public Class select_emp
         refreshList()
     End Sub
 
-    Private Sub lbCustomer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbItem.SelectedIndexChanged
+    Private Sub lbItem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lbItem.SelectedIndexChanged
 
         dtTarget = drarobex.dbSELECT("SELECT * FROM Ref_Employee WHERE ID = '" & Replace(CStr(lbItem.SelectedValue), "'", "''") & "'")
         If dtTarget.Rows.Count = 0 Then Exit Sub
