@@ -529,7 +529,6 @@ Public Class contract_detail
     ''' dates to NULL. remark_out is written here as well as by the final move-out save.
     ''' </summary>
     Private Sub tsbSave_OutNotify_Click(sender As Object, e As EventArgs) Handles tsbSave_OutNotify.Click
-        Dim hasSubmitOut As Boolean = True
         If MsgBox(drarobex.lg("Save?", "บันทึกข้อมูล?"), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
             If cbIsdoneOut.Checked = False Then

@@ -660,10 +660,7 @@ Public Class payroll
         tx.Columns.Add("ค่าจ้าง", GetType(String))
         tx.Columns.Add("จำนวนเงินสมทบ", GetType(String))
 
-        Dim siteName As String = ""
-        Dim siteCodeSso As String = ""
         Dim sheetname As String = ""
-        Dim fileName As String = ""
         Dim fileSiteCodeSso As String = "000000"
         Dim fileSiteName As String = ""
 
@@ -714,10 +711,6 @@ Public Class payroll
         tx.Columns.Add("ประเภทบัญชี", GetType(String))
         tx.Columns.Add("โอนเงินให้", GetType(String))
 
-        Dim bankName As String = ""
-        Dim bankAcc As String = ""
-        Dim bankAccNumber As String = ""
-        Dim bankAccType As String = ""
         Dim sheetname As String = ""
         Dim companyName As String = drarobex.companyInfo("nameENG")
 

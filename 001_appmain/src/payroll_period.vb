@@ -412,10 +412,10 @@ Public Class payroll_period
         dt1 = dbSELECT("SELECT id_emp FROM c_payroll WHERE id_period='" & id1 & "'")
         If dt1.Rows.Count <> 0 Then
             Const maxProgress2 = 100
-            lastWidth = 80
+            lastWidth = maxProgress
             ' The bar moves from 80 toward 100; with 50 employees the step is Floor(20 / 50) = 0,
             ' so it stays at 80 until the final 100.
-            rate1 = Math.Floor((maxProgress2 - 80) / dt1.Rows.Count)
+            rate1 = Math.Floor((maxProgress2 - maxProgress) / dt1.Rows.Count)
             For Each rw As DataRow In dt1.Rows
                 updateWHT_SSC(id1, rw("id_emp"))
 

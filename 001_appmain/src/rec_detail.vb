@@ -147,7 +147,7 @@ Public Class rec_detail
     Sub calTotal()
         Dim r As Double = 0
         r = CDbl(tAmtRoom.Text) + CDbl(tAmtCentral.Text) + CDbl(tAmtOther.Text) + CDbl(tAmtElect.Text) + CDbl(tAmtWater.Text)
-        tAmtTotal.Text = Format(CDbl(r), myNumericFormat)
+        tAmtTotal.Text = Format(r, myNumericFormat)
     End Sub
 
     Sub calMeter()
@@ -186,8 +186,8 @@ Public Class rec_detail
 
         ' The fixed-month labels act as flags, so a fixed monthly charge keeps its amount whatever
         ' the meters say.
-        If Not lFixMonthElect.Visible Then tAmtElect.Text = Format(CDbl(amtElect), myNumericFormat)
-        If Not lFixMonthWater.Visible Then tAmtWater.Text = Format(CDbl(amtWater), myNumericFormat)
+        If Not lFixMonthElect.Visible Then tAmtElect.Text = Format(amtElect, myNumericFormat)
+        If Not lFixMonthWater.Visible Then tAmtWater.Text = Format(amtWater, myNumericFormat)
         calTotal()
 
     End Sub

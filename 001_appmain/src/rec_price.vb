@@ -24,16 +24,16 @@ Public Class rec_price
 
     Private Sub bSave_Click(sender As Object, e As EventArgs) Handles bSave.Click
         If tElect.Text = "" Or tWater.Text = "" Or tCentral.Text = "" Or tOther.Text = "" Then
-            MsgBox("ต้องใส่ข้อมูลให้ครบ!", 48, "")
+            MsgBox("ต้องใส่ข้อมูลให้ครบ!", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
 
         If Not IsNumeric(tElect.Text) Or Not IsNumeric(tWater.Text) Or Not IsNumeric(tCentral.Text) Or Not IsNumeric(tOther.Text) Then
-            MsgBox(lg("Invalid number!", "ตัวเลขไม่ถูกต้อง!"), 48, "")
+            MsgBox(lg("Invalid number!", "ตัวเลขไม่ถูกต้อง!"), MsgBoxStyle.Exclamation, "")
             Exit Sub
         End If
 
-        If MsgBox(lg("Save?", "บันทึกข้อมูล?"), 4, "") <> vbYes Then Exit Sub
+        If MsgBox(lg("Save?", "บันทึกข้อมูล?"), MsgBoxStyle.YesNo, "") <> vbYes Then Exit Sub
 
         ' The UPDATE has no WHERE clause, so every row gets these prices; load reads only row 0.
         mSql = "UPDATE c_room_unitprice"
@@ -44,7 +44,7 @@ Public Class rec_price
         dbSAVE(mSql)
 
         addLog("STD_PRICE", "", "แก้ไขข้อมูลมาตรฐาน เช่น มิเตอร์น้ำปะปา-ไฟฟ้า และอื่นๆ")
-        MsgBox(lg("Done", "เรียบร้อย"), 64, "")
+        MsgBox(lg("Done", "เรียบร้อย"), MsgBoxStyle.Information, "")
     End Sub
 
     Private Sub tElect_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tElect.KeyPress, tWater.KeyPress, tOther.KeyPress, tCentral.KeyPress

@@ -54,7 +54,6 @@ Public Class reward
     End Sub
 
     Public Sub refreshList()
-        Dim tmpNs As Boolean = True
         mSql = "SELECT name_emp, reward_date, types, subject, id, id_emp"
         mSql = mSql & " FROM " & "c_reward"
         If cbShowAll.Checked = False Then
@@ -62,8 +61,7 @@ Public Class reward
             ' 'O''Neil'.
             mSql = mSql & " WHERE id_emp='" & Replace(targetID, "'", "''") & "'"
         Else
-            ' tmpNs is always True, so this branch always runs when Show All is checked.
-            If cbShowAll.Checked = tmpNs Then
+            If cbShowAll.Checked Then
                 ' An empty filter gives LIKE '%%', which lists every employee's awards.
                 mSql = mSql & " WHERE name_emp LIKE '%" & Replace(tFilter.Text, "'", "''") & "%'"
             End If

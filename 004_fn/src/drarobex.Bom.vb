@@ -466,8 +466,7 @@ Partial Public Class drarobex
     End Function
     Public Shared Function receiptPoWo(id_item As String, yr As Integer, wk As Integer) As String
 
-        Dim q As String = ""
-        Return q
+        Return ""
     End Function
 
     ''' <summary>

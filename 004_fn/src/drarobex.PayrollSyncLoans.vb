@@ -274,7 +274,6 @@ Partial Public Class drarobex
 
     'เคสฝ่าฝืนต่างๆในครั้งแรก ลงมีการโทษเป็นตัดค่าจ้าง
     If dPunish.Rows.Count Then
-      Dim idEmp As String = dPunish.Rows(0)("id_emp").ToString
       Dim pId As String = ""
       Dim cName As String = ""
       Dim cAmt As Double = 0.0R

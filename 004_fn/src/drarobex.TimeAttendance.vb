@@ -164,7 +164,6 @@ Partial Public Class drarobex
 
     Public Shared Sub calTA(id_period As String)
 
-        Dim msg As String = ""
         Dim dtTa As DataTable
         Dim dayF, dayT As String
         dayF = "" : dayT = ""

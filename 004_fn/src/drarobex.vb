@@ -397,7 +397,6 @@ Partial Public Class drarobex
     End Function
 
     Public Shared Function reportPic(ID As String, ByVal tableName As String) As String
-        Dim isSqlite As Boolean = True
 
         Dim f As String = ""
 
@@ -434,7 +433,7 @@ Partial Public Class drarobex
             End Try
 
         Else
-            If isDesktopVerison = isSqlite Then
+            If isDesktopVerison Then
                 Try
                     Using connection As New SQLiteConnection(connString)
                         connection.Open()
