@@ -48,18 +48,6 @@ Public Class device_detail_list
     Dim err As Integer
     Dim isChange As Boolean = False
 
-    Private Function escapeLikeText(value As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In value
-            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
-
     Sub refreshList()
         ' An empty table unbinds the grid instead of binding an empty view.
         If dt.Rows.Count <> 0 Then
@@ -68,7 +56,7 @@ Public Class device_detail_list
             ' Single quotes are doubled so the text stays inside the RowFilter string literal.
             ' Empty text gives '%%', which matches every row. The table needs a column named
             ' "name".
-            d.RowFilter = "name LIKE '%" & escapeLikeText(txtFiltName.Text.Replace("'", "''")) & "%'"
+            d.RowFilter = "name LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtFiltName.Text.Replace("'", "''"), "[\[\]*%]", "[$0]") & "%'"
             DataGridView1.DataSource = d
         Else
             DataGridView1.DataSource = Nothing
