@@ -43,7 +43,7 @@ Partial Class payroll_detail_social_help
         Me.Label2.AutoSize = True
         Me.Label2.ForeColor = System.Drawing.Color.Gray
         Me.Label2.Location = New System.Drawing.Point(12, 40)
-        Me.Label2.Text = "B: 10,000 up to 26,583.33: social security is 5% (750 from 15,000); with the personal (60,000) and social security discounts no tax is due."
+        Me.Label2.Text = "B: 10,000 up to 26,583.33: social security 5% (at most 750); with the personal (60,000) and social security discounts, no tax."
         Me.Label2.Name = "Label2"
         '
         'Label3
