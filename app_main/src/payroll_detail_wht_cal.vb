@@ -82,10 +82,7 @@ Public Class payroll_detail_wht_cal
             mSql &= " AND id_period='" & id_period.Replace("'", "''") & "'"
             mSql &= " AND name='" & Encode("ภาษีหัก ณ ที่จ่าย") & "'"
             dbSAVE(mSql)
-            ' A payroll made with zero tax has no tax row for the UPDATE to match, so it is inserted.
-            If CDbl(tAmtWht.Text) > 0 AndAlso dbSELECT("SELECT id FROM c_payroll_deduct WHERE id=@p0 AND id_period=@p1 AND name=@p2", id, id_period, Encode("ภาษีหัก ณ ที่จ่าย")).Rows.Count = 0 Then
-                dbSAVE("INSERT INTO c_payroll_deduct(id, id_period, name, amt) VALUES(@p0, @p1, @p2, @p3)", id, id_period, Encode("ภาษีหัก ณ ที่จ่าย"), Encode(CStr(CDbl(tAmtWht.Text))))
-            End If
+            addMissingWht(id, CDbl(tAmtWht.Text))
         End If
     End Sub
 

@@ -243,6 +243,17 @@ Partial Public Class drarobex
         End If
     End Sub
 
+    ''' <summary>
+    ''' Inserts the tax deduction row of a payroll record that has none, when the tax is positive:
+    ''' a payroll made with zero tax has no row for an UPDATE of the tax to match.
+    ''' </summary>
+    Public Shared Sub addMissingWht(id As String, wht As Double)
+        Dim taxName As String = Encode("ภาษีหัก ณ ที่จ่าย")
+        If wht <= 0 OrElse dbSELECT("SELECT id FROM c_payroll_deduct WHERE id=@p0 AND name=@p1", id, taxName).Rows.Count <> 0 Then Exit Sub
+        Dim tblP As DataTable = dbSELECT("SELECT id_period FROM c_payroll WHERE id=@p0", id)
+        If tblP.Rows.Count <> 0 Then dbSAVE("INSERT INTO c_payroll_deduct(id, id_period, name, amt) VALUES(@p0, @p1, @p2, @p3)", id, tblP.Rows(0)("id_period"), taxName, Encode(wht))
+    End Sub
+
     Public Shared Sub updateWHT_SSC(id As String, id_emp As String)
         Dim wht, tinc, tded, txd, sso As Double
 
@@ -259,20 +270,7 @@ Partial Public Class drarobex
         mSql &= " AND name='" & Encode("ภาษีหัก ณ ที่จ่าย") & "'"
         dbSAVE(mSql)
 
-        mSql = "SELECT * FROM c_payroll_deduct"
-        mSql &= " WHERE id='" & sqlEsc(id) & "'"
-        mSql &= " AND name='" & Encode("ภาษีหัก ณ ที่จ่าย") & "'"
-        If wht > 0 AndAlso dbSELECT(mSql).Rows.Count = 0 Then
-            Dim tblP As DataTable = dbSELECT("SELECT id_period FROM c_payroll WHERE id='" & sqlEsc(id) & "'")
-            If tblP.Rows.Count <> 0 Then
-                mSql = "INSERT INTO c_payroll_deduct(id, id_period, name, amt)"
-                mSql &= " VALUES('" & sqlEsc(id) & "',"
-                mSql &= "'" & sqlEsc(tblP.Rows(0).Item("id_period")) & "',"
-                mSql &= "'" & Encode("ภาษีหัก ณ ที่จ่าย") & "',"
-                mSql &= "'" & Encode(wht) & "')"
-                dbSAVE(mSql)
-            End If
-        End If
+        addMissingWht(id, wht)
 
         mSql = "UPDATE c_payroll_deduct"
         mSql &= " SET amt='" & Encode(sso) & "'"
