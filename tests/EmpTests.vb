@@ -389,6 +389,18 @@ Public Class EmpTests
                                                                End Sub)))
         Assert.Equal("28000", Decode(one("SELECT Amount FROM IncomePerEmp WHERE EmpID=@p0", id)(0)))
         Assert.Equal("Second notice", one("SELECT remark FROM c_punish WHERE id_emp=@p0", id)(0))
+        ' A demotion of the position alone, the new income left blank, keeps the salary.
+        dbSAVE("INSERT INTO Position(ID, Name) VALUES(4, @p0)", Encode("Trainee"))
+        menu("Penalties", use(Of punish)(Sub(p) p.tsbAdd.PerformClick(),
+                                         use(Of punish_detail)(Sub(d)
+                                                                   d.tSubject.Text = "Absent"
+                                                                   d.cbPunish_DePosition.Checked = True
+                                                                   d.bMorePosition.PerformClick()
+                                                                   d.tsbSAVE.PerformClick()
+                                                               End Sub, pick("Trainee"), DialogResult.OK, DialogResult.Yes)))
+        Assert.Equal("28000", Decode(one("SELECT Amount FROM IncomePerEmp WHERE EmpID=@p0", id)(0)))
+        Assert.Equal("Trainee", Decode(one("SELECT positionName FROM HrEmp WHERE ID=@p0", id)(0)))
+        Assert.Equal("28000", one("SELECT p_deposition_newincome FROM c_punish WHERE subject='Absent'")(0).ToString)
     End Sub
 
     <Fact>

@@ -166,6 +166,17 @@ Public Class PayrollTests
             list.tsbADD.PerformClick()
         End Using
         Assert.Equal("1/29", quota)
+        ' Before an employee is picked the employee's record opens empty; picked the other way round, the
+        ' type first, the quota follows the employee picked after it.
+        Using New Dialogs(use(Of leave_detail)(Sub(x)
+                                                   x.Button1.PerformClick()
+                                                   x.bMoreLvType.PerformClick()
+                                                   x.bMoreEmp.PerformClick()
+                                                   quota = x.tDayUsed.Text & "/" & x.tDayAvai.Text
+                                               End Sub, DialogResult.Cancel, New Action(Of Form)(Sub(w) CType(w, select_leavetype).bSelect.PerformClick()), pickFirst))
+            list.tsbADD.PerformClick()
+        End Using
+        Assert.Equal("1/29", quota)
 
         list.cbShowCurrentYear.Checked = False
         Assert.Equal(2, list.DataGridView1.RowCount)
@@ -657,6 +668,29 @@ Public Class PayrollTests
             Assert.Single(d.Messages)
         End Using
         Assert.Equal(8.0, CDbl(one("SELECT hrs_day FROM c_shift WHERE id=@p0", f.id)))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AShiftWithoutANameTakesNoTimes()
+        Dim f As New shift_detail With {.actionMode = "ADD"}
+        f.Show()
+        Using d As New Dialogs(span("08:00", "12:00", True))
+            f.bAdd.PerformClick()
+            Assert.Equal({"ต้องใส่ [ ชื่อกะ ]!"}, d.Messages)
+        End Using
+        Assert.Equal(0, dbSELECT("SELECT id FROM c_shift_detail WHERE id=@p0", f.id).Rows.Count)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AFullPeriodIsCreatedWhenNoEmployeeIsActive()
+        Dim f As New payroll_period
+        f.Show()
+        Using New Dialogs()
+            f.addPeriod("2026-01", New Date(2026, 1, 15))
+        End Using
+        Assert.Equal("2026-01", one("SELECT name FROM c_payroll_period"))
         f.Dispose()
     End Sub
 

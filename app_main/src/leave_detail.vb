@@ -258,6 +258,7 @@ Public Class leave_detail
             tId.Tag = f.selectEmpIdRecord
 
             showPic()
+            getLeaveQuota()
         End If
     End Sub
     Sub showPic()
@@ -279,7 +280,7 @@ Public Class leave_detail
     Sub getLeaveQuota()
         ' The quota follows the start date's year. Index 0 is the days used and index 1 is the
         ' days available.
-        Dim arrT1() As Double = leaveAvai(tId.Tag.ToString, dtpFrom.Value.Year, tLvType.Tag.ToString)
+        Dim arrT1() As Double = leaveAvai(CStr(tId.Tag), dtpFrom.Value.Year, CStr(tLvType.Tag))
         tDayUsed.Text = arrT1(0)
         tDayAvai.Text = arrT1(1)
 
@@ -314,7 +315,7 @@ Public Class leave_detail
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim f As New emp.c_main
         ' Opens the employee record by record id, not by the displayed code.
-        f.id = tId.Tag.ToString
+        f.id = CStr(tId.Tag)
         f.ShowDialog()
 
     End Sub

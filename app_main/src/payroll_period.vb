@@ -275,7 +275,7 @@ Public Class payroll_period
         Dim lastWidth = 20
         ' The bar moves from 20 to about 80 across the employees; with 7 employees the step is
         ' Floor(60 / 7) = 8, ending at 20 + 56 = 76.
-        Dim rate1 As Integer = Math.Floor((maxProgress - 20) / dt1.Rows.Count)
+        Dim rate1 As Integer = Math.Floor((maxProgress - 20) / Math.Max(dt1.Rows.Count, 1))
         For j As Integer = 0 To dt1.Rows.Count - 1
             lastWidth += rate1
             invokeMe(New Action(Sub() ProgressBar1.Value = lastWidth))

@@ -226,6 +226,11 @@ Public Class shift_detail
             End If
 
 
+            If (tName.Text = "") Then
+                MsgBox("ต้องใส่ [ ชื่อกะ ]!", vbExclamation, "")
+                Exit Sub
+            End If
+
             mSql = "INSERT INTO c_shift_detail(id, id_item, types, timeFrom, timeTo)"
             mSql += " VALUES('" & id & "',"
             mSql += "'" & getID() & "',"
@@ -237,10 +242,6 @@ Public Class shift_detail
 
             dt = dbSELECT("SELECT id FROM c_shift WHERE id='" & id & "'")
             If dt.Rows.Count = 0 Then
-                If (tName.Text = "") Then
-                    MsgBox("ต้องใส่ [ ชื่อกะ ]!", vbExclamation, "")
-                    Exit Sub
-                End If
 
                 mSql = "INSERT INTO c_shift(id, name, isDaily, remark)"
                 mSql += " VALUES('" & id & "',"

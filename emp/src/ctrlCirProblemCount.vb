@@ -25,6 +25,8 @@ Public Class ctrlCirProblemCount
         ' Color and title are applied only here, so changes to them show after the next
         ' RefreshValue.
         myCircle_PotentialProblem.Color = ColorCircle
+        ' The circle shows a count, not a percentage.
+        myCircle_PotentialProblem.isShowPercent = False
         myCircle_PotentialProblem.Value = tbl.Rows.Count
         myCircle_PotentialProblem.Invalidate()
         lTitle.Text = Title

@@ -14,8 +14,8 @@ Public Class ctrlProgressCircle
     End Sub
 
     Private Sub DrawProgress(g As Graphics, rect As Rectangle, percentage As Single)
-        ' Maps 0 to 100 onto degrees; 25 gives 90.
-        Dim sweepAngle As Single = 3.6 * percentage
+        ' Maps 0 to 100 onto degrees; 25 gives 90, and more than 100 fills the ring.
+        Dim sweepAngle As Single = 3.6 * Math.Min(percentage, 100)
         Dim endAngle As Single = 360 - sweepAngle
         Using str1 As New Pen(Color, Weight),
                 str2 As New Pen(Color.LightGray, Weight)

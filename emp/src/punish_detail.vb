@@ -348,10 +348,11 @@ Public Class punish_detail
             Exit Sub
         End If
 
-        ' Blank amounts become "0" because CDbl("") would throw further down.
+        ' Blank amounts become "0" because CDbl("") would throw further down; a blank new income
+        ' keeps the old one.
         If tCutMoneyAmt.Text = "" Then tCutMoneyAmt.Text = "0"
         If tStayHomeDay_Amt.Text = "" Then tStayHomeDay_Amt.Text = "0"
-        If tIncomeNew.Text = "" Then tIncomeNew.Text = "0"
+        If tIncomeNew.Text = "" Then tIncomeNew.Text = tIncomeOld.Text
 
 
         ' Cancel writes nothing. After OK, the HR tables are updated before the c_punish record is
